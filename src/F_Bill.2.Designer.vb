@@ -1,0 +1,54 @@
+Partial Class F_Bill
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtName As System.Windows.Forms.TextBox
+    Friend WithEvents lblName As System.Windows.Forms.Label
+    Friend WithEvents lblOutgoCategory As System.Windows.Forms.Label
+    Friend WithEvents cmbCategories As System.Windows.Forms.ComboBox
+    Friend WithEvents grpPaymentStart As System.Windows.Forms.GroupBox
+    Friend WithEvents dtpStartDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents grpPayments As System.Windows.Forms.GroupBox
+    Friend WithEvents rdoMonthlyPattern As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoAmountVariesSlightly As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoSameAmount As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoUnpredictableAmount As System.Windows.Forms.RadioButton
+    Friend WithEvents grpNormalPaymentAmount As System.Windows.Forms.GroupBox
+    Friend WithEvents lblNormAmount As System.Windows.Forms.Label
+    Friend WithEvents txtNormalAmount As System.Windows.Forms.TextBox
+    Friend WithEvents grpPaymentIsDue As System.Windows.Forms.GroupBox
+    Friend WithEvents rdoDueUnscheduled As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoDueYearly As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoMonthlyDays As System.Windows.Forms.RadioButton
+    Friend WithEvents grpPatternPayments As System.Windows.Forms.GroupBox
+    Friend WithEvents txtDecember As System.Windows.Forms.TextBox
+    Friend WithEvents lblDecember As System.Windows.Forms.Label
+    Friend WithEvents txtNovember As System.Windows.Forms.TextBox
+    Friend WithEvents lblNovember As System.Windows.Forms.Label
+    Friend WithEvents txtOctober As System.Windows.Forms.TextBox
+    Friend WithEvents lblOctober As System.Windows.Forms.Label
+    Friend WithEvents txtSeptember As System.Windows.Forms.TextBox
+    Friend WithEvents lblSeptember As System.Windows.Forms.Label
+    Friend WithEvents txtAugust As System.Windows.Forms.TextBox
+    Friend WithEvents lblAugust As System.Windows.Forms.Label
+    Friend WithEvents txtJuly As System.Windows.Forms.TextBox
+    Friend WithEvents lblJuly As System.Windows.Forms.Label
+    Friend WithEvents txtJune As System.Windows.Forms.TextBox
+    Friend WithEvents lblJune As System.Windows.Forms.Label
+    Friend WithEvents txtMay As System.Windows.Forms.TextBox
+    Friend WithEvents lblMay As System.Windows.Forms.Label
+    Friend WithEvents txtApril As System.Windows.Forms.TextBox
+    Friend WithEvents lblApril As System.Windows.Forms.Label
+    Friend WithEvents txtMarch As System.Windows.Forms.TextBox
+    Friend WithEvents lblMarch As System.Windows.Forms.Label
+    Friend WithEvents txtFebruary As System.Windows.Forms.TextBox
+    Friend WithEvents lblFebruary As System.Windows.Forms.Label
+    Friend WithEvents txtJanuary As System.Windows.Forms.TextBox
+    Friend WithEvents lblJanuary As System.Windows.Forms.Label
+    Friend WithEvents grpDailyDueDates As System.Windows.Forms.GroupBox
+    Friend WithEvents rdoDailyEveryNDays As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoDailyOccursOnDaily As System.Windows.Forms.RadioButton
+    Friend WithEvents chkDailySaturday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDailyFriday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDailyThursday As System.Windows.Forms.CheckBox
+End Class

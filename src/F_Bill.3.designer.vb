@@ -1,0 +1,55 @@
+Partial Class F_Bill
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chkDailyWednesday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDailyTuesday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDailyMonday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDailySunday As System.Windows.Forms.CheckBox
+    Friend WithEvents lblDailyDays As System.Windows.Forms.Label
+    Friend WithEvents nudDailyEveryNDays As System.Windows.Forms.NumericUpDown
+    Friend WithEvents grpWeeklyDueDates As System.Windows.Forms.GroupBox
+    Friend WithEvents rdoWeeklySaturday As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoWeeklyFriday As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoWeeklyThursday As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoWeeklyWednesday As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoWeeklyTuesday As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoWeeklyMonday As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoWeeklySunday As System.Windows.Forms.RadioButton
+    Friend WithEvents lblWeeklyOn As System.Windows.Forms.Label
+    Friend WithEvents lblWeeklyWeeks As System.Windows.Forms.Label
+    Friend WithEvents nudWeeklyEveryNWeeks As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblWeeklyDueEvery As System.Windows.Forms.Label
+    Friend WithEvents cmbCreditCards As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCreditCard As System.Windows.Forms.Label
+    Friend WithEvents cmbHowPaid As System.Windows.Forms.ComboBox
+    Friend WithEvents lblHowPaid As System.Windows.Forms.Label
+    Friend WithEvents rdoMonthlyWeekday As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoMonthlyWorkday As System.Windows.Forms.RadioButton
+    Friend WithEvents grpMonthlyDaysPayments As System.Windows.Forms.GroupBox
+    Friend WithEvents chkLast As System.Windows.Forms.CheckBox
+    Friend WithEvents chk28th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk27th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk26th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk25th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk24th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk23rd As System.Windows.Forms.CheckBox
+    Friend WithEvents chk22nd As System.Windows.Forms.CheckBox
+    Friend WithEvents chk21st As System.Windows.Forms.CheckBox
+    Friend WithEvents chk20th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk19th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk18th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk17th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk16th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk15th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk14th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk13th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk12th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk11th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk10th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk9th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk8th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk7th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk6th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk5th As System.Windows.Forms.CheckBox
+    Friend WithEvents chk4th As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,56 @@
+Partial Class F_Income
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grpMonthlyDaysPayPeriods As GroupBox
+    Friend WithEvents chkLast As CheckBox
+    Friend WithEvents chk28th As CheckBox
+    Friend WithEvents chk27th As CheckBox
+    Friend WithEvents chk26th As CheckBox
+    Friend WithEvents chk25th As CheckBox
+    Friend WithEvents chk24th As CheckBox
+    Friend WithEvents chk23rd As CheckBox
+    Friend WithEvents chk22nd As CheckBox
+    Friend WithEvents chk21st As CheckBox
+    Friend WithEvents chk20th As CheckBox
+    Friend WithEvents chk19th As CheckBox
+    Friend WithEvents chk18th As CheckBox
+    Friend WithEvents chk17th As CheckBox
+    Friend WithEvents chk16th As CheckBox
+    Friend WithEvents chk15th As CheckBox
+    Friend WithEvents chk14th As CheckBox
+    Friend WithEvents chk13th As CheckBox
+    Friend WithEvents chk12th As CheckBox
+    Friend WithEvents chk11th As CheckBox
+    Friend WithEvents chk10th As CheckBox
+    Friend WithEvents chk9th As CheckBox
+    Friend WithEvents chk8th As CheckBox
+    Friend WithEvents chk7th As CheckBox
+    Friend WithEvents chk6th As CheckBox
+    Friend WithEvents chk5th As CheckBox
+    Friend WithEvents chk4th As CheckBox
+    Friend WithEvents chk3rd As CheckBox
+    Friend WithEvents chk2nd As CheckBox
+    Friend WithEvents chk1st As CheckBox
+    Friend WithEvents grpMonthlyWorkdayPayPeriods As GroupBox
+    Friend WithEvents cmbMonthlyWorkdayInMonth As ComboBox
+    Friend WithEvents lblMonthlyWorkdayEndOn As Label
+    Friend WithEvents lblMonthlyWorkdayWorkday As Label
+    Friend WithEvents grpMonthlyWeekdayPayPeriods As GroupBox
+    Friend WithEvents cmbMonthlyDayOfWeek As ComboBox
+    Friend WithEvents cmbMonthlyWeekInTheMonth As ComboBox
+    Friend WithEvents lblMonthlyWeekdayEndOn As Label
+    Friend WithEvents grpMonthlyPayPeriodsEnd As GroupBox
+    Friend WithEvents chkMonthlyDecember As CheckBox
+    Friend WithEvents chkMonthlyNovember As CheckBox
+    Friend WithEvents chkMonthlyOctober As CheckBox
+    Friend WithEvents chkMonthlySeptember As CheckBox
+    Friend WithEvents chkMonthlyAugust As CheckBox
+    Friend WithEvents chkMonthlyJuly As CheckBox
+    Friend WithEvents chkMonthlyJune As CheckBox
+    Friend WithEvents chkMonthlyMay As CheckBox
+    Friend WithEvents chkMonthlyApril As CheckBox
+    Friend WithEvents chkMonthlyMarch As CheckBox
+    Friend WithEvents chkMonthlyFebruary As CheckBox
+    Friend WithEvents chkMonthlyJanuary As CheckBox
+    Friend WithEvents rdoPayPeriodsInSpecificMonths As RadioButton
+End Class

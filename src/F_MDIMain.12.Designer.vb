@@ -1,0 +1,49 @@
+Partial Class F_MDIMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnBills_Delete As System.Windows.Forms.Button
+    Friend WithEvents btnBills_Clone As System.Windows.Forms.Button
+    Friend WithEvents btnIncomes_Reorder As System.Windows.Forms.Button
+    Friend WithEvents btnBills_ReorderBills As System.Windows.Forms.Button
+    Friend WithEvents btnBills_ReorderCategories As System.Windows.Forms.Button
+    Friend WithEvents btnCreditCards_Reorder As System.Windows.Forms.Button
+    Friend WithEvents btnCreditCards_Delete As System.Windows.Forms.Button
+    Friend WithEvents btnSF_Reorder As System.Windows.Forms.Button
+    Friend WithEvents btnSF_Delete As System.Windows.Forms.Button
+    Friend WithEvents btnSavings_Reorder As System.Windows.Forms.Button
+    Friend WithEvents btnSavings_Delete As System.Windows.Forms.Button
+    Friend WithEvents cmnuLA_Income_Preview As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuLA_Income_Sep3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmnuLA_Bills_Sep3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmnuLA_Bills_Preview As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblProjection_Adjust As System.Windows.Forms.Label
+    Friend WithEvents cmnuLA_Income_Edit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuLA_Bills_Edit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuLA_SF_Edit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuLA_SF_Sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmnuLA_Savings_Edit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuLA_Savings_Sep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmnuLAGrp_CreditCards_CreditCardPayments As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDTI_Print As System.Windows.Forms.Button
+    Friend WithEvents picEditCategory As System.Windows.Forms.PictureBox
+    Friend WithEvents chdrLedgerBal As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrCreditCards_Bal As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrSF_Bal As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrSaving_Bal As System.Windows.Forms.ColumnHeader
+    Friend WithEvents pnlSupport As System.Windows.Forms.Panel
+    Friend WithEvents lblSupport_Title As System.Windows.Forms.Label
+    Friend WithEvents lblSupport_BackToBudget As System.Windows.Forms.Label
+    Friend WithEvents btnCalculators_Saving As System.Windows.Forms.Button
+    Friend WithEvents btnCalculators_Income As System.Windows.Forms.Button
+    Friend WithEvents btnCalculators_Links As System.Windows.Forms.Button
+    Friend WithEvents btnCalculators_Debt As System.Windows.Forms.Button
+    Friend WithEvents grpCalculators_Saving As System.Windows.Forms.GroupBox
+    Friend WithEvents grpCalculators_Income As System.Windows.Forms.GroupBox
+    Friend WithEvents btnCalculators_NetHourlyRate As System.Windows.Forms.Button
+    Friend WithEvents grpCalculators_Debt As System.Windows.Forms.GroupBox
+    Friend WithEvents lblCalculators_PayoffPlans As System.Windows.Forms.Label
+    Friend WithEvents btnCalculators_DebtSnowball As System.Windows.Forms.Button
+    Friend WithEvents btnCalculators_OneDebt As System.Windows.Forms.Button
+    Friend WithEvents btnCalculators_DoublingTime As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,49 @@
+Partial Class F_MDIMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnHelp_CashPlan_Spreadsheet As System.Windows.Forms.Button
+    Friend WithEvents btnHelp_NetWorth As System.Windows.Forms.Button
+    Friend WithEvents btnHelp_DTIRatio As System.Windows.Forms.Button
+    Friend WithEvents btnHelp_CashPlans As System.Windows.Forms.Button
+    Friend WithEvents btnHelp_Calculators As System.Windows.Forms.Button
+    Friend WithEvents btnHelp_Calendar As System.Windows.Forms.Button
+    Friend WithEvents btnHelp_Contacts As System.Windows.Forms.Button
+    Friend WithEvents picHelp_RightArrow6 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp_RightArrow5 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp_RightArrow2 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp_RightArrow3 As System.Windows.Forms.PictureBox
+    Friend WithEvents chkHelp_ShowHelp As System.Windows.Forms.CheckBox
+    Friend WithEvents lblDTI_TotalIncome As System.Windows.Forms.Label
+    Friend WithEvents lblDTI_AnnualIncome As System.Windows.Forms.Label
+    Friend WithEvents lblDTI_TotalBills As System.Windows.Forms.Label
+    Friend WithEvents lblDTI_AnnualBills As System.Windows.Forms.Label
+    Friend WithEvents mnuProjection_Spreadsheet_Export_Comma As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjection_Spreadsheet_Export_Tab As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lnkCreditCards_ContactInfo As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkBills_ContactInfo As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblHubAccount_HasMap As System.Windows.Forms.Label
+    Friend WithEvents cmbContacts_BillOutgoCategory As System.Windows.Forms.ComboBox
+    Friend WithEvents btnHelp_CashPlan As System.Windows.Forms.Button
+    Friend WithEvents grpHelp_CashPlan As System.Windows.Forms.GroupBox
+    Friend WithEvents picHelp_Connect1 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp_Connect2 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmnuLA_CCs_CardsInfo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAllowance_Preview As System.Windows.Forms.Button
+    Friend WithEvents btnAllowance_Ledger As System.Windows.Forms.Button
+    Friend WithEvents lblContacts_Contacts As System.Windows.Forms.Label
+    Friend WithEvents lvwFavContacts As System.Windows.Forms.ListView
+    Friend WithEvents chdrContact As System.Windows.Forms.ColumnHeader
+    Friend WithEvents mnuProjection_Sliders As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjection_Sliders_Income As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjection_Sliders_CheckingAccount As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjection_Sliders_Allowance As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjection_Sliders_Bills As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjection_Sliders_CreditCards As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjection_Sliders_SinkingFunds As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjection_Sliders_Savings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjection_BudgetSpace_CashPlans As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjection_BudgetSpace_Sep5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuProjection_Accessories As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjection_Accessories_Contacts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjection_Accessories_Calendar As System.Windows.Forms.ToolStripMenuItem
+End Class

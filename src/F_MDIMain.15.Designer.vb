@@ -1,0 +1,50 @@
+Partial Class F_MDIMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuProjection_Accessories_Calculators As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjection_Help As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblContacts_FavoriteContacts As System.Windows.Forms.Label
+    Friend WithEvents lblCalculators_ToHelp As System.Windows.Forms.Label
+    Friend WithEvents lblContacts_BackToHelp As System.Windows.Forms.Label
+    Friend WithEvents lblDTI_BackToHelp As System.Windows.Forms.Label
+    Friend WithEvents lblBalSht_BackToHelp As System.Windows.Forms.Label
+    Friend WithEvents cmnuHelp_Contacts As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuHelp_Contacts_GoTo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuHelp_Calculators As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuHelp_Calculators_GoTo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblCashPlan As System.Windows.Forms.Label
+    Friend WithEvents lblHelp_CashPlan_Spreadsheet_Groups As System.Windows.Forms.Label
+    Friend WithEvents cmnuHelp_Spreadsheet As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuHelp_Spreadsheet_GoTo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuHelp_DTI As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuHelp_DTI_GoTo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuHelp_NetWorth As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuHelp_NetWorth_GoTo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuHelp_Income As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuHelp_Income_OpenSlider As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuHelp_CheckingAccount As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuHelp_CheckingAccount_OpenSlider As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuHelp_Spending As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuHelp_Spending_OpenSlider As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuHelp_Bills As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuHelp_Bills_OpenSlider As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuHelp_CreditCards As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuHelp_CreditCards_OpenSlider As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuHelp_SinkingFunds As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuHelp_SinkingFunds_OpenSlider As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuHelp_Savings As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuHelp_Savings_OpenSlider As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblOutgoCategory As System.Windows.Forms.Label
+    Friend WithEvents lblHelp_ClickForMenu As Label
+    Friend WithEvents cmnuHelp_CashPlan As ContextMenuStrip
+    Friend WithEvents cmnuHelp_CashPlan_GoToPage As ToolStripMenuItem
+    Friend WithEvents cmnuHelp_CashPlans As ContextMenuStrip
+    Friend WithEvents cmnuHelp_CashPlans_Open As ToolStripMenuItem
+    Friend WithEvents btnHelp_MoreInfo As Button
+    Friend WithEvents cmnuHelp_MoreInfo As ContextMenuStrip
+    Friend WithEvents lblCalculators_Loans As Label
+    Friend WithEvents btnCalculators_RemainingBalance As Button
+    Friend WithEvents btnCalculators_NumberOfPayments As Button
+    Friend WithEvents btnCalculators_LoanInterestRate As Button
+    Friend WithEvents btnCalculators_BalloonLoanPayment As Button
+End Class

@@ -1,0 +1,53 @@
+Partial Class F_MDIMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuEvents_WeeklySpendingMoney As ToolStripMenuItem
+    Friend WithEvents pnlTop As System.Windows.Forms.Panel
+    Friend WithEvents pnlRight As System.Windows.Forms.Panel
+    Friend WithEvents pnlLookAhead As Panel
+    Friend WithEvents lblProjection_Title As Label
+    Friend WithEvents lvwProjection_Projection As C_FlashFreeListview
+    Friend WithEvents pnlCheckingAccount As Panel
+    Friend WithEvents lblHubAccount_Balance As Label
+    Friend WithEvents btnHubAccount_WriteACheck As Button
+    Friend WithEvents btnHubAccount_TransactionRegister As Button
+    Friend WithEvents lvwHubAccount_StatementDates As ListView
+    Friend WithEvents ColumnHeader1 As ColumnHeader
+    Friend WithEvents lblHubAccount_StatementDates As Label
+    Friend WithEvents btnHubAccount_BalanceAccount As Button
+    Friend WithEvents btnHubAccount_DisplayLedgers As Button
+    Friend WithEvents lblHubAccount_CreditCardsTotal As Label
+    Friend WithEvents lblHubAccount_CreditCards As Label
+    Friend WithEvents lblHubAccount_SavingsTotal As Label
+    Friend WithEvents lblHubAccount_Savings As Label
+    Friend WithEvents lblHubAccount_LedgerBalancesTotal As Label
+    Friend WithEvents lblHubAccount_SummaryLine As Label
+    Friend WithEvents lblHubAccount_CushionTotal As Label
+    Friend WithEvents lblHubAccount_SpecialFocusTotal As Label
+    Friend WithEvents lblHubAccount_BillsTotal As Label
+    Friend WithEvents lblHubAccount_SpendingMoneyTotal As Label
+    Friend WithEvents lblHubAccount_Cushion As Label
+    Friend WithEvents lblHubAccount_SpecialFocus As Label
+    Friend WithEvents lblHubAccount_Bills As Label
+    Friend WithEvents lblHubAccount_LedgerBalances As Label
+    Friend WithEvents lblCheckingAccount_Title As Label
+    Friend WithEvents lblMenuBar_About As Label
+    Friend WithEvents mnuProjection_ButtonBar As MenuStrip
+    Friend WithEvents mnuProjection_Spreadsheet As ToolStripMenuItem
+    Friend WithEvents mnuProjection_Spreadsheet_Refresh As ToolStripMenuItem
+    Friend WithEvents mnuProjection_Spreadsheet_ShowGroups As ToolStripMenuItem
+    Friend WithEvents mnuProjection_Spreadsheet_Sep1 As ToolStripSeparator
+    Friend WithEvents mnuProjection_Spreadsheet_Subtotal As ToolStripMenuItem
+    Friend WithEvents mnuProjection_Spreadsheet_Subtotal_All As ToolStripMenuItem
+    Friend WithEvents mnuProjection_Spreadsheet_Subtotal_Sep1 As ToolStripSeparator
+    Friend WithEvents mnuProjection_Spreadsheet_Subtotal_Income As ToolStripMenuItem
+    Friend WithEvents mnuProjection_Spreadsheet_Subtotal_Bills As ToolStripMenuItem
+    Friend WithEvents mnuProjection_Spreadsheet_Subtotal_CreditCards As ToolStripMenuItem
+    Friend WithEvents mnuProjection_Spreadsheet_Subtotal_SpecialFocus As ToolStripMenuItem
+    Friend WithEvents mnuProjection_Spreadsheet_Subtotal_Saving As ToolStripMenuItem
+    Friend WithEvents mnuProjection_Spreadsheet_Expand As ToolStripMenuItem
+    Friend WithEvents mnuProjection_Spreadsheet_Expand_All As ToolStripMenuItem
+    Friend WithEvents mnuProjection_Spreadsheet_Expand_Sep1 As ToolStripSeparator
+    Friend WithEvents mnuProjection_Spreadsheet_Expand_Income As ToolStripMenuItem
+    Friend WithEvents mnuProjection_Spreadsheet_Expand_Bills As ToolStripMenuItem
+End Class

@@ -1,0 +1,54 @@
+Partial Class F_MDIMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmnuLA_Bills_PaymentHistory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuLA_Savings As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuLA_Savings_FutureAmountChanges As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuLA_Savings_UnscheduledAmounts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuLA_Savings_Sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents pnlBalanceSheet As System.Windows.Forms.Panel
+    Friend WithEvents lblBalSht_Title As System.Windows.Forms.Label
+    Friend WithEvents lvwBalSht_Assets As C_FlashFreeListview
+    Friend WithEvents chdrAssests_Description As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrAssets_Amount As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lblBalSht_Assets As System.Windows.Forms.Label
+    Friend WithEvents lvwBalSht_Liabilities As C_FlashFreeListview
+    Friend WithEvents chdrLiabilities_Description As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrLiabilities_Amount As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lblBalSht_Liabilities As System.Windows.Forms.Label
+    Friend WithEvents lblBalSht_TotalAssetsCaption As System.Windows.Forms.Label
+    Friend WithEvents lblBalSht_TotalLiabilitiesCaption As System.Windows.Forms.Label
+    Friend WithEvents lblBalSht_NetWorthCaption As System.Windows.Forms.Label
+    Friend WithEvents lblBalSht_TotalAssets As System.Windows.Forms.Label
+    Friend WithEvents lblBalSht_TotalLiabilities As System.Windows.Forms.Label
+    Friend WithEvents lblBalSht_NetWorth As System.Windows.Forms.Label
+    Friend WithEvents btnBalSht_Add As System.Windows.Forms.Button
+    Friend WithEvents cmnuBalSht As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuBalSht_Edit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuBalSht_Delete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnlCreditCards As System.Windows.Forms.Panel
+    Friend WithEvents btnCreditCards_Add As System.Windows.Forms.Button
+    Friend WithEvents lblCreditCards_Title As System.Windows.Forms.Label
+    Friend WithEvents cmnuLA_Income_SubtotalGroup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuLA_CreditCards As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuLA_CCs_Info As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuLA_CCs_PaymentHistory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuLA_CCs_Sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmnuLA_CCs_ListStmtDates As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuLA_CCs_BillsPaid As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuLA_CCs_Sep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmnuLA_SF As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuLA_SF_SetAsideHistory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuLA_Savings_SetAsideHistory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lvwBalSht_History As C_FlashFreeListview
+    Friend WithEvents chdrHistory_Date As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrHistory_Assests As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lblBalSht_History As System.Windows.Forms.Label
+    Friend WithEvents chdrLiabilities As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrHistory_NetWorth As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrHistory_Hidden As System.Windows.Forms.ColumnHeader
+    Friend WithEvents btnBalSht_ChartNetWorth As Button
+    Friend WithEvents pnlDTIRatio As Panel
+    Friend WithEvents btnDTI_AddIncome As Button
+    Friend WithEvents lblDTI_Value As Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class F_MDIMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuProjection_BudgetSpace_Holidays_Import As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjection_BudgetSpace_Holidays_Download As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents picIncomes_Cancel As System.Windows.Forms.PictureBox
+    Friend WithEvents pnlAllowance As System.Windows.Forms.Panel
+    Friend WithEvents picAllowance_Cancel As System.Windows.Forms.PictureBox
+    Friend WithEvents lblAllowance_Title As System.Windows.Forms.Label
+    Friend WithEvents grpIncomes_Included As System.Windows.Forms.GroupBox
+    Friend WithEvents lvwIncomes_Incomes As System.Windows.Forms.ListView
+    Friend WithEvents chdrIncomes_OrigValue As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrIncomes_Name As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrIncomes_Type As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrIncomes_Included As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lblIncomes_Toggle As System.Windows.Forms.Label
+    Friend WithEvents btnIncomes_Add As System.Windows.Forms.Button
+    Friend WithEvents cmnuLA_Bills_LinkToSaving As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents picBills_Cancel As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblBills_OutgoCategory As System.Windows.Forms.Label
+    Friend WithEvents cmbBills_OutgoCategory As System.Windows.Forms.ComboBox
+    Friend WithEvents lblBills_Toggle As System.Windows.Forms.Label
+    Friend WithEvents lvwBills_Bills As System.Windows.Forms.ListView
+    Friend WithEvents chdrBills_OrigValue As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrBills_Name As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrBills_Type As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrBills_Included As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cmnuLA_CCs_MapTranFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents grpCreditCards_Included As System.Windows.Forms.GroupBox
+    Friend WithEvents lblDoubleClick As System.Windows.Forms.Label
+    Friend WithEvents lvwCreditCards_Cards As System.Windows.Forms.ListView
+    Friend WithEvents chdrCreditCards_Name As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrCreditCards_Active As System.Windows.Forms.ColumnHeader
+    Friend WithEvents picCreditCards_Cancel As System.Windows.Forms.PictureBox
+    Friend WithEvents chdrCreditCards_Map As System.Windows.Forms.ColumnHeader
+    Friend WithEvents grpSinkingFunds_Included As System.Windows.Forms.GroupBox
+    Friend WithEvents lvwSF_Items As System.Windows.Forms.ListView
+    Friend WithEvents chdrSF_Name As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrSF_Included As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lblSinkingFunds_Toggle As System.Windows.Forms.Label
+    Friend WithEvents picSinkingFunds_Cancel As System.Windows.Forms.PictureBox
+    Friend WithEvents grpSavings_Included As System.Windows.Forms.GroupBox
+    Friend WithEvents lvwSavings_Savings As System.Windows.Forms.ListView
+    Friend WithEvents chdrSaving As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrSaving_Included As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lblSavings_Toggle As System.Windows.Forms.Label
+    Friend WithEvents picSavings_Cancel As System.Windows.Forms.PictureBox
+    Friend WithEvents txtAllowance_Included As System.Windows.Forms.TextBox
+    Friend WithEvents lblAllowance_Included As System.Windows.Forms.Label
+    Friend WithEvents txtAllowance_SetAsideOn As System.Windows.Forms.TextBox
+    Friend WithEvents txtAllowance_WeeksBetweenGets As System.Windows.Forms.TextBox
+    Friend WithEvents txtAllowance_GetWeekday As System.Windows.Forms.TextBox
+    Friend WithEvents lblAllowance_SetAsideOn As System.Windows.Forms.Label
+    Friend WithEvents lblAllowance_WeeksBetween As System.Windows.Forms.Label
+End Class

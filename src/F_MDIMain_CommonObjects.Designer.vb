@@ -1,0 +1,49 @@
+Partial Class F_MDIMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnDTI_AddBill As System.Windows.Forms.Button
+    Friend WithEvents lblDTI_DebtToIncomeRatio As System.Windows.Forms.Label
+    Friend WithEvents lvwDTI_GrossMonthlyIncome As C_FlashFreeListview
+    Friend WithEvents ColumnHeader23 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader24 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lblDTI_GrossMonthlyIncome As System.Windows.Forms.Label
+    Friend WithEvents lblDTI_MonthlyBils As System.Windows.Forms.Label
+    Friend WithEvents lblDTI_Title As System.Windows.Forms.Label
+    Friend WithEvents lvwDTI_MonthlyBills As C_FlashFreeListview
+    Friend WithEvents ColumnHeader18 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader19 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cmnuDTIRatio As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuDTIRatio_Edit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnuDTIRatio_Delete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblContacts_ListContacts As System.Windows.Forms.Label
+    Friend WithEvents cmbContacts_Contacts As System.Windows.Forms.ComboBox
+    Friend WithEvents lblContacts_ListCCInfo As System.Windows.Forms.Label
+    Friend WithEvents cmbContacts_CCInfo As System.Windows.Forms.ComboBox
+    Friend WithEvents lblContacts_ListBillInfo As System.Windows.Forms.Label
+    Friend WithEvents cmbContacts_BillInfo As System.Windows.Forms.ComboBox
+    Friend WithEvents lvwContacts_CreditCards_New As C_FlashFreeListview
+    Friend WithEvents chdrContacts_CreditCardName As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chdrContacts_CreditCardIncluded As System.Windows.Forms.ColumnHeader
+    Friend WithEvents btnHubAccount_MapTransactionFile As Button
+    Friend WithEvents cmnuLAGrp_CreditCards_Sep1 As ContextMenuStrip
+    Friend WithEvents cmnuLAGrp_CreditCards_Subtotal As ToolStripMenuItem
+    Friend WithEvents cmnuLAGrp_SF As ContextMenuStrip
+    Friend WithEvents cmnuLAGrp_SF_Subtotal As ToolStripMenuItem
+    Friend WithEvents cmnuLAGrp_Bills As ContextMenuStrip
+    Friend WithEvents cmnuLAGrp_Bills_Subtotal As ToolStripMenuItem
+    Friend WithEvents cmnuLAGrp_Savings As ContextMenuStrip
+    Friend WithEvents cmnuLAGrp_Savings_Subtotal As ToolStripMenuItem
+    Friend WithEvents lblStaticStatus As Label
+    Friend WithEvents lblMenuBar_Options As Label
+    Friend WithEvents mnuProjection_BudgetSpace_Sep4 As ToolStripMenuItem
+    Friend WithEvents mnuProjection_BudgetSpace_DeleteOldInfo As ToolStripMenuItem
+    Friend WithEvents mnuProjection_BudgetSpace_Zip As ToolStripMenuItem
+    Friend WithEvents mnuProjection_BudgetSpace_OutgoCat As ToolStripMenuItem
+    Friend WithEvents mnuProjection_BudgetSpace_OutgoCat_Edit As ToolStripMenuItem
+    Friend WithEvents mnuProjection_BudgetSpace_OutgoCat_Import As ToolStripMenuItem
+    Friend WithEvents mnuProjection_BudgetSpace_AutoFillLists As ToolStripMenuItem
+    Friend WithEvents mnuProjection_BudgetSpace_AutoFillLists_DeleteDesc As ToolStripMenuItem
+    Friend WithEvents mnuProjection_BudgetSpace_AutoFillLists_DeleteMemos As ToolStripMenuItem
+    Friend WithEvents mnuProjection_BudgetSpace_Holidays As ToolStripMenuItem
+    Friend WithEvents mnuProjection_BudgetSpace_Holidays_Edit As ToolStripMenuItem
+End Class
