@@ -11,7 +11,7 @@ Public Class C_Bill_Editor
 		PayMethod = CType(CBoxHowPaid.SelectedIndex, M_Enums.HowPaid)
 		' Only automatic credit card payment needs a card chosen.
 		If PayMethod = M_Enums.HowPaid.AutomaticCreditCard AndAlso CBoxCreditCard.SelectedIndex < 0 Then
-			Call New C_DisplayError("A credit card must be selected", "Error", False)
+			Dim oError As New C_DisplayError("A credit card must be selected", "Error", False)
 			CBoxCreditCard.Focus()
 			Return bReturnValue
 		End If
@@ -25,13 +25,13 @@ Public Class C_Bill_Editor
 		Try
 			NormalAmount = oSM.DecimalFromText(EnteredAmount.Text)
 		Catch ex As Exception
-			Call New C_DisplayError("The normal income amount is not a valid number", "Error", False)
+			Dim oError As New C_DisplayError("The normal income amount is not a valid number", "Error", False)
 			EnteredAmount.Focus()
 			Return bReturnValue
 		End Try
 		' Zero is accepted; only negative amounts are rejected.
 		If NormalAmount < 0 Then
-			Call New C_DisplayError("The normal income amount must be zero or more", "Error", False)
+			Dim oError As New C_DisplayError("The normal income amount must be zero or more", "Error", False)
 			EnteredAmount.Focus()
 			Return bReturnValue
 		End If
@@ -41,7 +41,7 @@ Public Class C_Bill_Editor
 
 	Public Function OutgoCategoryOK(ByRef CBox As ComboBox) As Boolean
 		If CBox.SelectedIndex < 0 Then
-			Call New C_DisplayError("An Outgo Category is required", "Error", False)
+			Dim oError As New C_DisplayError("An Outgo Category is required", "Error", False)
 			CBox.Focus()
 			Return False
 		Else

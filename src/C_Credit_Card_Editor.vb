@@ -8,7 +8,7 @@ Public Class C_Credit_Card_Editor
 		' is kept.
 		Name.Text = Name.Text.Trim
 		If Name.TextLength <= 0 Then
-			Call New C_DisplayError("A Name is required", "Error", False)
+			Dim oError As New C_DisplayError("A Name is required", "Error", False)
 			Name.Focus()
 			Return False
 		End If
@@ -21,7 +21,7 @@ Public Class C_Credit_Card_Editor
 		Dim DueDt As String = oDate.DateAsYearMonthDay(PaymentDueDate.Value)
 		' Equal dates fail too: closing must come strictly before the due date.
 		If ClosingDt >= DueDt Then
-			Call New C_DisplayError("The statment closing date must be before the payment due date", "Error", False)
+			Dim oError As New C_DisplayError("The statment closing date must be before the payment due date", "Error", False)
 			ClosingDate.Focus()
 			Return False
 		End If

@@ -6,7 +6,7 @@ Public Class C_Income_Editor
   Public Function DaysInMoneyOK(ByRef Days As ListView) As Boolean
 
     If Days.Items.Count <= 0 Then
-      Call New C_DisplayError("At least one day in the month must be added to the list", "Error", False)
+      Dim oError As New C_DisplayError("At least one day in the month must be added to the list", "Error", False)
       DaysInMoneyOK = False
     Else
       DaysInMoneyOK = True
@@ -28,13 +28,13 @@ Public Class C_Income_Editor
     Try
       HourlyAmount = clsSM.DecimalFromText(EnteredAmount.Text)
     Catch ex As Exception
-      Call New C_DisplayError("The net hourly rate is not a valid number", "Error", False)
+      Dim oError As New C_DisplayError("The net hourly rate is not a valid number", "Error", False)
       EnteredAmount.Focus()
       Exit Function
     End Try
 
     If HourlyAmount < 0 Then
-      Call New C_DisplayError("The net hourly rate must be zero or more", "Error", False)
+      Dim oError As New C_DisplayError("The net hourly rate must be zero or more", "Error", False)
       EnteredAmount.Focus()
       Exit Function
     End If
@@ -50,7 +50,7 @@ Public Class C_Income_Editor
     ' The trim is written back to the box, so the caller sees the trimmed name and an all-blank
     ' entry fails here.
     If Name.TextLength <= 0 Then
-      Call New C_DisplayError("A Name is required", "Error", False)
+      Dim oError As New C_DisplayError("A Name is required", "Error", False)
       Name.Focus()
       NameOK = False
       Exit Function
@@ -72,13 +72,13 @@ Public Class C_Income_Editor
     Try
       NormalAmount = clsSM.DecimalFromText(EnteredAmount.Text)
     Catch ex As Exception
-      Call New C_DisplayError("The normal income amount is not a valid number", "Error", False)
+      Dim oError As New C_DisplayError("The normal income amount is not a valid number", "Error", False)
       EnteredAmount.Focus()
       Exit Function
     End Try
 
     If NormalAmount < 0 Then
-      Call New C_DisplayError("The normal income amount must be zero or more", "Error", False)
+      Dim oError As New C_DisplayError("The normal income amount must be zero or more", "Error", False)
       EnteredAmount.Focus()
       Exit Function
     End If
@@ -104,7 +104,7 @@ Public Class C_Income_Editor
        Not CBoxOct.Checked AndAlso
        Not CBoxNov.Checked AndAlso
        Not CBoxDec.Checked Then
-      Call New C_DisplayError("At least one 'Occurs in' month must be checked", "Error", False)
+      Dim oError As New C_DisplayError("At least one 'Occurs in' month must be checked", "Error", False)
       ' No single month is at fault, so focus goes to the first box.
       CBoxJan.Focus()
       OccursInMonthOK = False
@@ -125,7 +125,7 @@ Public Class C_Income_Editor
        Not CBoxThu.Checked AndAlso
        Not CBoxFri.Checked AndAlso
        Not CBoxSat.Checked Then
-      Call New C_DisplayError("At least one 'Occurs on' day must be checked", "Error", False)
+      Dim oError As New C_DisplayError("At least one 'Occurs on' day must be checked", "Error", False)
       ' Likewise for the weekday boxes: focus lands on Sunday.
       CBoxSun.Focus()
       OccursOnOK = False

@@ -25,7 +25,7 @@ Public Class C_Saving_Editor
     ' Zero is rejected here, unlike the set-aside limit. FixedAmt is written back even when the
     ' check fails.
     If FixedAmt <= 0 Then
-      Call New C_DisplayError("The fixed amount must be more than zero", "Error", False)
+      Dim oError As New C_DisplayError("The fixed amount must be more than zero", "Error", False)
       TBox.Focus()
       FixedAmountOK = False
     End If
@@ -37,7 +37,7 @@ Public Class C_Saving_Editor
     'Trailing spaces were being trimmed by the program
     Name.Text = Name.Text.Trim
     If Name.TextLength <= 0 Then
-      Call New C_DisplayError("A Name is required", "Error", False)
+      Dim oError As New C_DisplayError("A Name is required", "Error", False)
       Name.Focus()
       NameOK = False
       Exit Function
@@ -56,11 +56,11 @@ Public Class C_Saving_Editor
     Percent = clsSM.DecimalFromText(TBox.Text)
     ' Valid range is above 0 up to and including 100: 0.5 and 100 pass, while 0 and 100.01 fail.
     If Percent <= 0 Then
-      Call New C_DisplayError("The percent must be more than zero", "Error", False)
+      Dim oError As New C_DisplayError("The percent must be more than zero", "Error", False)
       TBox.Focus()
       PercentOK = False
     ElseIf Percent > 100 Then
-      Call New C_DisplayError("The percent cannot be more than 100", "Error", False)
+      Dim oError As New C_DisplayError("The percent cannot be more than 100", "Error", False)
       TBox.Focus()
       PercentOK = False
     End If
@@ -76,7 +76,7 @@ Public Class C_Saving_Editor
     SetAsideLimit = clsSM.DecimalFromText(TBox.Text)
     ' Zero passes, so a limit of 0 is accepted.
     If SetAsideLimit < 0 Then
-      Call New C_DisplayError("The set aside limit cannot be negative", "Error", False)
+      Dim oError As New C_DisplayError("The set aside limit cannot be negative", "Error", False)
       TBox.Focus()
       SetAsideLimitOK = False
     End If
@@ -97,7 +97,7 @@ Public Class C_Saving_Editor
       ' This is a string comparison, so it orders dates only while both strings share the same
       ' sortable layout.
       If StartDateAsString < PaymentsStartDate.SortDateString Then
-        Call New C_DisplayError("The start date must be on or after the first projection column date (" & PaymentsStartDate.BaseDate.ToShortDateString & ")", "Error", False)
+        Dim oError As New C_DisplayError("The start date must be on or after the first projection column date (" & PaymentsStartDate.BaseDate.ToShortDateString & ")", "Error", False)
         StartDate.Focus()
         StartDateOK = False
       End If

@@ -27,7 +27,7 @@ Public Class F_Activation_Info
         'Check entries
         txtPassword.Text = txtPassword.Text.Trim
         If txtPassword.TextLength <= 0 Then
-            Call New C_DisplayError("A password is required", "Error", False)
+            Dim oError As New C_DisplayError("A password is required", "Error", False)
             txtPassword.Focus()
             Exit Sub
         End If
@@ -36,21 +36,21 @@ Public Class F_Activation_Info
         ' An empty confirmation always fails here, since the password was already required to be
         ' non-empty.
         If txtPassword.Text <> txtConfirmPassword.Text Then
-            Call New C_DisplayError("The two password entries are not identical", "Error", False)
+            Dim oError As New C_DisplayError("The two password entries are not identical", "Error", False)
             txtConfirmPassword.Focus()
             Exit Sub
         End If
 
         txtEmail.Text = txtEmail.Text.Trim
         If txtEmail.TextLength <= 0 Then
-            Call New C_DisplayError("An email address is required", "Error", False)
+            Dim oError As New C_DisplayError("An email address is required", "Error", False)
             txtEmail.Focus()
             Exit Sub
         End If
 
         txtConfirmEmail.Text = txtConfirmEmail.Text.Trim
         If txtEmail.Text <> txtConfirmEmail.Text Then
-            Call New C_DisplayError("The two email entries are not identical", "Error", False)
+            Dim oError As New C_DisplayError("The two email entries are not identical", "Error", False)
             txtConfirmEmail.Focus()
             Exit Sub
         End If

@@ -196,16 +196,16 @@ Public Class F_Bill_List_All
                     Case Else
                         ' For any index above 0, Text is a single letter A to Z from the designer
                         ' list.
-                        oBillsToList = oBills.get_ItemsByLetter(cmbBills_List.Text)
+                        oBillsToList = oBills.ItemsByLetter(cmbBills_List.Text)
                 End Select
             Case Else
                 Select Case cmbBills_List.SelectedIndex
                     Case 0
                         ' The category filter uses the selected item's tag as a string key, not
                         ' its display text.
-                        oBillsToList = oBills.get_ItemsByOutgoCategory(oComboboxMethods.ComboboxItemTagAsString(cmbBills_OutgoCategory))
+                        oBillsToList = oBills.ItemsByOutgoCategory(oComboboxMethods.ComboboxItemTagAsString(cmbBills_OutgoCategory))
                     Case Else
-                        oBillsToList = oBills.get_ItemsByLetterInCategory(cmbBills_List.Text,
+                        oBillsToList = oBills.ItemsByLetterInCategory(cmbBills_List.Text,
                                                                           oComboboxMethods.ComboboxItemTagAsString(cmbBills_OutgoCategory))
                 End Select
         End Select
@@ -267,7 +267,7 @@ Public Class F_Bill_List_All
                 .SubItems.Add(oBill.Name)
 
                 ' Outgo category
-                oCategory = CatDB.get_ItemByKey(oBill.OutgoCategoryKey)
+                oCategory = CatDB.ItemByKey(oBill.OutgoCategoryKey)
                 .SubItems.Add(oCategory.Name)
 
                 ' ie active - from begin date to infinity if no final date
@@ -301,13 +301,13 @@ Public Class F_Bill_List_All
                     Select Case oBill.LinkLedgerType
 
                         Case LedgerType.SpecialFocus
-                            oSinkingFund = oSinkingFunds.get_ItemByKey(oBill.LinkLedgerKey)
+                            oSinkingFund = oSinkingFunds.ItemByKey(oBill.LinkLedgerKey)
                             .SubItems.Add(oSinkingFund.GetNameWithStatus)
                             TotalLinkedBalance = oSinkingFund.LedgerBalance
                             oSinkingFund = Nothing
 
                         Case LedgerType.Savings
-                            oSaving = oSavingss.get_ItemByKey(oBill.LinkLedgerKey)
+                            oSaving = oSavingss.ItemByKey(oBill.LinkLedgerKey)
                             .SubItems.Add(oSaving.GetNameWithStatus)
                             TotalLinkedBalance = oSaving.LedgerBalance
                             oSaving = Nothing
@@ -332,7 +332,7 @@ Public Class F_Bill_List_All
 
                 ' Credit card paid with
                 If oBill.PaidByCreditCard = True Then
-                    oCreditCard = CCDB.get_ItemByKey(oBill.CreditCardKey)
+                    oCreditCard = CCDB.ItemByKey(oBill.CreditCardKey)
                     ' If reading the card's name throws, a blank cell keeps the row aligned.
                     Try
                         .SubItems.Add(oCreditCard.GetCardNameWithStatus)

@@ -66,7 +66,7 @@ Public Class F_Bill_One_Online_Payment
   Private Sub F_One_Online_Payment_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     ' BillKey must be set before the form loads.
-    Dim lBill As C_Bill = New C_Bills(M_Members.gtApp_Bills_Path).get_ItemByKey(mtBillKey)
+    Dim lBill As C_Bill = New C_Bills(M_Members.gtApp_Bills_Path).ItemByKey(mtBillKey)
     txtBill.Text = lBill.Name
 
     moMEMO = moMEMO_COLL.AutoCompleteCollection
@@ -164,7 +164,7 @@ Public Class F_Bill_One_Online_Payment
 
     ' Zero and negative amounts are rejected.
     If pdAmount <= 0D Then
-      Call New C_DisplayError("The Amount must be more zero", "Error", False)
+      Dim oError As New C_DisplayError("The Amount must be more zero", "Error", False)
       txtAmount.Focus()
       Exit Function
     End If
@@ -172,9 +172,9 @@ Public Class F_Bill_One_Online_Payment
     'Transfer the necessary money from the cushion to this bill.
 
     Dim lLedgers As New C_Ledgers(M_Members.gtApp_Ledgers_Path)
-    Dim lCushionIndex As Integer = lLedgers.get_IndexOfParent(M_Members.strCUSHION_KEY)
+    Dim lCushionIndex As Integer = lLedgers.IndexOfParent(M_Members.strCUSHION_KEY)
     Dim lCushion As C_Ledger = lLedgers.Item(lCushionIndex)
-    Dim lBillIndex As Integer = lLedgers.get_IndexOfParent(mtBillKey)
+    Dim lBillIndex As Integer = lLedgers.IndexOfParent(mtBillKey)
     Dim lBill As C_Ledger = lLedgers.Item(lBillIndex)
 
     'See if we need to transfer from the cushion
@@ -282,7 +282,7 @@ Public Class F_Bill_One_Online_Payment
     Dim lBills As New C_Bills(M_Members.gtApp_Bills_Path)
     ' The bill is located with get_IndexOf here. The ledgers were located with get_IndexOfParent
     ' using the same key.
-    Dim lBillsIndex As Integer = lBills.get_IndexOf(mtBillKey)
+    Dim lBillsIndex As Integer = lBills.IndexOf(mtBillKey)
     Dim lBillRec As C_Bill = lBills.Item(lBillsIndex)
     lBillRec.AddUnscheduledPayment(lPayment)
 

@@ -25,11 +25,11 @@ Public Class F_Bill_Unscheduled
         ' Yes keeps the form open if saving fails; Cancel keeps it open and returns focus to the
         ' name.
         Select Case New C_FormMethods().KeepChangedData(Me, mbDataChanged, "")
-            Case M_Enums.Answer.Yes
+            Case M_Enums.YesNCancel.Yes
                 If Not SavedOK() Then e.Cancel = True
-            Case M_Enums.Answer.No
+            Case M_Enums.YesNCancel.No
                 Exit Sub
-            Case M_Enums.Answer.Cancel
+            Case M_Enums.YesNCancel.Cancel
                 txtName.Focus()
                 e.Cancel = True
         End Select
@@ -67,9 +67,9 @@ Public Class F_Bill_Unscheduled
         Me.cmbCategories.DisplayMember = "DisplayText"
         Me.cmbHowPaid.DisplayMember = "DisplayText"
         Me.cmbCreditCards.DisplayMember = "DisplayText"
-        Call New C_Populate_Categories(Me.cmbCategories, False)
-        Call New C_Populate_How_Paid(Me.cmbHowPaid, False)
-        Call New C_Populate_Credit_Cards(Me.cmbCreditCards, False, "")
+        Dim loCategories As New C_Populate_Categories(Me.cmbCategories, False)
+        Dim loHowPaid As New C_Populate_How_Paid(Me.cmbHowPaid, False)
+        Dim loCreditCards As New C_Populate_Credit_Cards(Me.cmbCreditCards, False, "")
         ' A new bill has nothing in the file to show yet.
         If meMode = M_Enums.EventMode.EditEvent Then DisplayBill()
         ConfigureButtons()
@@ -191,7 +191,7 @@ Public Class F_Bill_Unscheduled
     Private Sub picEditCategory_Click(sender As Object, e As EventArgs) Handles picEditCategory.Click
         Dim ofrm As New F_Outgo_Categories
         ofrm.ShowDialog()
-        If ofrm.ChangesMade Then Call New C_Populate_Categories(cmbCategories, False)
+        If ofrm.ChangesMade Then Dim loCategories As New C_Populate_Categories(cmbCategories, False)
         cmbCategories.Focus()
     End Sub
 

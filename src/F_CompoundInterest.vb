@@ -88,7 +88,7 @@ Public Class F_CompoundInterest
       Dim lo As New C_Math
       lnValue = lo.RoundSingle(lnValue, loClean.OriginalDecimalPlaces)
       If lnValue <= 0 Then
-        Call New C_DisplayError("The " & mtValueText & " Value must be more than zero", "Error", False)
+        Dim oError As New C_DisplayError("The " & mtValueText & " Value must be more than zero", "Error", False)
         .txtValue.Focus()
         Return
       End If
@@ -104,14 +104,14 @@ Public Class F_CompoundInterest
       ' or less is kept as a fraction, so 1 means 100% and 0.5 means 50%.
       If lnRate > 1 Then lnRate = lnRate / 100
       If .txtPeriods.TextLength <= 0 Then
-        Call New C_DisplayError("Number of periods is required", "Error", False)
+        Dim oError As New C_DisplayError("Number of periods is required", "Error", False)
         .txtPeriods.Focus()
         Return
       End If
       Dim lnPeriods As Single = Convert.ToSingle(loClean.CleanString(.txtPeriods.Text, False))
       lnPeriods = lo.RoundSingle(lnPeriods, loClean.OriginalDecimalPlaces)
       If lnPeriods <= 0 Then
-        Call New C_DisplayError("The number of periods must be more than zero", "Error", False)
+        Dim oError As New C_DisplayError("The number of periods must be more than zero", "Error", False)
         .txtPeriods.Focus()
         Return
       End If
@@ -133,7 +133,7 @@ Public Class F_CompoundInterest
           lnValueCalculated = lnValue * lnValueCalculated
         End If
       Catch ex As Exception
-        Call New C_DisplayError("Calculation failed with the given values", "Error", False)
+        Dim oError As New C_DisplayError("Calculation failed with the given values", "Error", False)
         .lblPeriods.Focus()
         Return
       End Try
@@ -176,7 +176,7 @@ Public Class F_CompoundInterest
       .lblValue.Text = mtValueText & " value"
       .lblCalculatedValue.Text = mtCalcText & " value"
       ClearCalculatedValue()
-      Call New C_Populate_Intervals_Combobox(.cmbIntervals, True)
+      Dim loPI As New C_Populate_Intervals_Combobox(.cmbIntervals, True)
     End With
   End Sub
 

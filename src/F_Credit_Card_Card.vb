@@ -22,13 +22,13 @@ Public Class F_Credit_Card_Card
 
             Select Case oFM.KeepChangedData(Me, mbChangesMade, "")
 
-                Case KeepDataResponse.Yes
+                Case M_Enums.YesNCancel.Yes
                     ' Do nothing. Will use this case value in the future when perhaps you'd want to only ask if there were changes
 
-                Case KeepDataResponse.No
+                Case M_Enums.YesNCancel.No
                     Me.DialogResult = DialogResult.OK
 
-                Case KeepDataResponse.Cancel
+                Case M_Enums.YesNCancel.Cancel
                     txtAccountNumber.Focus()
                     ' Keeps the dialog open.
                     e.Cancel = True

@@ -14,7 +14,7 @@ Public Class F_Credit_Card_Company_Info
         ' it open and returns focus to the card name. No closes without saving the edits.
         Select Case oMessage.KeepChangedData(Me, mbDataChanged, "")
 
-            Case E_KeepChangedData.Yes
+            Case M_Enums.YesNCancel.Yes
 
                 If Me.SavedOK = False Then
 
@@ -23,10 +23,10 @@ Public Class F_Credit_Card_Company_Info
 
                 End If
 
-            Case E_KeepChangedData.Cancel
+            Case M_Enums.YesNCancel.Cancel
                 txtCardName.Focus()
                 e.Cancel = True
-            Case E_KeepChangedData.No
+            Case M_Enums.YesNCancel.No
             Case Else
 
         End Select

@@ -166,7 +166,7 @@ Public Class F_Holiday
         Dim oP As C_YearlyPattern = YearlyPattern()
 
         If oP.AnError Then
-            Call New C_DisplayError(oP.ErrorMsg, "Error", False)
+            Dim oError As New C_DisplayError(oP.ErrorMsg, "Error", False)
         Else
             'get the year from the user
             Dim iNextObservance As Integer = 0
@@ -278,7 +278,7 @@ Public Class F_Holiday
             'need the next year form
             If txtNextObservance.TextLength < 4 Then
                 'oops, not four characters
-                Call New C_DisplayError("The year of the next observance is required", "Error", False)
+                Dim oError As New C_DisplayError("The year of the next observance is required", "Error", False)
                 txtNextObservance.Focus()
                 Return False
             End If
@@ -300,7 +300,7 @@ Public Class F_Holiday
             Dim iNextObserved As Integer = Convert.ToInt32(txtNextObservance.Text)
             If iNextObserved > iLatest OrElse iNextObserved < iEarliest Then
                 'bad year
-                Call New C_DisplayError("The year of the next observance must be " & iEarliest.ToString & "-" & iLatest.ToString, "Error", False)
+                Dim oError As New C_DisplayError("The year of the next observance must be " & iEarliest.ToString & "-" & iLatest.ToString, "Error", False)
                 txtNextObservance.Focus()
                 Return False
             Else
@@ -406,7 +406,7 @@ Public Class F_Holiday
         ' The name was trimmed first, so a name of only spaces is rejected.
         If txtName.TextLength <= 0 Then
             'display message
-            Call New C_DisplayError("A Name is required", "Error", False)
+            Dim oError As New C_DisplayError("A Name is required", "Error", False)
             txtName.Focus()
             Return (False)
         End If
@@ -426,7 +426,7 @@ Public Class F_Holiday
         Dim oP As C_YearlyPattern = YearlyPattern()
         If oP.AnError Then
             'display message
-            Call New C_DisplayError(oP.ErrorMsg, "Error", False)
+            Dim oError As New C_DisplayError(oP.ErrorMsg, "Error", False)
             Return (False)
         Else
             oEvent.Pattern = oP

@@ -391,8 +391,8 @@ Partial Public Class F_MDIMain
 
                             ' A projected payment is dropped only when both searches over the
                             ' bill's recorded payments find a match.
-                            If loPayments.Exists(AddressOf lcPaymentAmount_Search) Then
-                                If loPayments.Exists(AddressOf lcPaymentDate_Search) Then
+                            If loPayments.Exists(Function(p) p.ProjectedAmount = lcPaymentAmount) Then
+                                If loPayments.Exists(Function(p) p.DueDateSortDate = lcPaymentSortDate) Then
                                     loProjectionPayments.Remove(loProjectionCCPayment)
                                 End If
                             End If

@@ -75,7 +75,7 @@ Partial Public Class F_MDIMain
                     ' A projected payment is dropped when any recorded payment has the same amount
                     ' and any recorded payment has the same sort date. The two checks are made
                     ' separately.
-                    If (loPayments.Exists(Function(p) p.Amount = PayRemove)) AndAlso (loPayments.Exists(Function(p) p.SortDate = ltPayRemove)) Then
+                    If (loPayments.Exists(Function(p) p.ProjectedAmount = PayRemove)) AndAlso (loPayments.Exists(Function(p) p.DueDateSortDate = ltPayRemove)) Then
                         loProjectionPayments.Remove(loPayment)
                     End If
                 Next
@@ -304,7 +304,7 @@ Partial Public Class F_MDIMain
                     loProjectionPayment = loProjectionPayments.Items(lz)
                     PayRemove = loProjectionPayment.PaymentAmount
                     PayRemoveString = loProjectionPayment.PaymentSortDate
-                    If (loPayments.Exists(Function(p) p.Amount = PayRemove)) AndAlso (loPayments.Exists(Function(p) p.SortDate = PayRemoveString)) Then
+                    If (loPayments.Exists(Function(p) p.ProjectedAmount = PayRemove)) AndAlso (loPayments.Exists(Function(p) p.DueDateSortDate = PayRemoveString)) Then
                         loProjectionPayments.Remove(loProjectionPayment)
                     End If
                 Next

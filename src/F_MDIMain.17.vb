@@ -166,8 +166,8 @@ Partial Public Class F_MDIMain
           SavingAmount = oSavingsPayment.PaymentAmount
           SavingAmountTxt = oSavingsPayment.PaymentSortDate
           ' if this savings item was paid this time it runs, remove it from the projections.
-          If colPayments.Exists(Function(x) x.NextScheduledDate = SavingAmountTxt) Then
-            If colPayments.Exists(Function(y) y.Amount = SavingAmount) Then
+          If colPayments.Exists(Function(x) x.DueDateSortDate = SavingAmountTxt) Then
+            If colPayments.Exists(Function(y) y.ProjectedAmount = SavingAmount) Then
               oSavingsPayments.Remove(oSavingsPayment)
             End If
           End If

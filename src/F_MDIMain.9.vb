@@ -546,14 +546,14 @@ Partial Public Class F_MDIMain
     ''' </summary>
     Friend Function AllowanceBalance() As String
         Dim aLedger As C_Ledger
-        aLedger = New C_Ledgers(gtApp_Ledgers_Path).get_ItemByParentKey(strSPENDING_MONEY_KEY)
+        aLedger = New C_Ledgers(gtApp_Ledgers_Path).ItemByParentKey(strSPENDING_MONEY_KEY)
         Dim clsStrings As New C_StringMethods
         Return clsStrings.MoneyFormat(aLedger.CurrentBalance, False, 2, False)
     End Function
 
     Private Sub AmortizeCreditCard(ByVal Key As String)
         Dim clsCreditCards As New C_Credit_Cards(gtApp_Credit_Card_Path)
-        Dim had_payments As Boolean = clsCreditCards.get_ItemByKey(Key).Amortized
+        Dim had_payments As Boolean = clsCreditCards.ItemByKey(Key).Amortized
         Dim grey_me As New C_GreyOutForm(Me)
 
         Dim clearme As New C_ClearForm
@@ -658,7 +658,7 @@ Partial Public Class F_MDIMain
             Dim deposit_seen As New C_Projection_Income
             For CC As Integer = 0 To moPastDueIncomes.Items.Count - 1
 
-                deposit_seen = moPastDueIncomes.get_Item(CC)
+                deposit_seen = moPastDueIncomes.Item(CC)
                 ' A key that was already offered is not offered again.
                 If akeys_history.Contains(deposit_seen.Key) Then
                     Continue For

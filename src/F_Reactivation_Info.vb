@@ -37,20 +37,20 @@ Public Class F_Reactivation_Info
         ' The trimmed text is written back, so the caller reads trimmed values and an entry of
         ' only spaces counts as empty.
         If txtCurrentPassword.TextLength <= 0 Then
-            Call New C_DisplayError("The current password is required", "Error", False)
+            Dim oError As New C_DisplayError("The current password is required", "Error", False)
             txtCurrentPassword.Focus()
             Exit Sub
         End If
 
         txtNewPassword.Text = txtNewPassword.Text.Trim
         If txtNewPassword.TextLength <= 0 Then
-            Call New C_DisplayError("A new password is required", "Error", False)
+            Dim oError As New C_DisplayError("A new password is required", "Error", False)
             txtNewPassword.Focus()
             Exit Sub
         End If
         txtConfirmNewPassword.Text = txtConfirmNewPassword.Text.Trim
         If txtConfirmNewPassword.TextLength <= 0 Then
-            Call New C_DisplayError("A confirm new password is required", "Error", False)
+            Dim oError As New C_DisplayError("A confirm new password is required", "Error", False)
             txtConfirmNewPassword.Focus()
             Exit Sub
         End If
@@ -58,7 +58,7 @@ Public Class F_Reactivation_Info
         ' Runs only after both new entries are non-empty, so any mismatch is reported against the
         ' confirm field.
         If txtNewPassword.Text <> txtConfirmNewPassword.Text Then
-            Call New C_DisplayError("The two new password entries are not identical", "Error", False)
+            Dim oError As New C_DisplayError("The two new password entries are not identical", "Error", False)
             txtConfirmNewPassword.Focus()
             Exit Sub
         End If
@@ -104,7 +104,7 @@ Public Class F_Reactivation_Info
                 MessageBox.Show("Your password has been sent to your email address on file", _
                                         "Program Reactivation", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Case Else
-                Call New C_DisplayError("Your password could not be sent:" & vbCrLf & vbCrLf & DNA_Error(mhErrorCode), "Program Reactivation", False)
+                Dim oError As New C_DisplayError("Your password could not be sent:" & vbCrLf & vbCrLf & DNA_Error(mhErrorCode), "Program Reactivation", False)
         End Select
 
         txtCurrentPassword.Focus()

@@ -46,13 +46,13 @@ Public Class F_Savings_Reorder
             liAnswer = oFormMethods.KeepChangedData(Me, mbChangeMade, "")
 
             Select Case liAnswer
-                Case C_FormMethods.meKeepChangedData.YesKeep
+                Case M_Enums.YesNCancel.Yes
                     UpdateListOrder()
-                Case C_FormMethods.meKeepChangedData.NoKeep
+                Case M_Enums.YesNCancel.No
                     ' Cleared so that ChangesMade reports False to the caller after the user
                     ' discards the changes.
                     mbChangeMade = False
-                Case C_FormMethods.meKeepChangedData.Cancel
+                Case M_Enums.YesNCancel.Cancel
                     Me.lvwSavings.Focus()
                     e.Cancel = True
             End Select

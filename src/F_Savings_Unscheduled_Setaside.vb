@@ -177,12 +177,12 @@ Public Class F_Savings_Unscheduled_Setaside
         SavedOK = False
         ' Dates before the first projection column are rejected.
         If New C_DateMethods().DateValue(dtpStart.Value) < moFirstColumnDate.SortDateString Then
-            Call New C_DisplayError("The Date must be on or after " & moFirstColumnDate.BaseDate.ToShortDateString, "Error", False)
+            Dim oError As New C_DisplayError("The Date must be on or after " & moFirstColumnDate.BaseDate.ToShortDateString, "Error", False)
             dtpStart.Focus()
         Else
             Dim loD As Decimal = (New C_StringMethods).DecimalFromText(txtAmount.Text)
             If loD <= 0 Then
-                Call New C_DisplayError("The Amount must be more than zero", "Error", False)
+                Dim oError As New C_DisplayError("The Amount must be more than zero", "Error", False)
                 txtAmount.Focus()
             Else
                 ' A new payment object replaces the whole entry when editing.

@@ -319,7 +319,7 @@ Public Class F_Setup_Spending_Money
 
     Private Sub ResizeColumns()
         Dim lo_LVM As New C_ListviewMethods
-        lo_LVM.ResizeColumn(Me.lvwChanges, ListViewColumn.Description)
+        lo_LVM.ResizeColumn(Me.lvwChanges, Me.chdrDescription.Index)
     End Sub
 
 End Class

@@ -16,12 +16,12 @@ Public Class F_Sinking_Fund
         ' A Yes answer saves first, and a failed save cancels the close so the user can correct
         ' the input. Cancel keeps the dialog open with focus on the name.
         Select Case (New C_FormMethods).KeepChangedData(Me, mbDataChanged, "")
-            Case KeepData.Yes
+            Case M_Enums.YesNCancel.Yes
                 If (SavedOK() = False) Then
                     e.Cancel = True
                 End If
-            Case KeepData.No ' The changes must be discarded.
-            Case KeepData.Cancel ' don't close
+            Case M_Enums.YesNCancel.No ' The changes must be discarded.
+            Case M_Enums.YesNCancel.Cancel ' don't close
                 txtName.Focus()
                 e.Cancel = True
         End Select

@@ -16,7 +16,7 @@ Public Class F_Transaction_Edit
 
     ' A description of only spaces counts as empty. The dialog stays open for correction.
     If (Me.txtDescription.Text.Trim.Length <= 0) Then
-      Call New C_DisplayError("A Description is required", "Transaction Edit", False)
+      Dim oError As New C_DisplayError("A Description is required", "Transaction Edit", False)
       Me.txtDescription.Focus()
       Exit Sub
     End If

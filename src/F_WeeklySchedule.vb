@@ -70,9 +70,9 @@ Public Class F_WeeklySchedule
         Dim loFM As New C_FormMethods
         ' Continuing saves before closing, and cancelling keeps the form open with its edits.
         Select Case loFM.KeepChangedData(Me, mbDataChanged, "")
-            Case C_FormMethods.teValueChange.ValueChange_Continuing           'continuing
+            Case M_Enums.YesNCancel.Yes           'continuing
                 SaveSchedule()
-            Case C_FormMethods.teValueChange.ValueChange_Cancelling           'cancelling
+            Case M_Enums.YesNCancel.Cancel           'cancelling
                 e.Cancel = True
         End Select
         '
@@ -164,11 +164,11 @@ Public Class F_WeeklySchedule
                 Exit Sub
             End If
             Select Case New C_FormMethods().KeepChangedData(Me, mbDataChanged, "")
-                Case C_FormMethods.teValueChange.ValueChange_Continuing          'continue
+                Case M_Enums.YesNCancel.Yes          'continue
                     ' This must run before PopulateSchedule, because SaveSchedule writes to
                     ' moSundayDate and miScheduleIndex, which still describe the week being left.
                     SaveSchedule()
-                Case C_FormMethods.teValueChange.ValueChange_Cancelling          'cancel
+                Case M_Enums.YesNCancel.Cancel          'cancel
                     ' Setting Value again raises this handler, so the flag stops the restore from
                     ' prompting a second time.
                     mbIgnoreChange = True

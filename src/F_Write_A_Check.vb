@@ -234,18 +234,18 @@ Public Class F_Write_A_Check
 			' it is not numeric.
 			Select Case CType(Convert.ToInt32(loLVI.Group.Name), M_Enums.LedgerType)
 				Case M_Enums.LedgerType.SpendingMoney
-					Call New C_DisplayError("The " & M_Members.gtSpendingMoneyName & " ledger may not have a balance less than zero", _
+					Dim oError As New C_DisplayError("The " & M_Members.gtSpendingMoneyName & " ledger may not have a balance less than zero", _
 																	"Error", False)
 					txtAmount.Text = loString.MoneyFormat(loLedger1.CurrentBalance, True, 2, False)
 					txtAmount.Focus()
 					Exit Function
 				Case M_Enums.LedgerType.Bill
-					Call New C_DisplayError("A bill ledger may not have a balance less than zero", "Error", False)
+					Dim oError As New C_DisplayError("A bill ledger may not have a balance less than zero", "Error", False)
 					txtAmount.Text = loString.MoneyFormat(loLedger1.CurrentBalance, True, 2, False)
 					txtAmount.Focus()
 					Exit Function
 				Case M_Enums.LedgerType.CreditCard
-					Call New C_DisplayError("A credit card ledger may not have a balance less than zero", "Error", False)
+					Dim oError As New C_DisplayError("A credit card ledger may not have a balance less than zero", "Error", False)
 					txtAmount.Text = loString.MoneyFormat(loLedger1.CurrentBalance, True, 2, False)
 					txtAmount.Focus()
 					Exit Function
@@ -327,7 +327,7 @@ Public Class F_Write_A_Check
 
 		txtPayee.Text = txtPayee.Text.Trim()
 		If txtPayee.Text.Length <= 0 Then
-			Call New C_DisplayError("A 'Pay to the order of' is required", "Error", False)
+			Dim oError As New C_DisplayError("A 'Pay to the order of' is required", "Error", False)
 			txtPayee.Focus()
 			Exit Function
 		End If
@@ -336,13 +336,13 @@ Public Class F_Write_A_Check
 		Dim ldAmount As Decimal = loString.DecimalFromText(txtAmount.Text)
 		' Zero and negative amounts stop here, so RecordTheCheck only sees positive amounts.
 		If ldAmount <= 0.0 Then
-			Call New C_DisplayError("The Amount must be more than zero", "Error", False)
+			Dim oError As New C_DisplayError("The Amount must be more than zero", "Error", False)
 			txtAmount.Focus()
 			Exit Function
 		End If
 
 		If lvwFrom.SelectedItems.Count <= 0 Then
-			Call New C_DisplayError("Select a From ledger", "Error", False)
+			Dim oError As New C_DisplayError("Select a From ledger", "Error", False)
 			lvwFrom.Focus()
 			Exit Function
 		End If

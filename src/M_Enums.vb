@@ -9,6 +9,15 @@ Public Module M_Enums
         EditItem = 1
     End Enum
 
+    ''' <summary>
+    ''' The answer of C_FormMethods.KeepChangedData.
+    ''' </summary>
+    Public Enum YesNCancel
+        Yes = 0
+        No = 1
+        Cancel = 2
+    End Enum
+
     Public Enum EmailChoice
         AskMe = 0
         DefaultEmail = 1

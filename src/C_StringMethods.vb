@@ -1,0 +1,2 @@
+Public Class C_StringMethods
+End Class
