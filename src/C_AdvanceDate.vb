@@ -32,7 +32,7 @@ Public Class C_AdvanceDate
         ' Semi-monthly alternates a monthly anchor date with the date 15 days after it.
         ' FirstDate's day decides which half comes first.
         If miInterval = 24 Then
-            Select Case Day(FirstDate)
+            Select Case FirstDate.Day
                 Case 1 To 15
                     ' Days 1 to 15 start on the anchor, set one month back so the first read lands
                     ' on FirstDate.
@@ -96,7 +96,7 @@ Public Class C_AdvanceDate
         Dim dLastDate As Date = oDateMethods.GetLastDateInMonth(FirstDate)
         ' Keep the day of the month for later months. A FirstDate on the last day of its month
         ' pins every monthly date to month end.
-        miEOM_Day = Day(FirstDate)
+        miEOM_Day = FirstDate.Day
         If miEOM_Day = dLastDate.Day Then mbEndOfMonth = True
 
     End Sub

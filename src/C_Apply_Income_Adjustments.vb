@@ -72,7 +72,7 @@ Public Class C_Apply_Income_Adjustments
                             ' Only one-off and hourly incomes have their amounts replaced; other
                             ' types keep the baseline amount.
                             Select Case Income.TypeOfIncome
-                                Case M_Enums.IncomeType.OneOff
+                                Case M_Enums.IncomeType.Paycheck
                                     moProjectionIncomes.Item(baselineProjectionIncomeIndex).ReceiptAmount = item.Amount
                                 Case M_Enums.IncomeType.Hourly
                                     If adjustedProjectionIIncomeindex >= 0 Then

@@ -121,7 +121,7 @@ Public Class C_Credit_Cards_Transactions
     ''' <summary>
     ''' Returns the index in the collection of Key's item - returns -1 if not found. READ ONLY
     ''' </summary>
-    Public ReadOnly Property IndexOf(ByVal Key As String) As Integer
+    Default Public ReadOnly Property IndexOf(ByVal Key As String) As Integer
         Get
             Try
                 ' FindIndex already returns -1 when no item matches.

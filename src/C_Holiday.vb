@@ -48,7 +48,7 @@ Public Class C_Holiday
             If miNextObservance > liInterpretYear Then liInterpretYear = miNextObservance
 
             loInterpreter.InterpretYearly(moPattern, True, miNumberDays, mbObserveOnWeekend, Year, liInterpretYear)
-            Return loInterpreter(StartDate, EndDate)
+            Return loInterpreter.HolidayDates(StartDate, EndDate)
         End Get
     End Property
 

@@ -20,7 +20,7 @@ Public Class C_Holiday_Download_List
         ' 10.8.5.0 fix TLS errors
         Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
 
-        Dim HolidayListURL As String = "https://www.cashplan-downloads.example/downloads/holiday_file_list.txt"
+        Dim HolidayListURL As String = My.Settings.HolidayListBaseURL & "holiday_file_list.txt"
 
         Try
             Dim request As WebRequest

@@ -11,7 +11,7 @@ Public Class C_OpenWebsite
             Exit Sub
         End If
 
-        If LocalINIValues.LinkOption = LinksChoice.Ask Then
+        If LocalINIValues.LinkOption = LinksChoice.AskMe Then
             ' Yes copies the link and No opens the default browser. Cancel, or closing the box,
             ' does nothing.
             Select Case MessageBox.Show("Copy the link to the clipboard?" & vbCrLf & vbCrLf & "(Click on No to open the default browser)", "Open Website", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)

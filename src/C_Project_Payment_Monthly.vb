@@ -42,8 +42,8 @@ Public Class C_Project_Payment_Monthly
                         ' Payment(2).
                         lnMonth = projected_payment.PaymentDate.Month - 1
                         ' A negative month amount keeps the amount already projected.
-                        If moBill.MonthlyPatternPayments.Payment(lnMonth) >= 0 Then
-                            projected_payment.PaymentAmount = moBill.MonthlyPatternPayments.Payment(lnMonth)
+                        If moBill.MonthlyPatternPayments(lnMonth) >= 0 Then
+                            projected_payment.PaymentAmount = moBill.MonthlyPatternPayments(lnMonth)
                         End If
                     Next
                 End If
@@ -107,7 +107,7 @@ Public Class C_Project_Payment_Monthly
         ' occurrences.
         Dim lnOccursCount As Integer = 1
 
-        For Each DateString In loDates
+        For Each DateString As String In loDates
             If moBill.LifeSpan.LifespanEnd = M_Enums.LifespanEnding.StopDate _
             AndAlso DateString >= moBill.LifeSpan.StopDateSortString Then
                 Exit For

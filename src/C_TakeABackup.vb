@@ -8,7 +8,7 @@ Public Class C_TakeABackup
     ''' </summary>
     Sub New(Optional ByRef UserCancelled As Boolean = False)
         Dim lDataSets As New C_DataSets(M_Members.gtApp_Data_Set_Path)
-        Dim lDataSetKey As Integer = lDataSets.ID(M_Members.GlobalINIValues.CurrentDataSetKey)
+        Dim lDataSetKey As Integer = lDataSets.IndexOf(M_Members.GlobalINIValues.CurrentDataSetKey)
         Dim lDataSet As C_DataSet = lDataSets.Item(lDataSetKey)
 
         'let the user choose where to back this up to: 

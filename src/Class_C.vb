@@ -1145,7 +1145,7 @@ Public Class C_Populate_Incomes
             I = ocIncomes.Item(j)
             bAdd = True
             ' Incomes whose key gives True from the savings lookup are left out when asked.
-            If IgnoreIncomesWithSavingPlan AndAlso ocSavings.Item(I.Key) Then
+            If IgnoreIncomesWithSavingPlan AndAlso ocSavings.AnySavingsTiedToIncome(I.Key) Then
                 bAdd = False
             End If
             If bAdd Then
@@ -1230,7 +1230,7 @@ Public Class C_Send_Email
             Case M_Enums.EmailChoice.CopyEmail
                 ocStringMethods.CopyToClipboard(Address, "Address copied to clipboard")
 
-            Case M_Enums.EmailChoice.Ask
+            Case M_Enums.EmailChoice.AskMe
 
                 ' Cancel does nothing. No copies without a confirmation message, and No opens the
                 ' mail app below.

@@ -164,27 +164,27 @@ Public Class F_Amount_Changes
         ' index, and the whole collection is saved.
         Dim lclsIncomes As New C_Incomes(gtApp_Incomes_Path)
         lintIndexOf = lclsIncomes.IndexOf(Me.mtItemKey)
-        Dim lclsIncome As C_Income = lclsIncomes(lintIndexOf)
+        Dim lclsIncome As C_Income = lclsIncomes.Item(lintIndexOf)
         ' The row's Tag holds the amount change key set when the list was filled. This only runs
         ' with a row selected, because the delete picture is disabled without a selection.
         lclsIncome.RemoveAtAmountChange(lclsIncome.AmountChangeIndexOf(CStr(Me.lvwChanges.SelectedItems(0).Tag)))
-        lclsIncomes(lintIndexOf) = lclsIncome
+        lclsIncomes.Item(lintIndexOf) = lclsIncome
         lclsIncomes.Save()
 
       Case ProjectionItemType.Bill
         Dim lclsBills As New C_Bills(gtApp_Bills_Path)
         lintIndexOf = lclsBills.IndexOf(Me.mtItemKey)
-        Dim lclsBill As C_Bill = lclsBills(lintIndexOf)
+        Dim lclsBill As C_Bill = lclsBills.Item(lintIndexOf)
         lclsBill.RemoveAtAmountChange(lclsBill.AmountChangeIndexOf(CStr(Me.lvwChanges.SelectedItems(0).Tag)))
-        lclsBills(lintIndexOf) = lclsBill
+        lclsBills.Item(lintIndexOf) = lclsBill
         lclsBills.Save()
 
       Case ProjectionItemType.Savings
         Dim lclsSavings As New C_Savings(gtApp_Savings_Path)
         lintIndexOf = lclsSavings.IndexOf(Me.mtItemKey)
-        Dim lclsSaving As C_Saving = lclsSavings(lintIndexOf)
+        Dim lclsSaving As C_Saving = lclsSavings.Item(lintIndexOf)
         lclsSaving.RemoveAtAmountChange(lclsSaving.AmountChangeIndexOf(CStr(Me.lvwChanges.SelectedItems(0).Tag)))
-        lclsSavings(lintIndexOf) = lclsSaving
+        lclsSavings.Item(lintIndexOf) = lclsSaving
         lclsSavings.Save()
 
     End Select

@@ -477,13 +477,6 @@ Partial Public Class F_Bill
                         oBill.OutgoCategoryKey = oComboboxMthds.ComboboxItemTagAsString(cmbCategories)
                         oBill.NormalAmount = mcNormalAmt
                         oBill.HowIsPaid = eHowPaid
-                        ' Cushion spending clears the ledger link. Every other method leaves the
-                        ' bill's existing link fields unchanged.
-                        Select Case eHowPaid
-                            Case M_Enums.HowPaid.BudgetedCushionSpending, M_Enums.HowPaid.UnbudgetedCushionSpending
-                                oBill.LinkLedgerKey = String.Empty
-                                oBill.LinkLedgerType = M_Enums.LedgerType.Cushion
-                        End Select
                         Select Case eHowPaid
                             Case M_Enums.HowPaid.CreditCard
                                 ' Only the plain credit card method accepts having no card, which

@@ -315,7 +315,7 @@ Public Class F_Bill_Info
         ' whole list is saved. The key must still exist in the file.
         Dim lo_Bills As C_Bills = New C_Bills(M_Members.gtApp_Bills_Path)
         Dim lv_Index As Integer = lo_Bills.IndexOf(mtBillKey)
-        Dim lo_Bill As C_Bill = lo_Bills(lv_Index)
+        Dim lo_Bill As C_Bill = lo_Bills.Item(lv_Index)
         Dim x_Encrypt As New C_Encrypt
         lo_Bill.Name = txtName.Text
         ' The account number and password are stored coded; Load turns them back with
@@ -330,7 +330,7 @@ Public Class F_Bill_Info
         lo_Bill.Password = x_Encrypt.GetCodedText(txtPassword.Text)
         ' Notes are kept untrimmed so leading and trailing lines survive. Address is trimmed.
         lo_Bill.Notes = txtNotes.Text
-        lo_Bills(lv_Index) = lo_Bill
+        lo_Bills.Item(lv_Index) = lo_Bill
         lo_Bills.Save()
         mbDataChanged = False
         SavedOK = True

@@ -280,7 +280,7 @@ Public Class F_Bill_One_Online_Payment
 
     'Add the Unscheduled Payment to the Bill record
     Dim lBills As New C_Bills(M_Members.gtApp_Bills_Path)
-    ' The bill is located with get_IndexOf here. The ledgers were located with get_IndexOfParent
+    ' The bill is located with IndexOf here. The ledgers were located with IndexOfParent
     ' using the same key.
     Dim lBillsIndex As Integer = lBills.IndexOf(mtBillKey)
     Dim lBillRec As C_Bill = lBills.Item(lBillsIndex)

@@ -189,7 +189,7 @@ Public Class F_Chart_Income
             LBoundY = 1
             UBoundY = Dates.UBound - 2
             For tRow As Integer = LBoundY To UBoundY
-                xArr.AddStringToArray(xValues, Dates(tRow, False).ToShortDateString)
+                xArr.AddStringToArray(xValues, Dates.Item(tRow, False).ToShortDateString)
             Next
         End With
 

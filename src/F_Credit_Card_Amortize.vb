@@ -130,7 +130,7 @@ Public Class F_Credit_Card_Amortize
 
         Dim moCCs As New C_Credit_Cards(M_Members.gtApp_Credit_Card_Path)
         Dim miIndex As Integer = moCCs.IndexOf(mtCreditCardKey)
-        Dim moCC As C_Credit_Card = moCCs(miIndex)
+        Dim moCC As C_Credit_Card = moCCs.Item(miIndex)
         Dim moItem As C_Unscheduled_Payment = Nothing
         Dim [moD] As New C_Date(dtpStartDate.Value)
         Dim cRunningBalance As Decimal = 0
@@ -167,7 +167,7 @@ Public Class F_Credit_Card_Amortize
             moCC.AddPayment(moItem, True)
         End If
         moCC.Amortized = True
-        moCCs(miIndex) = moCC
+        moCCs.Item(miIndex) = moCC
         moCCs.Save()
 
         moCF.ShowCurrentPanel(M_Enums.ShownMainPanel.Allowance, "", "")
@@ -267,10 +267,10 @@ Public Class F_Credit_Card_Amortize
     Private Sub ClearAllPayments()
         Dim moCCs As New C_Credit_Cards(M_Members.gtApp_Credit_Card_Path)
         Dim iIndex As Integer = moCCs.IndexOf(mtCreditCardKey)
-        Dim moCC As C_Credit_Card = moCCs(iIndex)
+        Dim moCC As C_Credit_Card = moCCs.Item(iIndex)
         moCC.RemoveAllPaymentsAfter(maBillStartDate)
         moCC.Amortized = False
-        moCCs(iIndex) = moCC
+        moCCs.Item(iIndex) = moCC
         moCCs.Save()
         moCC = Nothing
         DisplayCreditCard()
@@ -329,7 +329,7 @@ Public Class F_Credit_Card_Amortize
 
         ' The form is hidden first so it does not show behind the error. It then closes before any
         ' controls are enabled.
-        If New C_Bills(M_Members.gtApp_Bills_Path).CCKeyInUse(moCC.Key) Then
+        If New C_Bills(M_Members.gtApp_Bills_Path).AnyBillsPaidWithCard(moCC.Key) Then
             Me.Visible = False
             Dim moSB As New C_StringBuilder
             With moSB

@@ -44,7 +44,7 @@ Public Class F_Credit_Card_Company_Info
 
         Dim oCard As C_Credit_Card
         Dim oSecurity As C_Encrypt
-        Dim oCRLF As New C_Restore_CRLF
+        Dim oCRLF As New C_Restore_CRLF(String.Empty)
 
         If M_Members.GlobalINIValues.ShowPasswords = True Then
             ShowPassword()

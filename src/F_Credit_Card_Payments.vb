@@ -221,7 +221,7 @@ Public Class F_Credit_Card_Payments
 
   Private Sub ListCreditCards()
     Const cboItemAmortized As Boolean = True
-    Dim toDM As New C_DateMethods(maBillStartDate)
+    Dim toDM As New C_DateMethods
     Dim toCCs As C_Credit_Cards = New C_Credit_Cards(gtApp_Credit_Card_Path)
     Dim toStmts As New C_Credit_Cards_Statement()
     Dim toSFs As C_Sinking_Funds = New C_Sinking_Funds(gtApp_Special_Focus_Path)

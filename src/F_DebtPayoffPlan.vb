@@ -114,11 +114,11 @@ Public Class F_DebtPayoffPlan
     End Sub
 
     Private Sub picExport_Comma_Click(sender As Object, e As EventArgs) Handles picExport_Comma.Click
-        Dim oExport As New C_ExportPlan(M_Enums.SpreadsheetType.Comma, lvwSchedule, True)
+        Dim oExport As New C_ExportPlan(M_Enums.SpreadsheetType.CommaDelimited, lvwSchedule, True)
     End Sub
 
     Private Sub picExport_Tab_Click(sender As Object, e As EventArgs) Handles picExport_Tab.Click
-        Dim oExport As New C_ExportPlan(M_Enums.SpreadsheetType.Tabs, lvwSchedule, True)
+        Dim oExport As New C_ExportPlan(M_Enums.SpreadsheetType.TabDelimited, lvwSchedule, True)
     End Sub
 
     Private Sub picPrint_Click(sender As Object, e As EventArgs) Handles picPrint.Click

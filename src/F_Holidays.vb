@@ -416,9 +416,9 @@ Public Class F_Holidays
             With loFT
                 .SubItems(0).Text = loHoliday.Name
                 .SubItems.Add(loPatternInterpreter.HappensOn)
-                ' The default member of the incomes collection is indexed by the holiday key and
+                ' CountOfHoliday of the incomes collection is given the holiday key and
                 ' gives the number of incomes that use it.
-                .SubItems.Add(HolidayCount(loIncomes(loHoliday.Key)))
+                .SubItems.Add(HolidayCount(loIncomes.CountOfHoliday(loHoliday.Key)))
                 .SubItems.Add(HolidayCount(loBills.CountOfHoliday(loHoliday.Key)))
                 ' The key stored here is what edit, delete, clear and the list-order save use to
                 ' find the holiday.

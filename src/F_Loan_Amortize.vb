@@ -164,14 +164,14 @@ Public Class F_Loan_Amortize
 
     Private Sub picExport_Comma_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picExport_Comma.Click
         ' Constructing the object carries out the export.
-        Dim oExport As New C_ExportPlan(M_Enums.SpreadsheetType.COMMA, lvwSchedule, True)
+        Dim oExport As New C_ExportPlan(M_Enums.SpreadsheetType.CommaDelimited, lvwSchedule, True)
         lvwSchedule.Focus()
     End Sub
 
     '==========
 
     Private Sub picExport_Tab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picExport_Tab.Click
-        Dim oExport As New C_ExportPlan(M_Enums.SpreadsheetType.TAB, lvwSchedule, True)
+        Dim oExport As New C_ExportPlan(M_Enums.SpreadsheetType.TabDelimited, lvwSchedule, True)
         lvwSchedule.Focus()
     End Sub
 

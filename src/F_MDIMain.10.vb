@@ -344,7 +344,7 @@ Partial Public Class F_MDIMain
         With oStringBuilder
             ' Incomes are checked only for savings linked to them. There is no balance or payments
             ' check here, and the message points the user to hiding instead.
-            If oSavings.LedgerIsLinked(Key) Then
+            If oSavings.AnySavingsTiedToIncome(Key) Then
                 .AppendString("The " & Name & " income is tied to at least one savings")
                 .AppendString(vbCrLf)
                 .AppendString(vbCrLf)

@@ -313,7 +313,7 @@ Partial Public Class F_MDIMain
 
                                                 If loBill.PaymentLeadTime > 0 Then
                                                     Select Case loBill.TypeOfPattern
-                                                        Case M_Enums.PatternType.Immediate_Repeat, M_Enums.PatternType.Regular_Repeat, M_Enums.PatternType.Monthly
+                                                        Case M_Enums.PatternType.Weekly, M_Enums.PatternType.Yearly, M_Enums.PatternType.Monthly
                                                             lsDescription = String.Concat(lsDescription, _
                                                                                           " (Pay by ", ldDueDate.ToShortDateString, ")")
                                                             ' Bill dates were not back-stepped, so adding the

@@ -640,7 +640,7 @@ Partial Public Class F_MDIMain
         ' Grey out buttons not needed
         Select Case M_Members.geAppMode
             ' Any mode other than these two leaves both labels as they are.
-            Case M_Enums.AppMode.Normal
+            Case M_Enums.AppMode.Evaluation
                 lblMenuBar_BuyActivationCode.Visible = True
                 lblMenuBar_EnterActivationCode.Visible = True
 

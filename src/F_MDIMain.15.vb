@@ -412,7 +412,7 @@ Partial Public Class F_MDIMain
 
                         Select Case lcBilIsToBePaid
 
-                            Case M_Enums.HowPaid.BySavingsCRNCheck, M_Enums.HowPaid.ByCreditCard
+                            Case M_Enums.HowPaid.CreditCard, M_Enums.HowPaid.AutomaticCreditCard
 
                                 llCreditCardPayment_YN = True
                             Case Else

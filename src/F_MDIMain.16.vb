@@ -294,7 +294,7 @@ Partial Public Class F_MDIMain
                 loBill.TypeOfPattern = M_Enums.PatternType.Monthly
                 loSpecialFocusBill = New C_Build_Monthly_Pattern(loSinkingFund.FundedOn)
                 loBill.MonthlyPattern = loSpecialFocusBill.MonthlyPattern
-                loBill.LifeSpan = New C_Lifespan(M_Enums.LifespanEnding.ByDate, loSinkingFund.StartDate, 0, loSinkingFund.ReachByDate.AddDays(1))
+                loBill.LifeSpan = New C_Lifespan(M_Enums.LifespanEnding.StopDate, loSinkingFund.StartDate, 0, loSinkingFund.ReachByDate.AddDays(1))
                 loBill.OnWeekend = M_Enums.OnWeekendAction.ThatDay
                 loBill.Active = True
                 Dim loProjectionPayments_Holder As New C_Get_Projection_Payments(loBill, moProjectionDates, False)

@@ -62,7 +62,7 @@ Partial Public Class F_MDIMain
               ' Percent savings need the income rows already in moTempListview, in the Incomes
               ' group and tagged with the income key. Its subitem indexes must line up with the
               ' spreadsheet's columns.
-              If Convert.ToInt32(li.Group.Name) = ProjectionGroup.Incomes AndAlso li.Tag.ToString = oSaving.IncomeKey Then
+              If Convert.ToInt32(li.Group.Name) = ProjectionGroup.ExpectedIncome AndAlso li.Tag.ToString = oSaving.IncomeKey Then
                 Dim ItemDate As String = String.Empty
                 Dim LastDate As String = oSaving.LifeSpan.StartDateSortString
                 Dim StopingDate As String = oSaving.LifeSpan.StopDateSortString
@@ -331,7 +331,7 @@ Partial Public Class F_MDIMain
 
   Private Sub AddProjectionOutgo()
     ' add a line only consisting of dashes to the spreadsheet just above the outgo total
-    Call AddLine_Underline(Convert.ToInt32(ProjectionGroup.CashFlow).ToString, "---------------------", False, LocalINIValues.HiliteOutgoNumbersOnly)
+    Call AddLine_Underline(Convert.ToInt32(ProjectionGroup.TotalOutgo).ToString, "---------------------", False, LocalINIValues.HiliteOutgoNumbersOnly)
     ' Add a total of outgo
     Dim TextConvert As New C_StringMethods
 
@@ -341,7 +341,7 @@ Partial Public Class F_MDIMain
       ' must be at least as long as mtEntries.
       mtEntries(cc) = TextConvert.MoneyFormat(mcSpendingMoneyTotals(cc) + mcPaymentColumnTotals(cc) + mcCreditCardColumnTotals(cc) + mcSpecialFocusTotals(cc) + mcSavingsTotals(cc), False, 2, False)
     Next
-    Call AddProjectionItem(strOUTGO, Convert.ToInt32(ProjectionGroup.CashFlow).ToString, mtEntries, , , , LocalINIValues.HiliteOutgoNumbersOnly)
+    Call AddProjectionItem(strOUTGO, Convert.ToInt32(ProjectionGroup.TotalOutgo).ToString, mtEntries, , , , LocalINIValues.HiliteOutgoNumbersOnly)
 
   End Sub
 
@@ -349,7 +349,7 @@ Partial Public Class F_MDIMain
   ' The on hand at beginning of next occurrence = cushion + ledger available - tt cash outgo
   ' this occurrence.
   Private Sub AddProjectionRemaining()
-    Call AddLine_Underline(Convert.ToInt32(ProjectionGroup.CashFlow).ToString, "===========", , False)
+    Call AddLine_Underline(Convert.ToInt32(ProjectionGroup.TotalOutgo).ToString, "===========", , False)
     Dim moLedgers As C_Ledgers = New C_Ledgers(gtApp_Ledgers_Path)
     Dim moLedger As C_Ledger = moLedgers.ItemByParentKey(strCUSHION_KEY)
     Dim newLedger As C_NewLedger = New C_NewLedger
@@ -388,7 +388,7 @@ Partial Public Class F_MDIMain
     ' we now have a Remaining row, of values
     ' and a row descriptor, so add it into the listview
     Dim tmpTxt As String = strNET_CASH_FLOW
-    Call AddProjectionItem(tmpTxt, Convert.ToInt32(ProjectionGroup.CashFlow).ToString, mtEntries, False, tmpTxt, True, , , , , , , , True)
+    Call AddProjectionItem(tmpTxt, Convert.ToInt32(ProjectionGroup.TotalOutgo).ToString, mtEntries, False, tmpTxt, True, , , , , , , , True)
 
     ' Net cash with pay
     Dim tmpCashWPay(miNumericColumns) As Decimal
@@ -404,7 +404,7 @@ Partial Public Class F_MDIMain
       mtEntries(idx) = TextConvert.MoneyFormat(tmpCashWPay(idx), False, 2, False)
     Next
     tmpTxt = strPLUS_MINUS
-    Call AddProjectionItem(tmpTxt, Convert.ToInt32(ProjectionGroup.CashFlow).ToString, mtEntries, False, tmpTxt, True)
+    Call AddProjectionItem(tmpTxt, Convert.ToInt32(ProjectionGroup.TotalOutgo).ToString, mtEntries, False, tmpTxt, True)
     ' save the bottom line index to use when adding the total paid with credit card amount
     miBottomLineIndex = lvwProjection_Projection.Items.Count
   End Sub
@@ -421,8 +421,8 @@ Partial Public Class F_MDIMain
       End If
     Next
     If transferMade Then
-      AddLine_Blank(Convert.ToInt32(ProjectionGroup.CashFlow), True)
-      Call AddProjectionItem(strPAID_WITH_CC, Convert.ToInt32(ProjectionGroup.CashFlow).ToString, mtEntries, , _
+      AddLine_Blank(Convert.ToInt32(ProjectionGroup.TotalOutgo), True)
+      Call AddProjectionItem(strPAID_WITH_CC, Convert.ToInt32(ProjectionGroup.TotalOutgo).ToString, mtEntries, , _
           strPAID_WITH_CC, False, False, False, True)
     End If
   End Sub
@@ -487,7 +487,7 @@ Partial Public Class F_MDIMain
         mtEntries(i) = mtZeroValue
       End If
     Next
-    Call AddProjectionItem(strCUSHION, Convert.ToInt32(ProjectionGroup.OnHand).ToString, mtEntries, , _
+    Call AddProjectionItem(strCUSHION, Convert.ToInt32(ProjectionGroup.MoneyOnHand).ToString, mtEntries, , _
         strCUSHION_KEY, True, , True)
   End Sub
   Private Sub AddLedgerRow()
@@ -504,7 +504,7 @@ Partial Public Class F_MDIMain
       End If
     Next
     If SetAside Then
-      Call AddProjectionItem(strLEDGERS, Convert.ToInt32(ProjectionGroup.OnHand).ToString, mtEntries, , _
+      Call AddProjectionItem(strLEDGERS, Convert.ToInt32(ProjectionGroup.MoneyOnHand).ToString, mtEntries, , _
           strLEDGERS, , , True)
     End If
   End Sub

@@ -224,7 +224,7 @@ Partial Public Class F_MDIMain
          ' index and no help menus are built.
          File.Delete(gtApp_UG_File_Path)
 
-         My.Computer.Network.DownloadFile("https://www.cashplan.example/downloads/user_guide_index.txt", gtApp_UG_File_Path)
+         My.Computer.Network.DownloadFile(My.Settings.UserGuideBaseURL & "user_guide_index.txt", gtApp_UG_File_Path)
       Catch ex As Exception
          Dim obj As New C_DisplayError("Unable to download user guide index file" & vbCrLf & vbCrLf & ex.Message)
 

@@ -37,7 +37,7 @@ Partial Public Class F_MDIMain
             System.IO.File.Delete(gtApp_Holiday_Events_Path)
             ' DownloadFile without an overwrite argument throws if the target exists, hence the
             ' delete first. File.Delete does nothing when the file is absent.
-            My.Computer.Network.DownloadFile("https://www.holidayfiles.example/downloads/" & osTargetFileName, gtApp_Holiday_Events_Path)
+            My.Computer.Network.DownloadFile(My.Settings.HolidayFilesBaseURL & osTargetFileName, gtApp_Holiday_Events_Path)
             ' Set only after the download succeeds, so EditHolidays opens only on a new file.
             boKeepFileDeleted = True
           Catch ex As Exception
@@ -207,7 +207,7 @@ Partial Public Class F_MDIMain
       Dim oDataSets As New C_DataSets(gtApp_Data_Set_Path)
       ' The key maps to an index, and the index gives the data set. The index is kept so the same
       ' entry can be written back later.
-      Dim iCurrentDataSetIndex As Integer = oDataSets.Item(GlobalINIValues.CurrentDataSetKey)
+      Dim iCurrentDataSetIndex As Integer = oDataSets.IndexOf(GlobalINIValues.CurrentDataSetKey)
       Dim ogDataSet As C_DataSet = oDataSets.Item(iCurrentDataSetIndex)
 
       Dim oBackupPathOK As New C_BackupPathOK
@@ -828,7 +828,7 @@ Partial Public Class F_MDIMain
         ' There is no Case Else, so for any other income type the weekly schedule item keeps the
         ' state set at the last opening.
         Select Case moIncome.TypeOfIncome
-          Case IncomeType.Salary
+          Case IncomeType.Paycheck
             cmnuLA_Income_WeeklyScheduleChanges.Enabled = False
           Case IncomeType.Hourly
             cmnuLA_Income_WeeklyScheduleChanges.Enabled = True

@@ -333,7 +333,7 @@ Partial Public Class F_MDIMain
         Else
             allowance_text = gtSpendingMoneyName & " " & strSET_ASIDES
         End If
-        Dim index As Integer = lvm(lvwProjection_Projection, 0, allowance_text, True, True)
+        Dim index As Integer = lvm.IndexOf(lvwProjection_Projection, 0, allowance_text, True, True)
 
         Dim sm As New F_Chart_Spending_Money
         sm.SetSubtotals(lvwProjection_Projection.Items(index), moProjectionDates)

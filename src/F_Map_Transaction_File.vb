@@ -36,10 +36,10 @@ Public Class F_Map_Transaction_File
         '   Additionally, the same credit card can be used on different datsets.
         'Therefore, we need to reach out to the Credit Cards INI file.
         Select Case meMapType
-            Case MapType.CheckingAccount
+            Case M_Enums.MapType.CheckingAccount
                 Me.Text = "Map Checking Account Transaction Download File"
                 Dim dataSets As C_DataSets = New C_DataSets(gtApp_Data_Set_Path)
-                Dim dataSetKey As Integer = dataSets.Item(GlobalINIValues.CurrentDataSetKey)
+                Dim dataSetKey As Integer = dataSets.IndexOf(GlobalINIValues.CurrentDataSetKey)
                 Dim dataSet As C_DataSet = dataSets.Item(dataSetKey)
                 If dataSet.HasMap Then
                     nudFirstRowOfData.Value = dataSet.FirstRowOfData
@@ -204,9 +204,9 @@ Public Class F_Map_Transaction_File
             nControlValuesTotal += nudControl.Value
         Next
         Select Case meMapType
-            Case MapType.CheckingAccount
+            Case M_Enums.MapType.CheckingAccount
                 Dim dataSets As C_DataSets = New C_DataSets(gtApp_Data_Set_Path)
-                Dim dataSetKey As Integer = dataSets.Item(GlobalINIValues.CurrentDataSetKey)
+                Dim dataSetKey As Integer = dataSets.IndexOf(GlobalINIValues.CurrentDataSetKey)
                 Dim dataSet As C_DataSet = dataSets.Item(dataSetKey)
                 dataSet.FirstRowOfData = nudFirstRowOfData.Value
                 dataSet.DateColumn = nudDate.Value

@@ -840,7 +840,7 @@ Public Class F_Pay_Bills
             If lviElement.Checked = True Then
                 ' The index is taken right after Items.Add, so it equals this row's Index.
                 miPreCheckedIndexes.Add(lvwPayments.Items.Count - 1)
-            ElseIf coCheckedItems(colpPayment.ProjGroup, colpPayment.ObjectKey) Then
+            ElseIf coCheckedItems.ContainsItem(colpPayment.ProjGroup, colpPayment.ObjectKey) Then
                 ' A remembered tick brings back its check number, memo and card, so a row checked
                 ' again here raises no prompt while loading.
                 coUCompCodeItem = coCheckedItems.ItemByObjectKey(colpPayment.ObjectKey)

@@ -278,7 +278,7 @@ Public Class F_Sinking_Fund
             Case EventMode.EditEvent
                 ' The edited object is written back at the position of its key before the whole
                 ' collection is saved.
-                oSinking_Funds.Item(oSinking_Funds(mtSpecialFocusKey)) = oSinking_Fund
+                oSinking_Funds.Item(oSinking_Funds.IndexOf(mtSpecialFocusKey)) = oSinking_Fund
         End Select
         oSinking_Funds.Save()
         ' Save the changed data.

@@ -60,7 +60,7 @@ Public Class F_Snowball_Schedule
 
     Private Sub picExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picExport_Comma.Click
         ' The export happens in the constructor; the instance is not used afterwards.
-        Dim lExport As New C_ExportPlan(M_Enums.SpreadsheetType.CSV, lvwSchedule, True)
+        Dim lExport As New C_ExportPlan(M_Enums.SpreadsheetType.CommaDelimited, lvwSchedule, True)
     End Sub
 
     Private Sub picExport_Tab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picExport_Tab.Click

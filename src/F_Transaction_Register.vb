@@ -177,7 +177,7 @@ Public Class F_Transaction_Register
             objLedgerTrans.TransType = LedgerTransType.Add
             Dim objLedgers As New C_Ledgers(gtApp_Ledgers_Path)
             ' The Unallocated ledger is the one found by strCUSHION_KEY.
-            Dim objLedger As C_Ledgers_Ledger = objLedgers.ItemByParentKey(strCUSHION_KEY)
+            Dim objLedger As C_Ledger = objLedgers.ItemByParentKey(strCUSHION_KEY)
             objLedger.AddTransaction(objLedgerTrans)
             objLedgers.Save()
             'Create a new item in the register that records the withdrawal from the account

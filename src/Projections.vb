@@ -62,7 +62,7 @@ Public Class C_Get_Holidays
       ' Keys with no match in C_Holidays are skipped without error.
       If loHoliday IsNot Nothing Then
         For Each liYear As Integer In ProjectionDates.ProjectionYears
-          laHolidays = loHoliday.HolidaysPerYear(liYear)
+          laHolidays = loHoliday.HolidayDates(liYear)
           For liIndx As Integer = 0 To laHolidays.GetUpperBound(0)
             ' BaseDate is reset for every occurrence, so the day steps of one occurrence do not
             ' carry into the next.
@@ -95,7 +95,7 @@ Public Class C_Get_Holidays
       loHoliday = loHolidays.ItemByKey(ltHoliday)
       If loHoliday IsNot Nothing Then
         For Each liYear As Integer In ProjectionDates.ProjectionYears
-          laHolidays = loHoliday.HolidaysPerYear(liYear)
+          laHolidays = loHoliday.HolidayDates(liYear)
           For liIndx As Integer = 0 To laHolidays.GetUpperBound(0)
             loCurrentDate.BaseDate = laHolidays(liIndx)
             For liLoop As Integer = 1 To loHoliday.NumberDays
@@ -159,7 +159,7 @@ Public Class C_Get_HolidaysNotPaid
       loHoliday = loHolidays.ItemByKey(ltHoliday)
       If loHoliday IsNot Nothing Then
         For Each liYear As Integer In ProjectionDates.ProjectionYears
-          laHolidays = loHoliday.HolidaysPerYear(liYear)
+          laHolidays = loHoliday.HolidayDates(liYear)
           For liIndx As Integer = 0 To laHolidays.GetUpperBound(0)
             loCurrentDate.BaseDate = laHolidays(liIndx)
             For liLoop As Integer = 1 To loHoliday.NumberDays
@@ -186,7 +186,7 @@ Public Class C_Get_HolidaysNotPaid
       loHoliday = loHolidays.ItemByKey(ltHoliday)
       If loHoliday IsNot Nothing Then
         For Each liYear As Integer In laYears
-          laHolidays = loHoliday.HolidaysPerYear(liYear)
+          laHolidays = loHoliday.HolidayDates(liYear)
           For liIndx As Integer = 0 To laHolidays.GetUpperBound(0)
             loCurrentDate.BaseDate = laHolidays(liIndx)
             For liLoop As Integer = 1 To loHoliday.NumberDays

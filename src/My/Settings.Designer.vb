@@ -43,6 +43,42 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.cashplan.example/downloads/")>  _
+        Public ReadOnly Property UserGuideBaseURL() As String
+            Get
+                Return CType(Me("UserGuideBaseURL"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.cashplan-downloads.example/downloads/")>  _
+        Public ReadOnly Property HolidayListBaseURL() As String
+            Get
+                Return CType(Me("HolidayListBaseURL"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.holidayfiles.example/downloads/")>  _
+        Public ReadOnly Property HolidayFilesBaseURL() As String
+            Get
+                Return CType(Me("HolidayFilesBaseURL"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.cashplan.example/downloads/")>  _
+        Public ReadOnly Property UpdatesBaseURL() As String
+            Get
+                Return CType(Me("UpdatesBaseURL"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
