@@ -61,7 +61,7 @@ Public Class C_Apply_Income_Adjustments
                     ' earlier one.
                     For i = 0 To baselineDates.Count - 1
                         ' Overwrite the baseline projection Adjusted Amount values with only those in the Adjusted Income date range 
-                        If dateProperty.DateInRange(baselineDates(i), startDate.SortDateString, endDate.SortDateString) Then
+                        If dateProperty.DateWithinRange(baselineDates(i), startDate.SortDateString, endDate.SortDateString) Then
                             ' Adjusted projection is within Baseline
                             baselineProjectionIncomeIndex = moProjectionIncomes.IndexOf(baselineKeys(i))
 

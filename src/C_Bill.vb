@@ -162,7 +162,7 @@ Public Class C_Bill
 	Public Sub RemoveBeforeDateUnscheduledPayments(ThresholdDate As Date, ByRef Count As Integer, Optional PaidOnly As Boolean = False)
 		Dim tlFoundPayments As New List(Of Integer)
 		Dim tbWithPaidOnly As Boolean = True
-		Dim tlstrThresholdDate As String = M_Members.goDateMethods.GetSortString(ThresholdDate)
+		Dim tlstrThresholdDate As String = M_Members.goDateMethods.ConvertToSortDate(ThresholdDate)
 
 		Count = 0
 		For Each toPayment As C_Unscheduled_Payment In moUnscheduledPayments
@@ -258,7 +258,7 @@ Public Class C_Bill
 	''' </summary>
 	Default Public ReadOnly Property AmountChangeDateInUse(NewDate As Date) As Boolean
 		Get
-			Dim tsSortDate As String = M_Members.goDateMethods.GetSortString(NewDate)
+			Dim tsSortDate As String = M_Members.goDateMethods.ConvertToSortDate(NewDate)
 
 			For Each toAmountChange As C_Amount_Change In moAmountChanges
 				If toAmountChange.LifeSpan.StartDateSortString = tsSortDate Then
@@ -367,7 +367,7 @@ Public Class C_Bill
 			' An empty sort string gives Nothing, which is Date.MinValue. Setting Nothing clears
 			' the stored string.
 			If mtBeginningBalanceDate.Length > 0 Then
-				Return M_Members.goDateMethods.GetDateFromSortString(mtBeginningBalanceDate)
+				Return M_Members.goDateMethods.BuildDate(mtBeginningBalanceDate)
 			Else
 				Return Nothing
 			End If
@@ -376,7 +376,7 @@ Public Class C_Bill
 			mtBeginningBalanceDate = String.Empty
 			If Value <> Nothing Then
 				If IsDate(Value) Then
-					mtBeginningBalanceDate = M_Members.goDateMethods.GetSortString(Value)
+					mtBeginningBalanceDate = M_Members.goDateMethods.ConvertToSortDate(Value)
 				End If
 			End If
 		End Set

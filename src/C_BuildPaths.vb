@@ -98,7 +98,7 @@ Public Class C_BuildPaths
                 End If
                 ActualDate = DateMethods.BuildDate(ActualDate.Month.ToString, DayOfPayment.ToString, ActualDate.Year.ToString)
         End Select
-        Return gtApp_Data_Folder & PaymentsFilePrefix() & DateMethods.Item(ActualDate) & ".xml"
+        Return gtApp_Data_Folder & PaymentsFilePrefix() & DateMethods.ConvertToSortDate(ActualDate) & ".xml"
     End Function
 
     Public Function PaymentsFileDate(ByVal PaymentsFilePath As String) As String

@@ -18,7 +18,7 @@ Public Class C_ClearForm
     ''' enumerated.
     ''' </summary>
     Private Sub ClearForm(ByRef TheForm As Form)
-        Dim MainForm As FMDIMain = moF_MDIMain
+        Dim MainForm As F_MDIMain = moF_MDIMain
         TheForm.SuspendLayout()
         For Each CTL As Control In TheForm.Controls
             If CTL.Name = "grey_panel_name" Then

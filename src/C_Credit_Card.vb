@@ -198,8 +198,8 @@ Public Class C_Credit_Card
     ''' </summary>
     Public Sub MarkAsPaid(ByVal ScheduledDate As Date, ByVal ScheduledAmount As Decimal, ByVal DatePaid As Date)
         Dim loDM As New C_DateMethods
-        Dim ltSchedDateString As String = loDM.SortDateString(ScheduledDate)
-        Dim ltPaidDateString As String = loDM.SortDateString(DatePaid)
+        Dim ltSchedDateString As String = loDM.ConvertToSortDate(ScheduledDate)
+        Dim ltPaidDateString As String = loDM.ConvertToSortDate(DatePaid)
         For liRow As Integer = 0 To moPayments.Count - 1
             If moPayments(liRow).DueDateSortString = ltSchedDateString And moPayments(liRow).Amount = ScheduledAmount Then
                 moPayments(liRow).DatePaidSortDate = ltPaidDateString
@@ -214,7 +214,7 @@ Public Class C_Credit_Card
     ''' </summary>
     Public Sub RemoveAllPaymentsAfter(ByVal StartDate As Date)
         If moPayments.Count > 0 Then
-            Dim ltDueDateString As String = New C_DateMethods().SortDateString(StartDate)
+            Dim ltDueDateString As String = New C_DateMethods().ConvertToSortDate(StartDate)
             For liPayment As Integer = moPayments.Count - 1 To 0 Step -1
                 Dim loPayment As C_Unscheduled_Payment = moPayments(liPayment)
                 If loPayment.HasDatePaid = False Then
@@ -232,7 +232,7 @@ Public Class C_Credit_Card
     ''' </summary>
     Public Sub RemoveAllPaymentsPaidBefore(ByVal ThresholdDate As Date, ByRef NbrDeleted As Integer)
         If moPayments.Count > 0 Then
-            Dim ltThresholdDateString As String = New C_DateMethods().SortDateString(ThresholdDate)
+            Dim ltThresholdDateString As String = New C_DateMethods().ConvertToSortDate(ThresholdDate)
             NbrDeleted = 0
             For liPayment As Integer = moPayments.Count - 1 To 0 Step -1
                 Dim loPayment As C_Unscheduled_Payment = moPayments(liPayment)
@@ -783,7 +783,7 @@ Public Class C_Credit_Card
         Get
             Dim lcPayments As Decimal = 0.0@
             Dim loDM As New C_DateMethods
-            Dim ltClosingDateSortDate As String = loDM.SortDateString(StatementClosingDate)
+            Dim ltClosingDateSortDate As String = loDM.ConvertToSortDate(StatementClosingDate)
             loDM = Nothing
             Dim loStmtPayments As New List(Of C_Unscheduled_Payment)
             loStmtPayments = moPayments.FindAll(Function(x) x.DueDateSortString >= ltClosingDateSortDate)
@@ -812,7 +812,7 @@ Public Class C_Credit_Card
         Get
             ' This grabs all of the payments from the sorted payments list that fall on or after the AfterDate.
             Dim loDM As New C_DateMethods
-            Dim ltDate As String = loDM.SortDateString(AfterDate)
+            Dim ltDate As String = loDM.ConvertToSortDate(AfterDate)
             Return moPayments.FindAll(Function(x) x.DueDateSortString >= ltDate)
         End Get
     End Property
@@ -967,7 +967,7 @@ Public Class C_Credit_Card
     Public ReadOnly Property StatementsBeforeDate(ByVal ThresholdDate As Date) As List(Of C_Credit_Cards_Statement)
         Get
             Dim loDateMethods As New C_DateMethods
-            Dim ltDate As String = loDateMethods.SortDateString(ThresholdDate)
+            Dim ltDate As String = loDateMethods.ConvertToSortDate(ThresholdDate)
             loDateMethods = Nothing
             Dim loList As New List(Of C_Credit_Cards_Statement)
             Return moStatements.FindAll(Function(x) x.ClosingDateSortDate < ltDate)

@@ -17,8 +17,8 @@ Public Class C_Credit_Card_Editor
 
 	Public Function StatementOK(ByRef ClosingDate As DateTimePicker, ByRef PaymentDueDate As DateTimePicker) As Boolean
 		Dim oDate As C_DateMethods = New C_DateMethods
-		Dim ClosingDt As String = oDate.DateAsYearMonthDay(ClosingDate.Value)
-		Dim DueDt As String = oDate.DateAsYearMonthDay(PaymentDueDate.Value)
+		Dim ClosingDt As String = oDate.ConvertToSortDate(ClosingDate.Value)
+		Dim DueDt As String = oDate.ConvertToSortDate(PaymentDueDate.Value)
 		' Equal dates fail too: closing must come strictly before the due date.
 		If ClosingDt >= DueDt Then
 			Dim oError As New C_DisplayError("The statment closing date must be before the payment due date", "Error", False)
@@ -26,7 +26,7 @@ Public Class C_Credit_Card_Editor
 			Return False
 		End If
 		' A past due date only asks for confirmation; the user may still accept it.
-		If DueDt < oDate.DateAsYearMonthDay(goCurrentDate.BaseDate) Then
+		If DueDt < oDate.ConvertToSortDate(goCurrentDate.BaseDate) Then
 			If New C_FormMethods().UserIsSerious("The payment due date is past due", "Due Date", True, False) = False Then
 				PaymentDueDate.Focus()
 				Return False

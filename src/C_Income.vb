@@ -129,7 +129,7 @@ Public Class C_Income
         Dim oIndexList As New List(Of Integer)
         Dim iLoop As Integer
 
-        tSortDate = oDateMethods.ConvertDateToSortString(ThresholdDate)
+        tSortDate = oDateMethods.ConvertToSortDate(ThresholdDate)
         Count = 0
         For Each oUnpredictableIncome In moUnpredictableIncomes
             If oUnpredictableIncome.DueDateSortString < tSortDate Then
@@ -200,7 +200,7 @@ Public Class C_Income
             Dim tSortDate As String
             Dim oDateMethods As New C_DateMethods
 
-            tSortDate = oDateMethods.ConvertDateToSortString(NewDate)
+            tSortDate = oDateMethods.ConvertToSortDate(NewDate)
 
             AmountChangeDateInUse = False
             For Each oAmountChange In moAmountChanges
@@ -500,7 +500,7 @@ Public Class C_Income
             Dim oDateMethods As New C_DateMethods
             Dim tSortDate As String
 
-            tSortDate = oDateMethods.ConvertDateToSortString(NewDate)
+            tSortDate = oDateMethods.ConvertToSortDate(NewDate)
             ' Matches on the calendar date only, through the sort string. Amounts and descriptions
             ' are not compared.
             If moUnpredictableIncomes.FindIndex(Function(x) x.DueDateSortString = tSortDate) < 0 Then
@@ -537,7 +537,7 @@ Public Class C_Income
             Dim oDateMethods As New C_DateMethods
             Dim tDateString As String
 
-            tDateString = oDateMethods.ConvertDateToSortString(AfterDate)
+            tDateString = oDateMethods.ConvertToSortDate(AfterDate)
             ' Includes items due on AfterDate itself.
             UnpredictableIncomesAfterDate = moUnpredictableIncomes.FindAll(Function(x) x.DueDateSortString >= tDateString)
         End Get

@@ -97,7 +97,7 @@ Public Class C_Ledger
 		Get
 			If mtBeginningBalanceDate.Length > 0 Then
 				Dim loDM As New C_DateMethods
-				Return CDate(loDM.DateAsString(CDate(mtBeginningBalanceDate)))
+				Return CDate(loDM.BuildDate(mtBeginningBalanceDate))
 			End If
 			Return Nothing
 		End Get
@@ -105,7 +105,7 @@ Public Class C_Ledger
 			mtBeginningBalanceDate = String.Empty
 			If value <> #12:00:00 AM# AndAlso IsDate(value) Then
 				Dim loDM As New C_DateMethods
-				mtBeginningBalanceDate = CStr(loDM.DateAsString(value))
+				mtBeginningBalanceDate = CStr(loDM.ConvertToSortDate(value))
 			End If
 		End Set
 	End Property

@@ -92,7 +92,7 @@ Public Class C_Ledgers_Transaction
 			mtDateCleared = String.Empty
 			If value <> #12:00:00 AM# AndAlso IsDate(value) Then
 				Dim loDM As New C_DateMethods
-				mtDateCleared = CStr(loDM.DateAsString(value))
+				mtDateCleared = CStr(loDM.ConvertToSortDate(value))
 			End If
 		End Set
 	End Property
@@ -164,7 +164,7 @@ Public Class C_Ledgers_Transaction
 			mtTransactionDate = String.Empty
 			If value <> #12:00:00 AM# AndAlso IsDate(value) Then
 				Dim loDM As New C_DateMethods
-				mtTransactionDate = CStr(loDM.DateAsString(value))
+				mtTransactionDate = CStr(loDM.ConvertToSortDate(value))
 			End If
 		End Set
 	End Property

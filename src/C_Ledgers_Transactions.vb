@@ -65,7 +65,7 @@ Public Class C_Ledgers_Transactions
     Public Function PctSavingsDeposits(ByVal Since As Date) As Integer
         Dim liRtn As Integer = 0
         Dim loDM As New C_DateMethods
-        Dim lsDate As String = loDM.Item(Since)
+        Dim lsDate As String = loDM.ConvertToSortDate(Since)
         loDM = Nothing
 
         Dim lcLrgs As List(Of C_Ledgers_Transaction) = moLedgerTransactions.FindAll(
@@ -171,7 +171,7 @@ Public Class C_Ledgers_Transactions
     Public ReadOnly Property ItemsBeforeDate(ByVal Threshold As Date) As List(Of C_Ledgers_Transaction)
         Get
             Dim loDM As New C_DateMethods
-            Dim lsDate As String = loDM.Item(Threshold)
+            Dim lsDate As String = loDM.ConvertToSortDate(Threshold)
             loDM = Nothing
 
             Return moLedgerTransactions.FindAll(Function(x) x.TransactionSortDate < lsDate)
@@ -184,7 +184,7 @@ Public Class C_Ledgers_Transactions
     Public ReadOnly Property ItemsInDayRange(NbrDays As Integer) As List(Of C_Ledgers_Transaction)
         Get
             Dim loDM As New C_DateMethods
-            Dim lsDate As String = loDM.Item(goCurrentDate.BaseDate.AddDays(-NbrDays))
+            Dim lsDate As String = loDM.ConvertToSortDate(goCurrentDate.BaseDate.AddDays(-NbrDays))
             loDM = Nothing
 
             Return moLedgerTransactions.FindAll(Function(x) x.TransactionSortDate > lsDate)

@@ -83,7 +83,7 @@ Public Class C_NetWorthUpdate
          ' Attempt to convert the value passed into the property.
          If Value <> Nothing AndAlso IsDate(Value) = True Then
             Dim oDateConv As New C_DateMethods
-            mtUpdateDate = oDateConv.Item(Value)
+            mtUpdateDate = oDateConv.ConvertToSortDate(Value)
          End If
       End Set
    End Property

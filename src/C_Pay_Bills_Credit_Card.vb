@@ -96,7 +96,7 @@ Public Class C_Pay_Bills_Credit_Card
       If value <> Date.MinValue Then
         If IsDate(value) Then
           Dim loDate As New C_DateMethods
-          maDueDate = loDate.Date(value)
+          maDueDate = loDate.ConvertToSortDate(value)
         End If
       End If
     End Set

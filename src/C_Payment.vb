@@ -170,7 +170,7 @@ Public Class C_Payment
       If Value <> Date.MinValue Then
         If IsDate(Value) Then
           Dim loDate As New C_DateMethods
-          mtLastStatementClosingDate = loDate.Date(Value)
+          mtLastStatementClosingDate = loDate.ConvertToSortDate(Value)
         End If
       End If
     End Set

@@ -24,7 +24,7 @@ Public Class C_Spending_Money
     Get
       Dim dCurrentAmount As Decimal = 0
       Dim oDtMethods As New C_DateMethods
-      Dim tDate1 As String = oDtMethods.DateString(M_Members.goCurrentDate.BaseDate)
+      Dim tDate1 As String = oDtMethods.ConvertToSortDate(M_Members.goCurrentDate.BaseDate)
       'I need to go through every amount change date until I hit one that is less than or equal to the current date.
       Dim oChange As C_Spending_Moneys_Change
       ' A single change is used whatever its start date, even if it starts later than today.
@@ -127,7 +127,7 @@ Public Class C_Spending_Money
   Default Public ReadOnly Property AmountChangeDateInUse(NewDate As Date) As Boolean
     Get
       Dim oDtMethods As New C_DateMethods
-      Dim tDateString As String = oDtMethods.DateString(NewDate)
+      Dim tDateString As String = oDtMethods.ConvertToSortDate(NewDate)
       Return moAmountChanges.Exists(Function(x) x.StartDateSortString = tDateString)
     End Get
   End Property

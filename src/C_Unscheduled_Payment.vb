@@ -64,7 +64,7 @@ Public Class C_Unscheduled_Payment
 
             If Value <> Nothing AndAlso IsDate(Value) = True Then
                 Dim moDates = New C_DateMethods
-                mtDatePaid = moDates.Item(Value)
+                mtDatePaid = moDates.ConvertToSortDate(Value)
             End If
         End Set
     End Property

@@ -116,7 +116,7 @@ Public Class F_Bill_Next_Payment
         Dim ldt_NewPaymentdate As Date = CDate(txtDate.Text)
         ' Both sides go through the same Normalize call, so the check compares like with like; the
         ' message allows today itself.
-        If lo_dates.Normalize(ldt_NewPaymentdate) < lo_dates.Normalize(Now()) Then
+        If lo_dates.ConvertToSortDate(ldt_NewPaymentdate) < lo_dates.ConvertToSortDate(Now()) Then
             Dim lo_error As New C_DisplayError("The date must be on or after today")
             txtDate.Focus()
             Exit Function

@@ -119,7 +119,7 @@ Public Class F_Credit_Card_Payments
                                                  LocalINIValues.PrintFontSize,
                                                  True)
     'Get the listbox from the listview.
-    Dim toLB As C_ListBox = toCBLB.ListBox(False)
+    Dim toLB As ListBox = toCBLB.ListBox(False)
     Dim toPS As New C_Print_Source(toLB)
     toPS.HeaderText = tcTitle
     toPS.CenterHeaderText = LocalINIValues.PrintCenterHeading

@@ -467,7 +467,7 @@ Public Class F_DebtPayoffPlan
         With oCLLB
             .FontSize = LocalINIValues.PrintFontSize
         End With
-        Dim oPS As New C_Print_Source(oCLLB.Print(False))
+        Dim oPS As New C_Print_Source(oCLLB.Listbox(False))
         With oPS
             .HeaderText = mtHeading
             .CenterHeaderText = LocalINIValues.PrintCenterHeading

@@ -629,7 +629,7 @@ Public Class F_DebtSnowball
 
         Dim loDM As New C_DateMethods
         Dim loLM As New C_ListviewMethods
-        Dim ltToday As String = loDM.SortDateString(DateAndTime.Now)
+        Dim ltToday As String = loDM.ConvertToSortDate(DateAndTime.Now)
 
         'Cycle through the list of checked items and check each
         'Next Due Date. Exit Subroutine if an error is found.
@@ -906,7 +906,7 @@ Public Class F_DebtSnowball
                 .InterestRate = loSM.DecimalFromText(loItem.SubItems(4).Text)
                 ' The date text was written with ToShortDateString, so reading it back relies on
                 ' the same culture settings.
-                .NextDueDateSortDate = loDM.SortDateString(Convert.ToDateTime(loItem.SubItems(5).Text))
+                .NextDueDateSortDate = loDM.ConvertToSortDate(Convert.ToDateTime(loItem.SubItems(5).Text))
                 ltLastPayDate = loItem.SubItems(6).Text
                 ' The Min Pymts text must start with an integer followed by a space. Without a
                 ' space IndexOf gives -1 and Substring throws, which stops the save.

@@ -252,7 +252,7 @@ Public Class F_Delete_History
     End Sub
 
     Private Sub DeletePayBillsData()
-        Dim strLastDateToKeep As String = New C_DateMethods().MMMddyyyy(maThresholdDate)
+        Dim strLastDateToKeep As String = New C_DateMethods().ConvertToSortDate(maThresholdDate)
         miCounter = 0
         Dim strDirPath As String = gtApp_Common_Path
         Dim oDirInfo As New IO.DirectoryInfo(strDirPath)

@@ -271,7 +271,7 @@ Public Class F_Deposit
                     ' next goal in the list.
                     bDoAutoDeposit = False
                     Dim oMeth As New C_DateMethods
-                    Dim tCriteriaDate As String = oMeth.StringDate _
+                    Dim tCriteriaDate As String = oMeth.ConvertToSortDate _
                            (dtpEntryDate.Value)
                     Dim oSaving As C_Saving = oSAV
                     With oSaving

@@ -425,7 +425,7 @@ Public Class F_History_Outgo_Categories
         'Convert listview to listbox, to get rid of column issues
         oCV = New C_ConvertListviewToListbox(lvwHistory, M_Members.LocalINIValues.PrintColumnSpacing, M_Members.LocalINIValues.PrintFontSize, True)
 
-        oSource = New C_Print_Source(oCV(False))
+        oSource = New C_Print_Source(oCV.Listbox(False))
         oCV = Nothing
         oSource.HeaderText = sTitle
         oSource.CenterHeaderText = M_Members.LocalINIValues.PrintCenterHeading

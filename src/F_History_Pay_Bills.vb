@@ -525,7 +525,7 @@ Public Class F_History_Pay_Bills
         ' Printing converts the list view as it stands, so the output matches the rows and columns
         ' on screen.
         Dim ConvertListviewToListbox = New C_ConvertListviewToListbox(Me.lvwHistory, LocalINIValues.PrintColumnSpacing, LocalINIValues.PrintFontSize, True)
-        Dim PrintSource As New C_Print_Source(ConvertListviewToListbox(False))
+        Dim PrintSource As New C_Print_Source(ConvertListviewToListbox.Listbox(False))
         PrintSource.HeaderText = PrintHeader
         PrintSource.CenterHeaderText = LocalINIValues.PrintCenterHeading
         PrintSource.FooterText = M_Members.gtPreparedWith

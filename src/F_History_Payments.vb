@@ -656,7 +656,7 @@ Public Class F_History_Payments
                 With oCvt
 
                     '   doc.Print
-                    Dim oSource As New C_Print_Source(.Item(False))
+                    Dim oSource As New C_Print_Source(.Listbox(False))
                     With oSource
                         .HeaderText = tsHeading
                         .CenterHeaderText = M_Members.LocalINIValues.PrintCenterHeading

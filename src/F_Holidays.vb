@@ -494,7 +494,7 @@ Public Class F_Holidays
             Dim loConvert As C_ConvertListviewToListbox
             loConvert = New C_ConvertListviewToListbox(loSourceListView, LocalINIValues.PrintColumnSpacing,
                                                                          LocalINIValues.PrintFontSize, True)
-            Dim loPrintSource As C_Print_Source = New C_Print_Source(loConvert(False))
+            Dim loPrintSource As C_Print_Source = New C_Print_Source(loConvert.Listbox(False))
             loConvert = Nothing
 
             'Assign the strings to print

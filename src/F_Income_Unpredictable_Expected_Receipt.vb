@@ -197,7 +197,7 @@ Public Class F_Income_Unpredictable_Expected_Receipt
         Dim oSM As New C_StringMethods
 
         ' edit datafields
-        If oDT.PrettyDate(dtpStart.Value) <= oDT.PrettyDate(goCurrentDate.BaseDate) Then
+        If oDT.ConvertToSortDate(dtpStart.Value) <= oDT.ConvertToSortDate(goCurrentDate.BaseDate) Then
             Dim oDE As New C_DisplayError("The Date must be after today", "Error", False)
             dtpStart.Focus()
             Return bSaved

@@ -210,7 +210,7 @@ Public Class F_Ledgers
 
 			Dim lConvertListviewToListbox As C_ConvertListviewToListbox = New C_ConvertListviewToListbox(lvwLedgerDetails, LocalINIValues.PrintColumnSpacing, LocalINIValues.PrintFontSize, True)
 			Dim lLines As C_ConvertListviewToListbox = lConvertListviewToListbox
-			Dim lPrintSource As C_Print_Source = New C_Print_Source(lLines.ListboxLines(False))
+			Dim lPrintSource As C_Print_Source = New C_Print_Source(lLines.Listbox(False))
 			lLines = Nothing
 			lPrintSource.HeaderText = tSubTitle
 			lPrintSource.CenterHeaderText = LocalINIValues.PrintCenterHeading

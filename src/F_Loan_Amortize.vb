@@ -453,7 +453,7 @@ Public Class F_Loan_Amortize
         Dim oConvert As New C_ConvertListviewToListbox(lvwSchedule, LocalINIValues.PrintColumnSpacing, 8, True)
         oConvert.FontSize = LocalINIValues.PrintFontSize
 
-        Dim oDocSource As New C_Print_Source(oConvert(False))
+        Dim oDocSource As New C_Print_Source(oConvert.Listbox(False))
         oConvert = Nothing
 
         oDocSource.HeaderText = mtHeading

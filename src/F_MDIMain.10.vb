@@ -37,7 +37,7 @@ Partial Public Class F_MDIMain
             ' total. All other payments add their Amount, so a caller that accumulates Outgo
             ' across calls only ever sums non-card payments.
             If Forecolor <> mrCreditCardPaymentForecolor Then Outgo += Amount
-            .DueDateSortDate = oDateMethods.SortDate(DueDate)
+            .DueDateSortDate = oDateMethods.ConvertToSortDate(DueDate)
             .CreditCardUsedForPayment = KeyOfCCUsedToPay
             .OutgoCategoryKey = OutgoCategoryKey
             .ProjectionDateSortDate = mtProjectionDate

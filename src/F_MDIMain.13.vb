@@ -456,7 +456,7 @@ Partial Public Class F_MDIMain
         Dim loItem As ListViewItem
         Dim ldBalance As Decimal = 0
         Dim loDateMethods As New C_DateMethods
-        Dim ldToday As Date = loDateMethods.RemoveTime(Now)
+        Dim ldToday As Date = Now.Date
         Dim loSavings As New C_Savings(gtApp_Savings_Path)
         Dim loStringMethods As New C_StringMethods
 
@@ -512,7 +512,7 @@ Partial Public Class F_MDIMain
         lvwSF_Items.Items.Clear()
 
         Dim loDateMethods As New C_DateMethods
-        Dim ldToday As Date = loDateMethods.RemoveTime(Now)
+        Dim ldToday As Date = Now.Date
 
         Dim loSpecialFocuses As New C_Sinking_Funds(gtApp_Special_Focus_Path)
         Dim loStringMethods As New C_StringMethods

@@ -74,7 +74,7 @@ Partial Public Class F_MDIMain
                 Dim DateMethod As C_DateMethods = New C_DateMethods
                 Dim bProceed As Boolean = False
                 For Idx As Integer = 1 To li.SubItems.Count - 1
-                  ItemDate = DateMethod.SortString(Convert.ToDateTime(lvwProjection_Projection.Columns(Idx).Text))
+                  ItemDate = DateMethod.ConvertToSortDate(Convert.ToDateTime(lvwProjection_Projection.Columns(Idx).Text))
                   ' ignore checks with past dates.
                   If ItemDate >= LastDate Then
                     ' always put the subtotal value in ttlEarned because it is needed below

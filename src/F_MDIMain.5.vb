@@ -718,7 +718,7 @@ Partial Public Class F_MDIMain
         Exit Sub
       End If
       Dim oConvertListviewToListbox As New C_ConvertListviewToListbox(lvwProjection_Projection, LocalINIValues.PrintColumnSpacing, LocalINIValues.PrintFontSize, False)
-      Dim orPrintSource As New C_Print_Source(oConvertListviewToListbox(False))
+      Dim orPrintSource As New C_Print_Source(oConvertListviewToListbox.Listbox(False))
       oConvertListviewToListbox = Nothing
       orPrintSource.HeaderText = osHeader
       orPrintSource.CenterHeaderText = LocalINIValues.PrintCenterHeading

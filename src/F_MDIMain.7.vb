@@ -873,7 +873,7 @@ Partial Public Class F_MDIMain
 
                 Dim oLBX As ListBox = (New C_ConvertListviewToListbox( _
                                             oPrintList, LocalINIValues.PrintColumnSpacing, 8.0F, True) With { _
-                                            .FontSize = LocalINIValues.PrintFontSize}).StringArray(True)
+                                            .FontSize = LocalINIValues.PrintFontSize}).Listbox(True)
                 ' A single space is inserted as the blank line.
                 Dim tBlankLine As String = " "
 

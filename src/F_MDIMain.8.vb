@@ -203,7 +203,7 @@ Partial Public Class F_MDIMain
 
         FormatList.FontSize = LocalINIValues.PrintFontSize
         ' The fill character must stay non-empty so the inserted row prints as a blank line.
-        Dim oList As ListBox = FormatList.Go(True)
+        Dim oList As ListBox = FormatList.Listbox(True)
 
         'The Window/mac version of Listbox respond differently to the newline 
         'character that ListView items. This inserts strings that force the

@@ -269,7 +269,7 @@ Public Class F_Pay_Bills
         Dim lclConvertListview As New C_ConvertListviewToListbox(lvwPayments, _
                                                         LocalINIValues.PrintColumnSpacing, _
                                                         LocalINIValues.PrintFontSize, True)
-        Dim lsrSource_ReportClass As New C_Print_Source(lclConvertListview(False))
+        Dim lsrSource_ReportClass As New C_Print_Source(lclConvertListview.Listbox(False))
         lclConvertListview = Nothing
         lsrSource_ReportClass.HeaderText = ltPrintHeader
         lsrSource_ReportClass.CenterHeaderText = LocalINIValues.PrintCenterHeading

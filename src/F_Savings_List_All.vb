@@ -333,7 +333,7 @@ Public Class F_Savings_List_All
 
         ' The printout is built from the list view as shown, including the total row.
         loLv = New C_ConvertListviewToListbox(lvwSavings, LocalINIValues.PrintColumnSpacing, LocalINIValues.PrintFontSize, True)
-        loPrintSource = New C_Print_Source(loLv.GetListBox)
+        loPrintSource = New C_Print_Source(loLv.Listbox)
         loLv = Nothing
         loPrintSource.HeaderText = lsHeading
         loPrintSource.CenterHeaderText = LocalINIValues.PrintCenterHeading

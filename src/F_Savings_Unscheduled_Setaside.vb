@@ -176,7 +176,7 @@ Public Class F_Savings_Unscheduled_Setaside
     Private Function SavedOK() As Boolean
         SavedOK = False
         ' Dates before the first projection column are rejected.
-        If New C_DateMethods().DateValue(dtpStart.Value) < moFirstColumnDate.SortDateString Then
+        If New C_DateMethods().ConvertToSortDate(dtpStart.Value) < moFirstColumnDate.SortDateString Then
             Dim oError As New C_DisplayError("The Date must be on or after " & moFirstColumnDate.BaseDate.ToShortDateString, "Error", False)
             dtpStart.Focus()
         Else

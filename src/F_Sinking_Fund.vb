@@ -203,7 +203,7 @@ Public Class F_Sinking_Fund
             Exit Function
         End If
         With New C_DateMethods
-            tStartDate = .Item(dtpStartDate.Value)
+            tStartDate = .ConvertToSortDate(dtpStartDate.Value)
             ' Cannot set aside money before the Payments' Start Date.
             If (tStartDate <> mtOrigStartDate) AndAlso _
                (tStartDate < moPaymentsStartDate.SortDateString) Then
@@ -213,7 +213,7 @@ Public Class F_Sinking_Fund
                 dtpStartDate.Focus()
                 Exit Function
             End If
-            tReachByDate = .Item(dtpReachByDate.Value)
+            tReachByDate = .ConvertToSortDate(dtpReachByDate.Value)
             ' The reach-by checks run only when either date differs from the stored value. An
             ' unchanged edit saves without them.
             If (tStartDate <> mtOrigStartDate) OrElse _

@@ -108,7 +108,7 @@ Public Class F_Sinking_Fund_List_All
         Me.lvwSpecialFocus.Items.Clear()
         Dim oSpecialFocus As New C_Sinking_Funds(gtApp_Special_Focus_Path)
         Dim oLVM As New C_ListviewMethods
-        Dim tSortDate As String = New C_DateMethods().SortDate(Now)
+        Dim tSortDate As String = New C_DateMethods().ConvertToSortDate(Now)
         Dim oLVI As ListViewItem
         Dim oStrings As New C_StringMethods
         For Each oS As C_Sinking_Fund In oSpecialFocus.Items

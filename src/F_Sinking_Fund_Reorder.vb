@@ -55,7 +55,7 @@ Public Class F_Sinking_Fund_Reorder
     Private Sub F_Special_Focus_Reorder_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim oDateMethods As New C_DateMethods
 
-        mtToday = oDateMethods.FullSQLDateTime(Now)
+        mtToday = oDateMethods.ConvertToSortDate(Now)
 
         Dim oSinkingFunds As New C_Sinking_Funds(gtApp_Special_Focus_Path)
         moSinkingFunds = oSinkingFunds.Items

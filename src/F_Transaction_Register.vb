@@ -300,7 +300,7 @@ Public Class F_Transaction_Register
         If objForm.GetPrintParameters(Me, strTitle, True) Then
             'Printer possible so do it
             Dim objLine As C_ConvertListviewToListbox = New C_ConvertListviewToListbox(lvwRegister, LocalINIValues.PrintColumnSpacing, LocalINIValues.PrintFontSize, True)
-            Dim objText As C_Print_Source = New C_Print_Source(objLine(False))
+            Dim objText As C_Print_Source = New C_Print_Source(objLine.Listbox(False))
             objLine = Nothing
             objText.HeaderText = strTitle
             objText.CenterHeaderText = LocalINIValues.PrintCenterHeading

@@ -159,7 +159,7 @@ Public Class F_WeeklySchedule
             Dim loDP As New C_DateProperties
             ' A date still inside the shown Sunday-to-Saturday week needs no prompt or reload, so
             ' only the remembered date moves.
-            If loDP.DateBetween(dtpWeekStartDate.Value, moSundayDate.BaseDate, moSaturdayDate.BaseDate) Then
+            If loDP.DateWithinRange(dtpWeekStartDate.Value, moSundayDate.BaseDate, moSaturdayDate.BaseDate) Then
                 maCurrentDate = dtpWeekStartDate.Value
                 Exit Sub
             End If

@@ -208,13 +208,13 @@ Public Class C_MonthlyPattern
   Private Function GetNthDayEveryNMonths(ByVal DayIndex As Integer) As List(Of String)
     Dim loDates As New List(Of String)
     Dim loDateMethods As New C_DateMethods
-    Dim ltEndDate As String = loDateMethods.SortDateString(maEndDate)
-    Dim ltNextDate As String = loDateMethods.SortDateString(maNextDate)
+    Dim ltEndDate As String = loDateMethods.ConvertToSortDate(maEndDate)
+    Dim ltNextDate As String = loDateMethods.ConvertToSortDate(maNextDate)
     ' Relies on EveryMMonths being positive, the same rule its setter records as an error.
     Do Until ltNextDate > ltEndDate
       loDates.Add(ltNextDate)
       AdvanceDay(miEveryMMonths, DayIndex)
-      ltNextDate = loDateMethods.SortDateString(maNextDate)
+      ltNextDate = loDateMethods.ConvertToSortDate(maNextDate)
     Loop
     Return loDates
   End Function
@@ -225,10 +225,10 @@ Public Class C_MonthlyPattern
     Do Until mbMonths(maNextDate.Month - 1)
       AdvanceDay(1, DayIndex)
     Loop
-    Dim ltNextDate As String = loDate.SortDateString(maNextDate)
+    Dim ltNextDate As String = loDate.ConvertToSortDate(maNextDate)
     Dim loDates As New List(Of String)
 
-    Dim ltEndDate As String = loDate.SortDateString(maEndDate)
+    Dim ltEndDate As String = loDate.ConvertToSortDate(maEndDate)
     Do Until ltNextDate > ltEndDate
       loDates.Add(ltNextDate)
       ' Do...Loop Until steps at least once, so the date just added is never added again. It then
@@ -236,7 +236,7 @@ Public Class C_MonthlyPattern
       Do
         AdvanceDay(1, DayIndex)
       Loop Until mbMonths(maNextDate.Month - 1)
-      ltNextDate = loDate.SortDateString(maNextDate)
+      ltNextDate = loDate.ConvertToSortDate(maNextDate)
     Loop
     Return loDates
   End Function
@@ -260,10 +260,10 @@ Public Class C_MonthlyPattern
   Private Function GetNthWorkday(ByVal DayIndex As Integer) As List(Of String)
     Dim loDate As New C_DateMethods
     Dim ldStart As Date = loDate.GetFirstDateInMonth(maStartDate)
-    Dim ltStartDate As String = loDate.SortDateString(ldStart)
+    Dim ltStartDate As String = loDate.ConvertToSortDate(ldStart)
 
     maNextDate = ldStart
-    Dim ltStartMsg As String = loDate.SortDateString(maStartDate)
+    Dim ltStartMsg As String = loDate.ConvertToSortDate(maStartDate)
     Dim liLoop As Integer = 0
     Do
       Select Case miNth(DayIndex)
@@ -272,7 +272,7 @@ Public Class C_MonthlyPattern
       Case Else
         maNextDate = loDate.GetNthWorkdayInMonth(maNextDate, miNth(DayIndex))
       End Select
-      If loDate.SortDateString(maNextDate) >= ltStartDate Then
+      If loDate.ConvertToSortDate(maNextDate) >= ltStartDate Then
         Exit Do
       End If
       liLoop += 1
@@ -291,12 +291,12 @@ Public Class C_MonthlyPattern
   Private Function GetNthWorkdayEveryNMonths(ByVal DayIndex As Integer) As List(Of String)
     Dim loDate As New C_DateMethods
     Dim loDates As New List(Of String)
-    Dim ltEndDate As String = loDate.SortDateString(maEndDate)
-    Dim ltNextDate As String = loDate.SortDateString(maNextDate)
+    Dim ltEndDate As String = loDate.ConvertToSortDate(maEndDate)
+    Dim ltNextDate As String = loDate.ConvertToSortDate(maNextDate)
     Do Until ltNextDate > ltEndDate
       loDates.Add(ltNextDate)
       AdvanceWorkday(miEveryMMonths, DayIndex)
-      ltNextDate = loDate.SortDateString(maNextDate)
+      ltNextDate = loDate.ConvertToSortDate(maNextDate)
     Loop
     Return loDates
   End Function
@@ -305,15 +305,15 @@ Public Class C_MonthlyPattern
     Do Until mbMonths(maNextDate.Month - 1)
       AdvanceWorkday(1, DayIndex)
     Loop
-    Dim ltNextDate As String = loDate.SortDateString(maNextDate)
+    Dim ltNextDate As String = loDate.ConvertToSortDate(maNextDate)
     Dim loDates As New List(Of String)
-    Dim ltEndDate As String = loDate.SortDateString(maEndDate)
+    Dim ltEndDate As String = loDate.ConvertToSortDate(maEndDate)
     Do Until ltNextDate > ltEndDate
       loDates.Add(ltNextDate)
       Do
         AdvanceWorkday(1, DayIndex)
       Loop Until mbMonths(maNextDate.Month - 1)
-      ltNextDate = loDate.SortDateString(maNextDate)
+      ltNextDate = loDate.ConvertToSortDate(maNextDate)
     Loop
     Return loDates
   End Function
@@ -342,10 +342,10 @@ Public Class C_MonthlyPattern
 
     Dim loDate As New C_DateMethods
     Dim ldStart As Date = loDate.GetFirstDateInMonth(maStartDate)
-    Dim ltStartDate As String = loDate.SortDateString(ldStart)
+    Dim ltStartDate As String = loDate.ConvertToSortDate(ldStart)
 
     maNextDate = ldStart
-    Dim ltStartMsg As String = loDate.SortDateString(maStartDate)
+    Dim ltStartMsg As String = loDate.ConvertToSortDate(maStartDate)
     Dim liLoop As Integer = 0
     Do
       Select Case miNth(DayIndex)
@@ -354,7 +354,7 @@ Public Class C_MonthlyPattern
       Case Else
         maNextDate = loDate.GetNthWeekdayInMonth(maNextDate, liWeekday, miNth(DayIndex))
       End Select
-      If loDate.SortDateString(maNextDate) >= ltStartDate Then
+      If loDate.ConvertToSortDate(maNextDate) >= ltStartDate Then
         Exit Do
       End If
       liLoop += 1
@@ -378,12 +378,12 @@ Public Class C_MonthlyPattern
   Private Function GetOrdinalWeekdayEveryNMonths(ByVal Weekday As Integer, ByVal DayIndex As Integer) As List(Of String)
     Dim loDates As New List(Of String)
     Dim loDateMethods As New C_DateMethods
-    Dim ltEndDate As String = loDateMethods.SortDateString(maEndDate)
-    Dim ltNextDate As String = loDateMethods.SortDateString(maNextDate)
+    Dim ltEndDate As String = loDateMethods.ConvertToSortDate(maEndDate)
+    Dim ltNextDate As String = loDateMethods.ConvertToSortDate(maNextDate)
     Do Until ltNextDate > ltEndDate
       loDates.Add(ltNextDate)
       AdvanceOrdinalWeekday(miEveryMMonths, Weekday, DayIndex)
-      ltNextDate = loDateMethods.SortDateString(maNextDate)
+      ltNextDate = loDateMethods.ConvertToSortDate(maNextDate)
     Loop
     Return loDates
   End Function
@@ -392,15 +392,15 @@ Public Class C_MonthlyPattern
     Do Until mbMonths(maNextDate.Month - 1)
       AdvanceOrdinalWeekday(1, Weekday, DayIndex)
     Loop
-    Dim ltNextDate As String = loDate.SortDateString(maNextDate)
+    Dim ltNextDate As String = loDate.ConvertToSortDate(maNextDate)
     Dim loDates As New List(Of String)
-    Dim ltEndDate As String = loDate.SortDateString(maEndDate)
+    Dim ltEndDate As String = loDate.ConvertToSortDate(maEndDate)
     Do Until ltNextDate > ltEndDate
       loDates.Add(ltNextDate)
       Do
         AdvanceOrdinalWeekday(1, Weekday, DayIndex)
       Loop Until mbMonths(maNextDate.Month - 1)
-      ltNextDate = loDate.SortDateString(maNextDate)
+      ltNextDate = loDate.ConvertToSortDate(maNextDate)
     Loop
     Return loDates
   End Function
@@ -613,10 +613,10 @@ Public Class C_YearlyPattern
   Private Function GetNthWorkday() As List(Of String)
     Dim loDate As New C_DateMethods
     Dim ldStart As Date = loDate.GetFirstDateInMonth(maStartDate)
-    Dim ltStartDate As String = loDate.SortDateString(ldStart)
+    Dim ltStartDate As String = loDate.ConvertToSortDate(ldStart)
 
     maNextDate = ldStart
-    Dim ltStartMsg As String = loDate.SortDateString(maStartDate)
+    Dim ltStartMsg As String = loDate.ConvertToSortDate(maStartDate)
     Dim liLoop As Integer = 0
     Do
       Select Case miNth
@@ -625,7 +625,7 @@ Public Class C_YearlyPattern
       Case Else
         maNextDate = loDate.GetNthWorkdayInMonth(maNextDate, miNth)
       End Select
-      If loDate.SortDateString(maNextDate) >= ltStartDate Then
+      If loDate.ConvertToSortDate(maNextDate) >= ltStartDate Then
         If maNextDate.Month = miSelectedMonth Then
           Exit Do
         End If
@@ -635,12 +635,12 @@ Public Class C_YearlyPattern
     Loop
 
     Dim loDates As New List(Of String)
-    Dim ltEndDate As String = loDate.SortDateString(maEndDate)
-    Dim ltNextDate As String = loDate.SortDateString(maNextDate)
+    Dim ltEndDate As String = loDate.ConvertToSortDate(maEndDate)
+    Dim ltNextDate As String = loDate.ConvertToSortDate(maNextDate)
     Do Until ltNextDate > ltEndDate
       loDates.Add(ltNextDate)
       AdvanceWorkday(miEveryYYears)
-      ltNextDate = loDate.SortDateString(maNextDate)
+      ltNextDate = loDate.ConvertToSortDate(maNextDate)
     Loop
     Return loDates
   End Function
@@ -669,10 +669,10 @@ Public Class C_YearlyPattern
 
     Dim loDate As New C_DateMethods
     Dim ldStart As Date = loDate.GetFirstDateInMonth(maStartDate)
-    Dim ltStartDate As String = loDate.SortDateString(ldStart)
+    Dim ltStartDate As String = loDate.ConvertToSortDate(ldStart)
 
     maNextDate = ldStart
-    Dim ltStartMsg As String = loDate.SortDateString(maStartDate)
+    Dim ltStartMsg As String = loDate.ConvertToSortDate(maStartDate)
     Dim liLoop As Integer = 0
     Do
       Select Case miNth
@@ -681,7 +681,7 @@ Public Class C_YearlyPattern
       Case Else
         maNextDate = loDate.GetNthWeekdayInMonth(maNextDate, liWeekday, miNth)
       End Select
-      If loDate.SortDateString(maNextDate) >= ltStartDate Then
+      If loDate.ConvertToSortDate(maNextDate) >= ltStartDate Then
         If maNextDate.Month = miSelectedMonth Then
           Exit Do
         End If
@@ -691,12 +691,12 @@ Public Class C_YearlyPattern
     Loop
 
     Dim loDates As New List(Of String)
-    Dim ltEndDate As String = loDate.SortDateString(maEndDate)
-    Dim ltNextDate As String = loDate.SortDateString(maNextDate)
+    Dim ltEndDate As String = loDate.ConvertToSortDate(maEndDate)
+    Dim ltNextDate As String = loDate.ConvertToSortDate(maNextDate)
     Do Until ltNextDate > ltEndDate
       loDates.Add(ltNextDate)
       AdvanceOrdinalWeekday(miEveryYYears, liWeekday)
-      ltNextDate = loDate.SortDateString(maNextDate)
+      ltNextDate = loDate.ConvertToSortDate(maNextDate)
     Loop
     Return loDates
   End Function

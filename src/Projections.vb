@@ -112,7 +112,7 @@ Public Class C_Get_Holidays
   End Sub
   Public Function DateIsHoliday(ByVal TheDate As Date) As Boolean
     Dim loDate As New C_DateMethods
-    Dim ltDate As String = loDate.SortDateString(TheDate)
+    Dim ltDate As String = loDate.ConvertToSortDate(TheDate)
     Return moProjectionHolidays.Contains(ltDate)
   End Function
   ''' <summary>
@@ -203,7 +203,7 @@ Public Class C_Get_HolidaysNotPaid
   End Sub
   Public Function DateIsUnpaidHoliday(ByVal TheDate As Date) As Boolean
     Dim loDate As New C_DateMethods
-    Dim ltDate As String = loDate.SortDateString(TheDate)
+    Dim ltDate As String = loDate.ConvertToSortDate(TheDate)
     Return moProjectionHolidaysNotPaid.Contains(ltDate)
   End Function
   ''' <summary>
