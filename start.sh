@@ -6,7 +6,7 @@ set -euo pipefail
 cd "$(dirname "$0")"
 BIN=src/bin/Release
 dotnet build src/YouNeedACashPlan.vbproj -c Release -nologo -clp:ErrorsOnly
-gcc -shared -fPIC -o "$BIN/libDNA.so" stubs/DNA/DNA.c
+gcc -shared -fPIC -o "$BIN/DNA.DLL" stubs/DNA/DNA.c
 dotnet build stubs/WebServer/WebServer.vbproj -c Release -nologo -clp:ErrorsOnly -o /tmp/ycp_webserver
 sed -i 's#https://[^<]*/downloads/#http://127.0.0.1:8765/#' "$BIN/YouNeedACashPlan.exe.config"
 mono /tmp/ycp_webserver/WebServer.exe 8765 stubs/WebServer/files > /tmp/ycp_webserver.log 2>&1 &

@@ -130,10 +130,19 @@ Partial Public Class F_MDIMain
             geAppMode = AppMode.Evaluation
          Case CompileMode.Live
 
-            Dim obj = New C_DNA_Initialization(False)
+            Dim obj As C_DNA_Initialization = Nothing
+            Try
+               obj = New C_DNA_Initialization(False)
+            Catch ex As Exception
+               ' A licence check that fails with an error refuses the start, as a refusal does.
+               Dim oError As New C_DisplayError("Unable to perform security process:" & vbCrLf & vbCrLf & ex.Message, "Error", False)
+               End
+            End Try
 
             If obj.AppCancelled Then
                Application.Exit()
+               ' Under Mono, Application.Exit does not close a form whose handle is being created.
+               End
                Exit Sub
             End If
 

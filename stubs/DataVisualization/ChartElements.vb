@@ -41,6 +41,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             End Get
         End Property
 
+        Friend Function IndexOf(ByVal Item As T) As Integer
+            Return moItems.IndexOf(Item)
+        End Function
+
         Public Sub Add(ByVal Item As T)
             Insert(moItems.Count, Item)
         End Sub
