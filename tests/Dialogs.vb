@@ -1,0 +1,60 @@
+''' <summary>
+''' Answers the windows a job opens (its dialogs and message boxes) while the job runs, the way a
+''' user would: each new form is handed to Respond once, when it has been shown.
+''' </summary>
+Friend Module Dialogs
+
+    ''' <summary>The texts of the message boxes answered during the last Run.</summary>
+    Friend Messages As New List(Of String)
+
+    Friend Sub Run(ByVal Job As Action, ByVal Respond As Action(Of Form))
+        Dim oSeen As New HashSet(Of Form)
+        Dim oTimer As New Timer With {.Interval = 50}
+        Messages.Clear()
+        AddHandler oTimer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If f.Visible AndAlso Not oSeen.Contains(f) AndAlso f.Modal Then
+                        oSeen.Add(f)
+                        If f.GetType().Name = "MessageBoxForm" Then
+                            Messages.Add(MessageText(f))
+                        End If
+                        Respond(f)
+                    End If
+                Next
+            End Sub
+        oTimer.Start()
+        Try
+            Job()
+        Finally
+            oTimer.Stop()
+            oTimer.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Presses the first button of a message box (OK or Yes); closes any other form with Cancel.</summary>
+    Friend Sub Accept(ByVal f As Form)
+        Click(f, "OK", "&OK", "Yes", "&Yes")
+    End Sub
+
+    ''' <summary>Clicks the button whose text is one of Texts (a message box's, or a form's).</summary>
+    Friend Sub Click(ByVal f As Form, ParamArray Texts As String())
+        Dim oButton As Button = AllControls(f).OfType(Of Button)().FirstOrDefault(Function(b) Texts.Contains(b.Text))
+        If oButton Is Nothing Then
+            f.DialogResult = DialogResult.Cancel
+        Else
+            oButton.PerformClick()
+        End If
+    End Sub
+
+    Friend Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    Private Function MessageText(ByVal f As Form) As String
+        Dim oField As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If oField Is Nothing Then Return f.Text
+        Return CStr(oField.GetValue(f))
+    End Function
+
+End Module
