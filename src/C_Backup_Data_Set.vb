@@ -64,7 +64,7 @@ Public Class C_Backup_Data_Set
         Using originalFileStream As FileStream = fileToCompress.OpenRead()
             ' Hidden files are opened but not copied.
             If (File.GetAttributes(fileToCompress.FullName) And FileAttributes.Hidden) <> FileAttributes.Hidden Then
-                TheOriginalFileName = fileToCompress.FullName.Substring(fileToCompress.FullName.LastIndexOf("\") + 1)
+                TheOriginalFileName = fileToCompress.Name
                 ' The backup name is the original name plus ".gz". File.Create overwrites an
                 ' earlier backup of the same name.
                 Using compressedFileStream As FileStream = File.Create(mtBackupFolder & "\" & TheOriginalFileName & ".gz")

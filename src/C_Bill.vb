@@ -509,7 +509,7 @@ Public Class C_Bill
 
 			' A new C_Ledgers is built from the ledgers path on every read. The ledger is found by
 			' this bill's Key, not by LinkLedgerKey.
-			toLedger = New C_Ledgers(gtApp_Ledgers_Path).Item(Key)
+			toLedger = New C_Ledgers(gtApp_Ledgers_Path).ItemByParentKey(Key)
 			Return toLedger.CurrentBalance
 		End Get
 	End Property

@@ -211,7 +211,7 @@ Public Class C_ListviewMethods
     ''' UseItemStyleForSubItems must be False, or Windows Forms ignores the per-subitem colours set
     ''' below.
     ''' </summary>
-    Public Sub SetBackcolor(ByRef LVItem As ListViewItem, ByVal BackColor As System.Drawing.Color)
+    Public Sub SetBackcolor(ByVal LVItem As ListViewItem, ByVal BackColor As System.Drawing.Color)
         LVItem.UseItemStyleForSubItems = False
         For indx As Integer = 0 To LVItem.SubItems.Count - 1
             LVItem.SubItems(indx).BackColor = BackColor

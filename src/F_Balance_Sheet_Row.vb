@@ -150,6 +150,8 @@ Public Class F_Balance_Sheet_Row
 
         oNetWorthRows.Add(oNetWorthRow)
         oNetWorthRows.Save()
+        ' The page rebuild then records today's net worth in the history.
+        gbUpdatedBalanceSheet = True
 
         Return True
 

@@ -110,7 +110,8 @@ Public Class F_Chart_Outgo
     End Property
     ''' <summary>
     ''' The row totals of the projection, one slice each. A pie shows the parts of a whole, so a
-    ''' total of zero or less gets no slice (Remaining is 0 for the outgo-only charts).
+    ''' total of zero or less gets no slice (Remaining is 0 for the outgo-only charts). Available is
+    ''' the whole the other totals divide, not a slice of it.
     ''' </summary>
     Public Sub SetSubtotals(ByVal Available As Decimal, ByVal SpendingMoney As Decimal, ByVal Bills As Decimal,
                             ByVal CreditCards As Decimal, ByVal SpecialFocus As Decimal, ByVal Savings As Decimal,

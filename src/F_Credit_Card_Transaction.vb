@@ -573,7 +573,7 @@ Public Class F_Credit_Card_Transaction
                 ' Set the amounts to negative/positive depending on the
                 ' transaction type
                 leType = CType([Enum].Parse(GetType(LedgerTransType),
-                                                cmbType.Text),
+                                                cmbType.Text.Replace(" ", "")),
                                LedgerTransType)
 
                 ' Make sure that any refund is stored as negative

@@ -174,7 +174,7 @@ Public Class F_Description_History
                 lmListviewItem.SubItems(0).Text = tText(0)
                 lmListviewItem.SubItems.Add(tText(1))
                 lmListviewItem.SubItems.Add(tText(2))
-                lmListviewItem.SubItems.Add(CType(Convert.ToInt32(tText(3)), M_Enums.LedgerTransType).ToString)
+                lmListviewItem.SubItems.Add(New C_StringMethods().SplitEnumName(CType(Convert.ToInt32(tText(3)), M_Enums.LedgerTransType).ToString))
                 lmListviewItem.Tag = tText(4)
                 lvwHistory.Items.Add(lmListviewItem)
                 ' Only the first row whose description starts with the caller's Description is

@@ -106,8 +106,8 @@ Public Class F_DoublingTime
                         ' or about 13.86 years.
                         fAnswer = Math.Log(2) / fValue
                     Else
-                        ' ...Otherwise, it's Log(2)/Log(1 + Rate)
-                        fAnswer = Math.Log(2) / Math.Log(1 + fValue)
+                        ' ...Otherwise, it's Log(2)/(n * Log(1 + Rate/n)) for n compoundings a year
+                        fAnswer = Math.Log(2) / (fIntervals * Math.Log(1 + fValue / fIntervals))
                     End If
             End Select
         Catch ex As Exception

@@ -333,7 +333,7 @@ Public Class C_MonthlyPattern
   Private Function GetOrdinalWeekday(ByVal DayIndex As Integer) As List(Of String)
     Dim liWeekday As Integer
     Try
-      ' OrdinalSelection minus 2 gives the weekday number. Only results 0 to 6 produce dates; any
+      ' OrdinalSelection minus 2 gives the weekday number. Only results 1 to 7 produce dates; any
       ' other selection returns an empty list.
       liWeekday = meOrdinalSelection - 2
     Catch exAll As Exception
@@ -362,7 +362,7 @@ Public Class C_MonthlyPattern
     Loop
 
     Select Case liWeekday
-    Case 0 To 6
+    Case 1 To 7
       Select Case meMonthlyProgression
       Case M_Enums.MonthlyProgression.EveryNMonths
         Return GetOrdinalWeekdayEveryNMonths(liWeekday, DayIndex)
@@ -660,9 +660,8 @@ Public Class C_YearlyPattern
   Private Function GetOrdinalWeekday() As List(Of String)
     Dim liWeekday As Integer
     Try
-      ' For the yearly pattern, the weekday number is OrdinalSelection minus 3, not minus 2 as in
-      ' the monthly pattern.
-      liWeekday = meOrdinalSelection - 3
+      ' OrdinalSelection minus 2 gives the weekday number (1 = Sunday), as in the monthly pattern.
+      liWeekday = meOrdinalSelection - 2
     Catch exAll As Exception
       Return New List(Of String)
     End Try

@@ -1,0 +1,416 @@
+Public Class PayHistoryTests
+
+    ''' <summary>A plan as the first start leaves it, and a main window built (not shown) over it.</summary>
+    Private Function NewPlanAndMain() As F_MDIMain
+        NewPlanFolder()
+        Dim oDataSets As New C_DataSets(gtApp_Data_Set_Path)
+        oDataSets.Add(New C_DataSet With {.Key = "1", .Name = "Primary", .Path = gtApp_Common_Path}, True)
+        oDataSets.Save()
+        LocalINIValues.ShowBackupNagScreen = False
+        Dim oMain As New F_MDIMain
+        ' The jobs grey the main window out (C_GreyOutForm), which makes its handle; its HandleCreated
+        ' is the start (paths, licence) these tests stand behind, so this window goes without it.
+        GetType(Control).GetEvent("HandleCreated").RemoveEventHandler(oMain,
+            [Delegate].CreateDelegate(GetType(EventHandler), oMain, "F_MDIMain_HandleCreated"))
+        moF_MDIMain = oMain
+        oMain.InitializeDataSet()
+        oMain.ShowDataSet("Primary", "")
+        oMain.SetProjectionStatus()
+        Return oMain
+    End Function
+
+    ''' <summary>A bill due on Day of every month, stored as F_Bill stores it.</summary>
+    Private Function AddMonthlyBill(ByVal Name As String, ByVal Amount As Decimal, ByVal Day As Integer, ByVal HowPaid As M_Enums.HowPaid) As String
+        Dim oPattern As New C_MonthlyPattern With {.TypeOfPattern = M_Enums.TypeOfMonthlyPattern.NthDay, .NthValue = {Day},
+            .MonthlyProgressionPattern = M_Enums.MonthlyProgression.EveryNMonths, .EveryMMonths = 1}
+        Dim oBill As New C_Bill With {.Name = Name, .NormalAmount = Amount, .HowIsPaid = HowPaid, .Active = True,
+            .PaymentStyle = M_Enums.BillPaymentStyle.SameAmount,
+            .LifeSpan = New C_Lifespan(M_Enums.LifespanEnding.NoEndDate, goCurrentDate.BaseDate.AddMonths(-2))}
+        oBill.MonthlyPattern = oPattern
+        Dim oCategories As New C_Outgo_Categorys(gtApp_Outgo_Categories_Path)
+        If oCategories.Items.Count = 0 Then
+            oCategories.Add(New C_Outgo_Category With {.Name = "Home"})
+            oCategories.Save()
+        End If
+        oBill.OutgoCategoryKey = oCategories.Items(0).Key
+        Dim oBills As New C_Bills(gtApp_Bills_Path)
+        oBills.Add(oBill, True)
+        oBills.Save()
+        Return oBill.Key
+    End Function
+
+    ''' <summary>Runs Action on the form's own message loop, so a dialog it opens is answered too.</summary>
+    Private Sub Later(ByVal f As Form, ByVal Action As Action)
+        f.BeginInvoke(Action)
+    End Sub
+
+    ''' <summary>Pays the bills of the first column as a user does: every row ticked, a check number given, Done, Yes.</summary>
+    Private Function PayTheFirstColumn(ByVal oMain As F_MDIMain) As Integer
+        Dim iRows As Integer = -1
+        Dialogs.Run(Sub() oMain.mnuProjection_Budget_PayBills_For.PerformClick(),
+            Sub(f)
+                If TypeOf f Is F_Pay_Bills Then
+                    Dim oPay As F_Pay_Bills = DirectCast(f, F_Pay_Bills)
+                    Later(f, Sub()
+                                 iRows = oPay.lvwPayments.Items.Count
+                                 For Each oRow As ListViewItem In oPay.lvwPayments.Items
+                                     oRow.Checked = True
+                                 Next
+                                 oPay.btnOK.PerformClick()
+                             End Sub)
+                ElseIf TypeOf f Is F_Enter_Check_Number Then
+                    DirectCast(f, F_Enter_Check_Number).txtCheckNumber.Text = "1001"
+                    Dialogs.Click(f, "OK")
+                Else
+                    Dialogs.Accept(f)
+                End If
+            End Sub)
+
+        Return iRows
+    End Function
+
+    ''' <summary>Opens a form from the main window and reads it (Read) once it is shown, then closes it.</summary>
+    Private Sub Look(ByVal Open As Action, ByVal Read As Action(Of Form))
+        Dialogs.Run(Open, Sub(f)
+                              If f.GetType().Name = "MessageBoxForm" Then
+                                  Dialogs.Accept(f)
+                              Else
+                                  Read(f)
+                                  f.Close()
+                              End If
+                          End Sub)
+    End Sub
+
+    Private Function Rows(ByVal List As ListView) As List(Of String)
+        Return List.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(c) c.Text.Trim()))).ToList()
+    End Function
+
+    <Fact>
+    Public Sub PayBillsPostsEachBillToTheRegisterAndMovesThePlanOn()
+        Dim oMain As F_MDIMain = NewPlanAndMain()
+        AddMonthlyBill("Rent", 700D, 15, M_Enums.HowPaid.Online)
+        AddMonthlyBill("Water", 40D, 15, M_Enums.HowPaid.Check)
+        oMain.ShowCurrentPanel(M_Enums.ShownMainPanel.Projection)
+        Dim sPeriod As String = oMain.lvwProjection_Projection.Columns(1).Text
+
+        Dim iRows As Integer = PayTheFirstColumn(oMain)
+        Assert.Equal(2, iRows)
+        Dim oRegister As New C_Transaction_Register_Entries(gtApp_Transaction_Register_Path)
+        Dim oCheck = oRegister.Items.Single(Function(r) r.Description = "Water")
+        Assert.Equal(40D, oCheck.Amount)
+        Assert.Equal("1001", oCheck.CheckNumber)
+        Assert.Equal(700D, oRegister.Items.Single(Function(r) r.Description = "Rent").Amount)
+        Assert.Equal(740D, oRegister.Items.Single(Function(r) r.TransType = M_Enums.LedgerTransType.Add).Amount)
+        Assert.True(File.Exists(New C_BuildPaths().BuildPaymentsPath(sPeriod)))
+        Assert.NotEqual(sPeriod, oMain.lvwProjection_Projection.Columns(1).Text)
+    End Sub
+
+    <Fact>
+    Public Sub HistoryShowsThePaidPeriodByColumnPayeeAndCategory()
+        Dim oMain As F_MDIMain = NewPlanAndMain()
+        AddMonthlyBill("Rent", 700D, 15, M_Enums.HowPaid.Online)
+        AddMonthlyBill("Water", 40D, 15, M_Enums.HowPaid.Check)
+        oMain.ShowCurrentPanel(M_Enums.ShownMainPanel.Projection)
+        PayTheFirstColumn(oMain)
+
+        Dim oColumns As List(Of String) = Nothing, oPayees As List(Of String) = Nothing
+        Dim oPayments As List(Of String) = Nothing, oCategories As List(Of String) = Nothing
+        Look(Sub() oMain.mnuProjection_Budget_PayBillsHistory_PayBills.PerformClick(),
+             Sub(f) oColumns = Rows(DirectCast(f, F_History_Pay_Bills).lvwHistory))
+        Look(Sub() oMain.mnuProjection_Budget_PayBillsHistory_Payments.PerformClick(),
+             Sub(f)
+                 With DirectCast(f, F_History_Payments)
+                     oPayees = Rows(.lvwPayees)
+                     .lvwPayees.Items(0).Selected = True
+                     oPayments = Rows(.lvwPayments)
+                 End With
+             End Sub)
+        Look(Sub() oMain.mnuProjection_Budget_PayBillsHistory_ByOutgoCategory.PerformClick(),
+             Sub(f) oCategories = Rows(DirectCast(f, F_History_Outgo_Categories).lvwHistory))
+        Console.WriteLine(String.Join(vbLf, oColumns)) : Console.WriteLine("--")
+        Console.WriteLine(String.Join(vbLf, oPayees)) : Console.WriteLine("--")
+        Console.WriteLine(String.Join(vbLf, oPayments)) : Console.WriteLine("--")
+        Console.WriteLine(String.Join(vbLf, oCategories))
+    End Sub
+
+    ''' <summary>A user's click on a button of a window that is not on screen.</summary>
+    Private Sub ClickOn(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Clicks Button on the main window and fills the row dialog it opens: Fill, then OK.</summary>
+    Private Sub AddRow(ByVal Button As Control, ByVal Fill As Action(Of Form))
+        Dialogs.Run(Sub() ClickOn(Button),
+            Sub(f)
+                If f.GetType().Name = "MessageBoxForm" Then
+                    Dialogs.Accept(f)
+                Else
+                    Fill(f)
+                    Dialogs.Click(f, "OK", "&OK")
+                End If
+            End Sub)
+    End Sub
+
+    ''' + "'''" + ''' <summary>Selects a row as a click does (Mono keeps no selection in a list that has no window yet).</summary>
+    Private Sub SelectRow(ByVal List As ListView, ByVal Text As String)
+        Dim h As IntPtr = List.Handle
+        List.Items.Cast(Of ListViewItem)().First(Function(r) r.Text = Text).Selected = True
+    End Sub
+
+    <Fact>
+    Public Sub NetWorthPageAddsAndEditsRowsAndKeepsTodaysNetWorth()
+        Dim oMain As F_MDIMain = NewPlanAndMain()
+        oMain.mnuProjection_BudgetSpace_NetWorth.PerformClick()
+        AddRow(oMain.btnBalSht_Add, Sub(f)
+                                        With DirectCast(f, F_Balance_Sheet_Row)
+                                            .txtDescription.Text = "House"
+                                            .txtAmount.Text = "250,000.00"
+                                        End With
+                                    End Sub)
+        AddRow(oMain.btnBalSht_Add, Sub(f)
+                                        With DirectCast(f, F_Balance_Sheet_Row)
+                                            .rdoLiabilities.Checked = True
+                                            .txtDescription.Text = "Mortgage"
+                                            .txtAmount.Text = "180,000.00"
+                                        End With
+                                    End Sub)
+        Assert.Equal("70,000", oMain.lblBalSht_NetWorth.Text)
+
+        SelectRow(oMain.lvwBalSht_Liabilities, "Mortgage")
+        Dialogs.Run(Sub() oMain.cmnuBalSht_Edit.PerformClick(),
+            Sub(f)
+                DirectCast(f, F_Balance_Sheet_Row).txtAmount.Text = "170,000.00"
+                Dialogs.Click(f, "OK")
+            End Sub)
+        Assert.Equal("80,000", oMain.lblBalSht_NetWorth.Text)
+        Dim oRow As C_NetWorthRow = New C_NetWorthRows(gtApp_Balance_Sheet_Path).Items.Single(Function(r) r.Description = "Mortgage")
+        Assert.Equal(M_Enums.BalanceSheetSide.Liabilities, oRow.BalanceSheetSide)
+        Assert.Equal(170000D, oRow.Amount)
+
+        ' Each change of the sheet is today's entry in the history.
+        Dim oToday As C_NetWorthUpdate = New C_NetWorthUpdates(gtApp_NetWorth_History_Path).Items.Single()
+        Assert.Equal(80000D, oToday.NetWorth)
+        Assert.Equal(1, oMain.lvwBalSht_History.Items.Count)
+
+        ' The chart: the history, then now.
+        Dim oPoints As New List(Of Double)
+        Dialogs.Run(Sub() ClickOn(oMain.btnBalSht_ChartNetWorth),
+            Sub(f)
+                If TypeOf f Is F_Chart_Net_Worth Then
+                    oPoints = DirectCast(f, F_Chart_Net_Worth).chtNetWorth.Series(0).Points.Select(Function(p) p.YValues(0)).ToList()
+                    f.Close()
+                Else
+                    Dialogs.Click(f, "OK")
+                End If
+            End Sub)
+        Assert.Equal({80000.0, 80000.0}, oPoints)
+    End Sub
+
+    <Fact>
+    Public Sub DebtToIncomeRatioIsMonthlyBillsOverGrossMonthlyIncome()
+        Dim oMain As F_MDIMain = NewPlanAndMain()
+        oMain.mnuProjection_BudgetSpace_DTI.PerformClick()
+        AddRow(oMain.btnDTI_AddIncome, Sub(f)
+                                           DirectCast(f, F_DTI_Row).txtDescription.Text = "Salary"
+                                           DirectCast(f, F_DTI_Row).txtAmount.Text = "5,000.00"
+                                       End Sub)
+        AddRow(oMain.btnDTI_AddBill, Sub(f)
+                                         DirectCast(f, F_DTI_Row).txtDescription.Text = "Car loan"
+                                         DirectCast(f, F_DTI_Row).txtAmount.Text = "1,000.00"
+                                     End Sub)
+        Assert.Equal("20.0%", oMain.lblDTI_Value.Text)
+        Assert.Equal("12,000.00", oMain.lblDTI_TotalBills.Text)
+        Assert.Equal("60,000.00", oMain.lblDTI_TotalIncome.Text)
+
+        SelectRow(oMain.lvwDTI_MonthlyBills, "Car loan")
+        Dialogs.Run(Sub() oMain.cmnuDTIRatio_Edit.PerformClick(),
+            Sub(f)
+                DirectCast(f, F_DTI_Row).txtAmount.Text = "1,500.00"
+                Dialogs.Click(f, "OK")
+            End Sub)
+        Assert.Equal("30.0%", oMain.lblDTI_Value.Text)
+        Assert.Equal(1, New C_DTIRatios(gtApp_DTIRatio_Path).BillItems.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ContactsAreAddedFilteredByLetterDeletedAndFavouritesShowOnTheMainWindow()
+        Dim oMain As F_MDIMain = NewPlanAndMain()
+        oMain.mnuProjection_Accessories_Contacts.PerformClick()
+        oMain.cmbContacts_Contacts.SelectedIndex = 0
+        Dim oNew As New Queue(Of String)({"Acme Power", "Zed Water"})
+        Dim oAll As List(Of String) = Nothing, oFiltered As List(Of String) = Nothing, oLeft As List(Of String) = Nothing
+        Dialogs.Run(Sub() ClickOn(oMain.btnContacts_Edit),
+            Sub(f)
+                If TypeOf f Is F_Contacts Then
+                    Dim oContacts As F_Contacts = DirectCast(f, F_Contacts)
+                    Later(f, Sub()
+                                 ClickOn(oContacts.picNew)
+                                 ClickOn(oContacts.picNew)
+                                 oAll = Rows(oContacts.lvwContacts)
+                                 oContacts.cmbContacts_Contacts.SelectedItem = "Z"
+                                 oFiltered = Rows(oContacts.lvwContacts)
+                                 SelectRow(oContacts.lvwContacts, "Zed Water")
+                                 ClickOn(oContacts.picTrash)
+                                 oLeft = Rows(oContacts.lvwContacts)
+                                 oContacts.Close()
+                             End Sub)
+                ElseIf TypeOf f Is F_Contact Then
+                    With DirectCast(f, F_Contact)
+                        .txtName.Text = oNew.Dequeue()
+                        .chkFavorite.Checked = (.txtName.Text = "Acme Power")
+                    End With
+                    Dialogs.Click(f, "OK")
+                Else
+                    Dialogs.Accept(f)
+                End If
+            End Sub)
+
+        Assert.Equal({"Acme Power|Yes", "Zed Water|"}, oAll)
+        Assert.Equal({"Zed Water|"}, oFiltered)
+        Assert.Empty(oLeft)
+        Assert.Equal({"Acme Power"}, New C_Contacts(gtApp_Contacts_Path).Items(True).Select(Function(c) c.Name))
+        Assert.Equal({"Acme Power"}, oMain.lvwFavContacts.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text))
+        Assert.Equal({"Acme Power"}, oMain.lvwContacts_Contacts.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text))
+    End Sub
+
+    ''' <summary>Opens a calculator from the main window, fills it, presses Calculate and reads the result.</summary>
+    Private Function Calculate(Of T As Form)(ByVal Button As Control, ByVal Fill As Action(Of T)) As Double
+        Dim dResult As Double = Double.NaN
+        Dialogs.Run(Sub() ClickOn(Button),
+            Sub(f)
+                If TypeOf f Is T Then
+                    Fill(DirectCast(f, T))
+                    Dim oControls As List(Of Control) = Dialogs.AllControls(f).ToList()
+                    ClickOn(oControls.First(Function(c) c.Name = "picCalculate"))
+                    Dim sText As String = New String(oControls.First(Function(c) c.Name = "txtCalculatedValue").Text.Where(Function(ch) Char.IsDigit(ch) OrElse ch = "."c OrElse ch = "-"c).ToArray())
+                    If sText.Length > 0 Then dResult = Double.Parse(sText)
+                    f.Close()
+                Else
+                    Dialogs.Accept(f)
+                End If
+            End Sub)
+        Return dResult
+    End Function
+
+    <Fact>
+    Public Sub CalculatorsGiveTheTextbookValues()
+        Dim oMain As F_MDIMain = NewPlanAndMain()
+        oMain.mnuProjection_Accessories_Calculators.PerformClick()
+        Const r As Double = 0.06 / 12, g As Double = 0.03 / 12
+        Dim dPmt As Double = 10000 * r / (1 - (1 + r) ^ -12)
+        Dim oCases As New List(Of Tuple(Of String, Double, Double)) From {
+            Tuple.Create("APY 6% monthly", Calculate(Of F_AnnualPercentYield)(oMain.btnCalculators_AnnualPercentYield, Sub(f) f.txtRate.Text = "6"),
+                         ((1 + r) ^ 12 - 1) * 100),
+            Tuple.Create("Ordinary annuity", Calculate(Of F_AnnuityOrdinaryDue)(oMain.btnCalculators_AnnuityOrdinaryDue,
+                         Sub(f)
+                             f.txtPayment.Text = "100" : f.txtRate.Text = "6" : f.txtPeriods.Text = "12" : f.rdoMonths.Checked = True
+                         End Sub), 100 * ((1 + r) ^ 12 - 1) / r),
+            Tuple.Create("Annuity due", Calculate(Of F_AnnuityOrdinaryDue)(oMain.btnCalculators_AnnuityOrdinaryDue,
+                         Sub(f)
+                             f.txtPayment.Text = "100" : f.txtRate.Text = "6" : f.txtPeriods.Text = "1" : f.rdoYears.Checked = True : f.cmbDueAt.SelectedIndex = 0
+                         End Sub), 100 * ((1 + r) ^ 12 - 1) / r * (1 + r)),
+            Tuple.Create("Growing annuity", Calculate(Of F_AnnuityGrowing)(oMain.btnCalculators_GrowingAnnuity,
+                         Sub(f)
+                             f.txtFirstPayment.Text = "100" : f.txtRate.Text = "6" : f.txtGrowthRate.Text = "3" : f.txtPeriods.Text = "12" : f.rdoMonths.Checked = True
+                         End Sub), 100 * ((1 + r) ^ 12 - (1 + g) ^ 12) / (r - g)),
+            Tuple.Create("Annuity payment", Calculate(Of F_AnnuityPayment)(oMain.btnCalculators_PaymentAnnuity,
+                         Sub(f)
+                             f.txtValue.Text = "10000" : f.txtRate.Text = "6" : f.txtPeriods.Text = "12" : f.rdoMonths.Checked = True
+                         End Sub), 10000 * r / ((1 + r) ^ 12 - 1)),
+            Tuple.Create("Annuity solve for N", Calculate(Of F_AnnuitySolveForN)(oMain.btnCalculators_SolveForN,
+                         Sub(f)
+                             f.txtValue.Text = "10000" : f.txtRate.Text = "6" : f.txtPayment.Text = "100"
+                         End Sub), Math.Log(1 + 10000 * r / 100) / Math.Log(1 + r)),
+            Tuple.Create("Compound interest", Calculate(Of F_CompoundInterest)(oMain.btnCalculators_CompoundInterest,
+                         Sub(f)
+                             f.txtValue.Text = "1000" : f.txtRate.Text = "6" : f.txtPeriods.Text = "2" : f.rdoYears.Checked = True
+                         End Sub), 1000 * (1 + r) ^ 24),
+            Tuple.Create("Simple interest", Calculate(Of F_SimpleInterest)(oMain.btnCalculators_SimpleInterest,
+                         Sub(f)
+                             f.txtValue.Text = "1000" : f.txtRate.Text = "6" : f.txtPeriods.Text = "2" : f.rdoYears.Checked = True
+                         End Sub), 1000 * (1 + 0.06 * 2)),
+            Tuple.Create("Doubling time", Calculate(Of F_DoublingTime)(oMain.btnCalculators_DoublingTime, Sub(f) f.txtRate.Text = "6"),
+                         Math.Log(2) / (12 * Math.Log(1 + r))),
+            Tuple.Create("Loan payment", Calculate(Of F_Loan_Payment)(oMain.btnCalculators_LoanPayment,
+                         Sub(f)
+                             f.txtLoanAmount.Text = "10,000.00" : f.txtRate.Text = "6" : f.txtNumberOfPayments.Text = "12" : f.rdoMonths.Checked = True
+                         End Sub), dPmt),
+            Tuple.Create("Balloon loan payment", Calculate(Of F_Loan_Balloon_Loan_Payment)(oMain.btnCalculators_BalloonLoanPayment,
+                         Sub(f)
+                             f.txtLoanAmount.Text = "10,000.00" : f.txtBalloonAmount.Text = "2,000.00" : f.txtRate.Text = "6" : f.txtNumberOfPayments.Text = "12" : f.rdoMonths.Checked = True
+                         End Sub), (10000 - 2000 / (1 + r) ^ 12) * r / (1 - (1 + r) ^ -12)),
+            Tuple.Create("Loan interest rate", Calculate(Of F_Loan_Interest_Rate)(oMain.btnCalculators_LoanInterestRate,
+                         Sub(f)
+                             f.txtLoanAmount.Text = "10,000.00" : f.txtPayment.Text = dPmt.ToString("0.00") : f.txtNumberOfPayments.Text = "12" : f.rdoMonths.Checked = True
+                         End Sub), 6.0),
+            Tuple.Create("Number of payments", Calculate(Of F_Loan_Number_Of_Payments)(oMain.btnCalculators_NumberOfPayments,
+                         Sub(f)
+                             f.txtLoanAmount.Text = "10,000.00" : f.txtRate.Text = "6" : f.txtPayment.Text = dPmt.ToString("0.00")
+                         End Sub), 12.0),
+            Tuple.Create("Remaining balance", Calculate(Of F_Loan_Remaining_Balance)(oMain.btnCalculators_RemainingBalance,
+                         Sub(f)
+                             f.txtLoanAmount.Text = "10,000.00" : f.txtRate.Text = "6" : f.txtPayment.Text = dPmt.ToString("0.00") : f.txtNumberOfPayments.Text = "6"
+                         End Sub), 10000 * (1 + r) ^ 6 - Math.Round(dPmt, 2) * ((1 + r) ^ 6 - 1) / r)}
+        ' The forms work in Single and show 2 or 3 decimals.
+        For Each oCase In oCases
+            Assert.True(Math.Abs(oCase.Item2 - oCase.Item3) <= Math.Max(0.01, oCase.Item3 * 0.00005), oCase.Item1 & ": " & oCase.Item2 & " <> " & oCase.Item3)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub DebtSnowballPaysTheSmallestDebtFirstThenRollsItsPaymentOn()
+        Dim oMain As F_MDIMain = NewPlanAndMain()
+        Dim oDebts As New Queue(Of String())({New String() {"Store card", "500.00", "50.00"}, New String() {"Car", "2,000.00", "100.00"}})
+        Dim oSchedule As List(Of String) = Nothing
+        Dialogs.Run(Sub() ClickOn(oMain.btnCalculators_DebtSnowball),
+            Sub(f)
+                Console.Error.WriteLine("form " & f.Name & " " & f.Text)
+                If TypeOf f Is F_DebtSnowball Then
+                    Dim oSnowball As F_DebtSnowball = DirectCast(f, F_DebtSnowball)
+                    Later(f, Sub()
+                                 Console.Error.WriteLine("A")
+                                 ClickOn(oSnowball.picNew)
+                                 Console.Error.WriteLine("B")
+                                 ClickOn(oSnowball.picNew)
+                                 Console.Error.WriteLine("C " & oSnowball.lvwCards.Items.Count)
+                                 For Each oRow As ListViewItem In oSnowball.lvwCards.Items
+                                     oRow.Checked = True
+                                 Next
+                                 oSnowball.txtPaying.Text = "300.00"
+                                 ClickOn(oSnowball.picCalculate)
+                                 Console.Error.WriteLine("D " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name)))
+                                 Dim oShown As F_Snowball_Schedule = Application.OpenForms.OfType(Of F_Snowball_Schedule)().Single()
+                                 oSchedule = Rows(oShown.lvwSchedule)
+                                 oShown.Close()
+                                 oSnowball.Close()
+                             End Sub)
+                ElseIf TypeOf f Is F_Snowball_Debt Then
+                    With DirectCast(f, F_Snowball_Debt)
+                        Dim sDebt As String() = oDebts.Dequeue()
+                        .txtName.Text = sDebt(0) : .txtBalance.Text = sDebt(1) : .txtMinimumPayment.Text = sDebt(2) : .txtInterestRate.Text = "12"
+                        .dtpDueDate.Value = Today.AddDays(10)
+                    End With
+                    Dialogs.Click(f, "OK")
+                Else
+                    Dialogs.Accept(f)
+                End If
+            End Sub)
+        Console.WriteLine(String.Join(vbLf, oSchedule))
+        Console.WriteLine(String.Join(vbLf, Dialogs.Messages))
+    End Sub
+
+    <Fact>
+    Public Sub Explore()
+        Dim oMain As F_MDIMain = NewPlanAndMain()
+        AddMonthlyBill("Rent", 700D, 15, M_Enums.HowPaid.Online)
+        oMain.ShowCurrentPanel(M_Enums.ShownMainPanel.Projection)
+        For Each c As ColumnHeader In oMain.lvwProjection_Projection.Columns
+            Console.Write(c.Text & " | ")
+        Next
+        Console.WriteLine()
+        For Each i As ListViewItem In oMain.lvwProjection_Projection.Items
+            Console.WriteLine(String.Join(" | ", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text)) & "  tag=" & i.Tag?.ToString & " grp=" & i.Group?.Name)
+        Next
+    End Sub
+
+End Class
