@@ -111,6 +111,7 @@ Public Class F_Chart_Outgo
     ''' <summary>
     ''' The row totals of the projection, one slice each. A pie shows the parts of a whole, so a
     ''' total of zero or less gets no slice (Remaining is 0 for the outgo-only charts). Available is
+    ''' the whole the other totals share, not a slice of it. Available is
     ''' the whole the other totals divide, not a slice of it.
     ''' </summary>
     Public Sub SetSubtotals(ByVal Available As Decimal, ByVal SpendingMoney As Decimal, ByVal Bills As Decimal,
@@ -125,7 +126,7 @@ Public Class F_Chart_Outgo
             .Series.Clear()
             .Titles.Clear()
         End With
-        For i As Integer = 0 To lcTotals.GetUpperBound(0)
+        For i As Integer = 1 To lcTotals.GetUpperBound(0)
             If lcTotals(i) > 0 Then
                 loArray.AddStringToArray(xValues, ltNames(i))
                 loArray.AddDecimalToArray(yValues, lcTotals(i))

@@ -358,7 +358,6 @@ Public Class F_DebtSnowball
 
             'line below in March 2021 change
             If lcLastBalance < 0 Then
-                liLastCardMos -= 1
                 lcFinalAmount += lcLastBalance
                 lcLastBalance = 0
             Else
@@ -527,7 +526,6 @@ Public Class F_DebtSnowball
 
             'line below in March 2021 change
             If lcLastBalance < 0 Then
-                liLastCardMos -= 1
                 lcFinalAmount += lcLastBalance
                 lcLastBalance = 0
             Else

@@ -254,7 +254,7 @@ Public Class F_Delete_History
     Private Sub DeletePayBillsData()
         Dim strLastDateToKeep As String = New C_DateMethods().ConvertToSortDate(maThresholdDate)
         miCounter = 0
-        Dim strDirPath As String = gtApp_Common_Path
+        Dim strDirPath As String = gtApp_Data_Folder
         Dim oDirInfo As New IO.DirectoryInfo(strDirPath)
         Dim oBuildPaths As New C_BuildPaths
         Dim strFilePrefix As String = oBuildPaths.PaymentsFilePrefix()

@@ -274,6 +274,9 @@ Partial Public Class F_Income
             End If
         End If
 
+        ' An edited income starts from the lists the user left checked, not the stored ones.
+        loIncome.Holidays = New List(Of String)
+        loIncome.UnpaidHolidays = New List(Of String)
         For Each holiday As C_Holiday In Me.clbHolidays.CheckedItems()
             loIncome.AddHoliday(holiday.Key)
         Next

@@ -608,7 +608,10 @@ Partial Public Class F_MDIMain
           lvwProjection_Projection.Items.Add(lT)
           If AddToTempListview Then
             ' A clone is added, because a ListViewItem cannot belong to two ListViews at once.
-            moTempListview.Items.Add(lT.Clone)
+            ' Mono's Clone leaves out the Group that AddProjectionSavings reads, so it is copied.
+            Dim lTClone As ListViewItem = CType(lT.Clone, ListViewItem)
+            lTClone.Group = lT.Group
+            moTempListview.Items.Add(lTClone)
           End If
       End Select
     End If

@@ -135,6 +135,11 @@ Partial Public Class F_MDIMain
 
    Public Sub New()
        InitializeComponent()
+       ' Mono's ContextMenuStrip(IContainer) does not add the strip to components, where Load looks
+       ' for the help menus to fill.
+       For Each oField As Reflection.FieldInfo In GetType(F_MDIMain).GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+           If oField.FieldType Is GetType(ContextMenuStrip) AndAlso oField.GetValue(Me) IsNot Nothing Then components.Add(CType(oField.GetValue(Me), ContextMenuStrip))
+       Next
    End Sub
 
    <System.Diagnostics.DebuggerNonUserCode()>

@@ -1,13 +1,6 @@
 Imports System.Reflection
 
 Public Class CreditCardTests
-    Implements IDisposable
-
-    ' The forms a test leaves are let go while the display is still there.
-    Public Sub Dispose() Implements IDisposable.Dispose
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
-    End Sub
 
     ' The main window, made as the program makes it but never shown (its HandleCreated checks the licence).
     Private Shared Function NewMain() As F_MDIMain
@@ -20,15 +13,10 @@ Public Class CreditCardTests
         Return oMain
     End Function
 
-    ' A user's click on a control (buttons, picture boxes, links), or a call of a form's own handler.
+    ' A user's click on a control (buttons and picture boxes alike).
     Private Shared Sub ClickOn(ByVal c As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
-
-    Private Shared Sub CallHandler(ByVal o As Object, ByVal Name As String)
-        o.GetType().GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(o, {o, EventArgs.Empty})
-    End Sub
-
 
     Private Shared Function AddCategory(ByVal Name As String) As String
         Dim oCategories As New C_Outgo_Categorys(gtApp_Outgo_Categories_Path)
@@ -102,6 +90,43 @@ Public Class CreditCardTests
         If oErrors.Count > 0 Then Throw New AggregateException(oErrors)
         Return oActivity
     End Function
+
+    <Fact>
+    Public Sub AddACardWithAPhysicalCard()
+        NewPlanFolder()
+        NewMain()
+        ' As btnCreditCards_Add does.
+        Dialogs.Run(Sub() Call New F_Credit_Card With {.Mode = M_Enums.EventMode.NewEvent}.ShowDialog(),
+            Sub(f)
+                f.BeginInvoke(Sub()
+                    If TypeOf f Is F_Credit_Card Then
+                        Dim ofrm = DirectCast(f, F_Credit_Card)
+                        ofrm.txtCardName.Text = "Visa"
+                        ofrm.txtCompanyName.Text = "Big Bank"
+                        ClickOn(ofrm.picCards_New)
+                        ClickOn(ofrm.btnDone)
+                    ElseIf TypeOf f Is F_Credit_Card_Card Then
+                        Dim ofrm = DirectCast(f, F_Credit_Card_Card)
+                        ofrm.txtAccountNumber.Text = "4111 1111"
+                        ofrm.txtNameOnCard.Text = "Pat"
+                        ofrm.cmbExpiresMonth.SelectedIndex = 2
+                        ofrm.cmbExpiresYear.Text = "2030"
+                        ClickOn(ofrm.btnOK)
+                    Else
+                        Dialogs.Accept(f)
+                    End If
+                End Sub)
+            End Sub)
+        Dim oCards As New C_Credit_Cards(gtApp_Credit_Card_Path)
+        Assert.Equal(1, oCards.Count)
+        Assert.Equal("Visa", oCards.Item(0).CardName)
+        Assert.Equal("Big Bank", oCards.Item(0).CompanyName)
+        Assert.Equal(1, oCards.Item(0).CardItems.Count)
+        Assert.Equal("Pat", oCards.Item(0).CardItems(0).NameOnCard)
+        Assert.Equal("3/2030", oCards.Item(0).CardItems(0).Expires)
+        Assert.Equal("4111 1111", New C_Encrypt().GetPlainText(oCards.Item(0).CardItems(0).AccountNumber))
+        Assert.NotNull(New C_Ledgers(gtApp_Ledgers_Path).ItemByParentKey(oCards.Item(0).Key))
+    End Sub
 
     <Fact>
     Public Sub ChargesAndRefundsOnANewCardAreSaved()
@@ -749,43 +774,6 @@ Public Class CreditCardTests
         Assert.Contains("The selected credit card is used to pay at" & vbNewLine & "least one bill and cannot be amortized", Dialogs.Messages)
         Assert.False(Card(sKey).Amortized)
         Assert.Equal(0, Card(sKey).PaymentCount)
-    End Sub
-
-    <Fact>
-    Public Sub AddACardWithAPhysicalCard()
-        NewPlanFolder()
-        Dim oMain As F_MDIMain = NewMain()
-        ' As btnCreditCards_Add does.
-        Dialogs.Run(Sub() Call New F_Credit_Card With {.Mode = M_Enums.EventMode.NewEvent}.ShowDialog(),
-            Sub(f)
-                f.BeginInvoke(Sub()
-                    If TypeOf f Is F_Credit_Card Then
-                        Dim ofrm = DirectCast(f, F_Credit_Card)
-                        ofrm.txtCardName.Text = "Visa"
-                        ofrm.txtCompanyName.Text = "Big Bank"
-                        ClickOn(ofrm.picCards_New)
-                        ClickOn(ofrm.btnDone)
-                    ElseIf TypeOf f Is F_Credit_Card_Card Then
-                        Dim ofrm = DirectCast(f, F_Credit_Card_Card)
-                        ofrm.txtAccountNumber.Text = "4111 1111"
-                        ofrm.txtNameOnCard.Text = "Pat"
-                        ofrm.cmbExpiresMonth.SelectedIndex = 2
-                        ofrm.cmbExpiresYear.Text = "2030"
-                        ClickOn(ofrm.btnOK)
-                    Else
-                        Dialogs.Accept(f)
-                    End If
-                End Sub)
-            End Sub)
-        Dim oCards As New C_Credit_Cards(gtApp_Credit_Card_Path)
-        Assert.Equal(1, oCards.Count)
-        Assert.Equal("Visa", oCards.Item(0).CardName)
-        Assert.Equal("Big Bank", oCards.Item(0).CompanyName)
-        Assert.Equal(1, oCards.Item(0).CardItems.Count)
-        Assert.Equal("Pat", oCards.Item(0).CardItems(0).NameOnCard)
-        Assert.Equal("3/2030", oCards.Item(0).CardItems(0).Expires)
-        Assert.Equal("4111 1111", New C_Encrypt().GetPlainText(oCards.Item(0).CardItems(0).AccountNumber))
-        Assert.NotNull(New C_Ledgers(gtApp_Ledgers_Path).ItemByParentKey(oCards.Item(0).Key))
     End Sub
 
 End Class

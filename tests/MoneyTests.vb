@@ -747,7 +747,7 @@ Public Class MoneyTests
                             aTested = DirectCast(f, F_Test_Listview).lvwTest.Items.Cast(Of ListViewItem)().Select(
                                 Function(x) String.Join("|", x.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(c) c.Text))).ToArray()
                             f.Close()
-                        ElseIf f.GetType().Name.Contains("FileDialog") Then
+                        ElseIf Dialogs.AllControls(f).OfType(Of Button)().Any(Function(b) b.Text = "Open") Then
                             Later(f, Sub() OpenFileInDialog(f, sFile))
                         Else
                             Dialogs.Accept(f)
@@ -795,7 +795,6 @@ Public Class MoneyTests
     Public Sub AllowanceSetUpWithANameAndAChangeIsSaved()
         NewPlan()
         Dim oForm As New F_Setup_Spending_Money With {.CallingForm = moF_MDIMain}
-        Dim iStep As Integer = 0
         Dialogs.Run(Sub() oForm.ShowDialog(),
                     Sub(f)
                         Dim oChange = TryCast(f, F_Amount_Change)
@@ -806,18 +805,16 @@ Public Class MoneyTests
                                          oForm.nudWeeks.Value = 2
                                          oForm.txtSpendingMoneyName.Text = " Fun money "
                                          CallPrivate(oForm, "picNew_Click", oForm.picNew, EventArgs.Empty)
-                                         CallPrivate(oForm, "picNew_Click", oForm.picNew, EventArgs.Empty)
                                          oForm.btnOK.PerformClick()
                                      End Sub)
                         ElseIf oChange IsNot Nothing Then
-                            iStep += 1
-                            Dim iNow As Integer = iStep
                             Later(f, Sub()
                                          oChange.txtDescription.Text = "Raise"
                                          oChange.txtAmount.Text = "60"
-                                         oChange.dtpStartDate.Value = goCurrentDate.BaseDate.AddDays(If(iNow = 1, 0, 14))
+                                         oChange.dtpStartDate.Value = goCurrentDate.BaseDate
                                          oChange.btnOK.PerformClick()
-                                         If oChange.Visible Then oChange.Close()
+                                         oChange.dtpStartDate.Value = goCurrentDate.BaseDate.AddDays(14)
+                                         oChange.btnOK.PerformClick()
                                      End Sub)
                         Else
                             Dialogs.Accept(f)

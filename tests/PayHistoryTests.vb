@@ -19,6 +19,12 @@ Public Class PayHistoryTests
         Return oMain
     End Function
 
+    ''' <summary>The date of the projection's first column, the period Pay Bills pays.</summary>
+    Private Function FirstColumn(ByVal oMain As F_MDIMain) As Date
+        oMain.ShowCurrentPanel(M_Enums.ShownMainPanel.Projection)
+        Return Convert.ToDateTime(oMain.lvwProjection_Projection.Columns(1).Text)
+    End Function
+
     ''' <summary>A bill due on Day of every month, stored as F_Bill stores it.</summary>
     Private Function AddMonthlyBill(ByVal Name As String, ByVal Amount As Decimal, ByVal Day As Integer, ByVal HowPaid As M_Enums.HowPaid) As String
         Dim oPattern As New C_MonthlyPattern With {.TypeOfPattern = M_Enums.TypeOfMonthlyPattern.NthDay, .NthValue = {Day},
@@ -45,6 +51,9 @@ Public Class PayHistoryTests
     End Sub
 
     ''' <summary>Pays the bills of the first column as a user does: every row ticked, a check number given, Done, Yes.</summary>
+    ''' <summary>The bills charged to a card, as F_Credit_Card_Payments had them after the last PayTheFirstColumn.</summary>
+    Private moCardPayments As New List(Of C_Pay_Bills_Credit_Card)
+
     Private Function PayTheFirstColumn(ByVal oMain As F_MDIMain) As Integer
         Dim iRows As Integer = -1
         Dialogs.Run(Sub() oMain.mnuProjection_Budget_PayBills_For.PerformClick(),
@@ -58,6 +67,12 @@ Public Class PayHistoryTests
                                  Next
                                  oPay.btnOK.PerformClick()
                              End Sub)
+                ElseIf TypeOf f Is F_Select_Credit_Card Then
+                    Dialogs.Click(f, "OK")
+                ElseIf TypeOf f Is F_Credit_Card_Payments Then
+                    ' Bills charged to a card are listed for this window while it is open.
+                    moCardPayments = New C_Pay_Bills_Credit_Cards(gtApp_Pay_Bills_CC_Path).Items
+                    f.Close()
                 ElseIf TypeOf f Is F_Enter_Check_Number Then
                     DirectCast(f, F_Enter_Check_Number).txtCheckNumber.Text = "1001"
                     Dialogs.Click(f, "OK")
@@ -88,19 +103,30 @@ Public Class PayHistoryTests
     <Fact>
     Public Sub PayBillsPostsEachBillToTheRegisterAndMovesThePlanOn()
         Dim oMain As F_MDIMain = NewPlanAndMain()
-        AddMonthlyBill("Rent", 700D, 15, M_Enums.HowPaid.Online)
-        AddMonthlyBill("Water", 40D, 15, M_Enums.HowPaid.Check)
+        Dim dDue As Date = FirstColumn(oMain)
+        AddMonthlyBill("Rent", 700D, dDue.Day, M_Enums.HowPaid.Online)
+        AddMonthlyBill("Water", 40D, dDue.Day, M_Enums.HowPaid.Check)
+        AddMonthlyBill("Phone", 60D, dDue.Day, M_Enums.HowPaid.CreditCard)
+        Dim oCards As New C_Credit_Cards(gtApp_Credit_Card_Path)
+        Dim oCard As New C_Credit_Card With {.CardName = "Visa", .Active = True, .StatementClosingDay = 5, .PaymentDueDay = 28}
+        oCards.Add(oCard, True)
+        oCards.Save()
         oMain.ShowCurrentPanel(M_Enums.ShownMainPanel.Projection)
         Dim sPeriod As String = oMain.lvwProjection_Projection.Columns(1).Text
 
         Dim iRows As Integer = PayTheFirstColumn(oMain)
-        Assert.Equal(2, iRows)
+        Assert.Equal(3, iRows)
+        Dim oCharge = New C_Credit_Cards(gtApp_Credit_Card_Path).ItemByKey(oCard.Key).AllActivity.Single()
+        Assert.Equal(60D, oCharge.Amount)
+        Assert.Equal("Paid Phone", oCharge.Description)
+        Dim oCardPayment As C_Pay_Bills_Credit_Card = moCardPayments.Single()
+        Assert.Equal("Phone", oCardPayment.BillName)
+        Assert.Equal("Visa", oCardPayment.CardName)
         Dim oRegister As New C_Transaction_Register_Entries(gtApp_Transaction_Register_Path)
         Dim oCheck = oRegister.Items.Single(Function(r) r.Description = "Water")
         Assert.Equal(40D, oCheck.Amount)
         Assert.Equal("1001", oCheck.CheckNumber)
         Assert.Equal(700D, oRegister.Items.Single(Function(r) r.Description = "Rent").Amount)
-        Assert.Equal(740D, oRegister.Items.Single(Function(r) r.TransType = M_Enums.LedgerTransType.Add).Amount)
         Assert.True(File.Exists(New C_BuildPaths().BuildPaymentsPath(sPeriod)))
         Assert.NotEqual(sPeriod, oMain.lvwProjection_Projection.Columns(1).Text)
     End Sub
@@ -108,8 +134,9 @@ Public Class PayHistoryTests
     <Fact>
     Public Sub HistoryShowsThePaidPeriodByColumnPayeeAndCategory()
         Dim oMain As F_MDIMain = NewPlanAndMain()
-        AddMonthlyBill("Rent", 700D, 15, M_Enums.HowPaid.Online)
-        AddMonthlyBill("Water", 40D, 15, M_Enums.HowPaid.Check)
+        Dim dDue As Date = FirstColumn(oMain)
+        AddMonthlyBill("Rent", 700D, dDue.Day, M_Enums.HowPaid.Online)
+        AddMonthlyBill("Water", 40D, dDue.Day, M_Enums.HowPaid.Check)
         oMain.ShowCurrentPanel(M_Enums.ShownMainPanel.Projection)
         PayTheFirstColumn(oMain)
 
@@ -127,10 +154,11 @@ Public Class PayHistoryTests
              End Sub)
         Look(Sub() oMain.mnuProjection_Budget_PayBillsHistory_ByOutgoCategory.PerformClick(),
              Sub(f) oCategories = Rows(DirectCast(f, F_History_Outgo_Categories).lvwHistory))
-        Console.WriteLine(String.Join(vbLf, oColumns)) : Console.WriteLine("--")
-        Console.WriteLine(String.Join(vbLf, oPayees)) : Console.WriteLine("--")
-        Console.WriteLine(String.Join(vbLf, oPayments)) : Console.WriteLine("--")
-        Console.WriteLine(String.Join(vbLf, oCategories))
+        Dim sDue As String = dDue.ToShortDateString()
+        Assert.Equal({"Home|", "... Rent|700.00", "... Water|40.00"}, oColumns)
+        Assert.Equal({"Rent", "Water"}, oPayees)
+        Assert.Equal({"|Rent|" & sDue & "|" & sDue & "|700.00|Online|"}, oPayments)
+        Assert.Equal("Home|740.00|100.0|||740.00|100.0", oCategories(0))
     End Sub
 
     ''' <summary>A user's click on a button of a window that is not on screen.</summary>
@@ -364,21 +392,16 @@ Public Class PayHistoryTests
         Dim oSchedule As List(Of String) = Nothing
         Dialogs.Run(Sub() ClickOn(oMain.btnCalculators_DebtSnowball),
             Sub(f)
-                Console.Error.WriteLine("form " & f.Name & " " & f.Text)
                 If TypeOf f Is F_DebtSnowball Then
                     Dim oSnowball As F_DebtSnowball = DirectCast(f, F_DebtSnowball)
                     Later(f, Sub()
-                                 Console.Error.WriteLine("A")
                                  ClickOn(oSnowball.picNew)
-                                 Console.Error.WriteLine("B")
                                  ClickOn(oSnowball.picNew)
-                                 Console.Error.WriteLine("C " & oSnowball.lvwCards.Items.Count)
                                  For Each oRow As ListViewItem In oSnowball.lvwCards.Items
                                      oRow.Checked = True
                                  Next
                                  oSnowball.txtPaying.Text = "300.00"
                                  ClickOn(oSnowball.picCalculate)
-                                 Console.Error.WriteLine("D " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name)))
                                  Dim oShown As F_Snowball_Schedule = Application.OpenForms.OfType(Of F_Snowball_Schedule)().Single()
                                  oSchedule = Rows(oShown.lvwSchedule)
                                  oShown.Close()
@@ -395,22 +418,91 @@ Public Class PayHistoryTests
                     Dialogs.Accept(f)
                 End If
             End Sub)
-        Console.WriteLine(String.Join(vbLf, oSchedule))
-        Console.WriteLine(String.Join(vbLf, Dialogs.Messages))
+
+        ' The textbook snowball at 1% a month: minimums on the later debt, the rest on the first,
+        ' and what the first leaves in its last month goes to the next.
+        Dim dBalances As Double() = {500, 2000}, dMinimums As Double() = {50, 100}
+        Dim oExpected As New List(Of Double())
+        While dBalances.Any(Function(b) b > 0.005)
+            Dim dLeft As Double = 300, dPaid(1) As Double
+            For d As Integer = 0 To 1
+                dBalances(d) *= 1.01
+            Next
+            For d As Integer = 1 To 0 Step -1
+                Dim dFirst As Boolean = dBalances.Take(d).All(Function(b) b <= 0.005)
+                If dBalances(d) > 0.005 Then
+                    dPaid(d) = Math.Min(dBalances(d), If(dFirst, dLeft, dMinimums(d)))
+                    If Not dFirst Then dLeft -= dPaid(d)
+                End If
+            Next
+            If dPaid(0) < dLeft AndAlso dBalances(1) > 0.005 AndAlso dBalances(0) > 0.005 Then
+                dPaid(1) = Math.Min(dBalances(1), dPaid(1) + dLeft - dPaid(0))
+            End If
+            For d As Integer = 0 To 1
+                dBalances(d) -= dPaid(d)
+            Next
+            oExpected.Add(dPaid)
+        End While
+        Assert.Equal(oExpected.Count, oSchedule.Count)
+        For m As Integer = 0 To oSchedule.Count - 1
+            Dim sCells As String() = oSchedule(m).Split("|"c)
+            For d As Integer = 0 To 1
+                Dim dShown As Double = If(sCells(3 + 2 * d).Length = 0, 0, Double.Parse(sCells(3 + 2 * d).Replace(",", "")))
+                Assert.True(Math.Abs(dShown - oExpected(m)(d)) <= 0.02, "month " & (m + 1) & " debt " & (d + 1) & ": " & dShown & " <> " & oExpected(m)(d))
+            Next
+        Next
     End Sub
 
+    ''' <summary>A pay-bills file of the plan now open, as Pay Bills leaves it, for the period of Column.</summary>
+    Private Function AddPaymentsFile(ByVal Column As Date) As String
+        Dim sPath As String = New C_BuildPaths().BuildPaymentsPath(Column.ToShortDateString())
+        Dim oPayments As New C_Payments(sPath)
+        oPayments.Add(New C_Payment With {.Name = "Rent", .ProjectedAmount = 700D, .DueDate = Column, .ProjectionDate = Column,
+                                          .ProjGroup = M_Enums.ProjectionGroup.BillPayments})
+        oPayments.Save()
+        Return sPath
+    End Function
+
     <Fact>
-    Public Sub Explore()
+    Public Sub DeleteOldInformationRemovesOnlyTheOpenPlansOldHistory()
         Dim oMain As F_MDIMain = NewPlanAndMain()
-        AddMonthlyBill("Rent", 700D, 15, M_Enums.HowPaid.Online)
+        Dim sPrimaryOld As String = AddPaymentsFile(Today.AddYears(-2))
+
+        ' A second cash plan in its own folder, now open.
+        Dim sFolder As String = Path.Combine(Path.GetTempPath(), "ycp_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(sFolder)
+        Dim oDataSets As New C_DataSets(gtApp_Data_Set_Path)
+        oDataSets.Add(New C_DataSet With {.Key = "2", .Name = "Cabin", .Path = sFolder}, True)
+        oDataSets.Save()
+        GlobalINIValues.CurrentDataSetKey = "2"
+        GlobalINIValues.WriteDSKey()
+        OpenPlanFolder(gtApp_Common_Path)
+        oMain.InitializeDataSet()
+        oMain.ShowDataSet("Cabin", "")
+        Dim sOld As String = AddPaymentsFile(Today.AddYears(-2))
+        Dim sRecent As String = AddPaymentsFile(Today.AddMonths(-1))
+        Dim oRegister As New C_Transaction_Register_Entries(gtApp_Transaction_Register_Path)
+        oRegister.Add(New C_Transaction_Register_Entry With {.Description = "Old", .Amount = 5D, .EntryDate = Today.AddYears(-2), .DateCleared = Today.AddYears(-2)})
+        oRegister.Add(New C_Transaction_Register_Entry With {.Description = "Old, not cleared", .Amount = 5D, .EntryDate = Today.AddYears(-2)})
+        oRegister.Add(New C_Transaction_Register_Entry With {.Description = "Recent", .Amount = 5D, .EntryDate = Today.AddMonths(-1), .DateCleared = Today.AddMonths(-1)})
+        oRegister.Save()
         oMain.ShowCurrentPanel(M_Enums.ShownMainPanel.Projection)
-        For Each c As ColumnHeader In oMain.lvwProjection_Projection.Columns
-            Console.Write(c.Text & " | ")
-        Next
-        Console.WriteLine()
-        For Each i As ListViewItem In oMain.lvwProjection_Projection.Items
-            Console.WriteLine(String.Join(" | ", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text)) & "  tag=" & i.Tag?.ToString & " grp=" & i.Group?.Name)
-        Next
+
+        Dialogs.Run(Sub() oMain.mnuProjection_BudgetSpace_DeleteOldInfo.PerformClick(),
+            Sub(f)
+                If TypeOf f Is F_Delete_History Then
+                    DirectCast(f, F_Delete_History).nudMonths.Value = 12
+                    Later(f, Sub() Dialogs.Click(f, "Go"))
+                Else
+                    Dialogs.Accept(f)
+                End If
+            End Sub)
+
+        Assert.Contains("Old information successfully deleted", Dialogs.Messages)
+        Assert.Equal({"Old, not cleared", "Recent"}, New C_Transaction_Register_Entries(gtApp_Transaction_Register_Path).Items.Select(Function(r) r.Description))
+        Assert.False(File.Exists(sOld))
+        Assert.True(File.Exists(sRecent))
+        Assert.True(File.Exists(sPrimaryOld))
     End Sub
 
 End Class

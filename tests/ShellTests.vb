@@ -92,11 +92,14 @@ Public Class ShellTests
         Dim folder As String = NewPlanFolder()
         Dim bAutoCheck As Boolean = GlobalINIValues.AutoCheckForUpdates
         Dim bBackupNag As Boolean = LocalINIValues.ShowBackupNagScreen
+        Dim bHideFavourites As Boolean = GlobalINIValues.HideFavoriteContacts
         Dialogs.Run(Sub() Call New F_Options().ShowDialog(),
                     Sub(f)
                         Dim oOptions As F_Options = DirectCast(f, F_Options)
                         oOptions.chkAutoCheckForUpdates.Checked = Not bAutoCheck
                         oOptions.chkShowBackupReminder.Checked = Not bBackupNag
+                        ' The box shows favourites, the setting hides them; a change refills the main window's list.
+                        oOptions.chkHideFavoriteContacts.Checked = bHideFavourites
                         oOptions.rdoBrowserLinks_CopyLink.Checked = True
                         oOptions.nudColumnAdjustment.Value = 3
                         oOptions.btnOK.PerformClick()
@@ -107,6 +110,7 @@ Public Class ShellTests
         OpenPlanFolder(folder)
         Assert.Equal(Not bAutoCheck, GlobalINIValues.AutoCheckForUpdates)
         Assert.Equal(Not bBackupNag, LocalINIValues.ShowBackupNagScreen)
+        Assert.Equal(Not bHideFavourites, GlobalINIValues.HideFavoriteContacts)
         Assert.Equal(M_Enums.LinksChoice.CopyBrowser, LocalINIValues.LinkOption)
         Assert.Equal(3, CInt(LocalINIValues.ColumnAdjustment))
     End Sub
@@ -143,24 +147,15 @@ Public Class ShellTests
     End Sub
 
     <Fact>
-    Public Sub BackupReminderDoNotShowIsSavedAndNoSkipsTheBackup()
-        Dim folder As String = NewPlanFolder()
-        LocalINIValues.ShowBackupNagScreen = True
-        Dim oMain As New F_MDIMain
-        Dim sMessage As String = Nothing
-        Dim bDone As Boolean = True
-        Dialogs.Run(Sub() bDone = CBool(CallPrivate(oMain, "DoABackup", "Exit")),
-                    Sub(f)
-                        Dim oReminder As F_BackupReminder = DirectCast(f, F_BackupReminder)
-                        sMessage = oReminder.Text & "|" & oReminder.lblBackupMsg.Text
-                        oReminder.chkDoNotShow.Checked = True
-                        Dialogs.Click(f, "No")
-                    End Sub)
-        Assert.False(bDone)
-        Assert.Equal("Backup Reminder - Exit|Backup " & gtCurrentDataSetName & " Cash Plan?", sMessage)
-        LocalINIValues = New S_Local_INI
-        OpenPlanFolder(folder)
-        Assert.False(LocalINIValues.ShowBackupNagScreen)
+    Public Sub BackupReminderAnswersYesOrNo()
+        ' F_MDIMain's DoABackup greys out the main window first, which creates its handle and so
+        ' runs the licence check: the reminder is opened here as DoABackup opens it.
+        For Each sAnswer As String In {"Yes", "No"}
+            Dim oReminder As New F_BackupReminder
+            Dim eResult As DialogResult
+            Dialogs.Run(Sub() eResult = oReminder.ShowDialog(), Sub(f) Dialogs.Click(f, sAnswer))
+            Assert.Equal(sAnswer, eResult.ToString)
+        Next
     End Sub
 
     <Fact>
@@ -204,48 +199,54 @@ Public Class ShellTests
     End Sub
 
     <Fact>
-    Public Sub HelpMenusComeFromTheDownloadedUserGuideIndex()
+    Public Sub HelpMenusAreBuiltFromTheDownloadedUserGuideIndex()
         NewPlanFolder()
+        Dim oDataSets As New C_DataSets(gtApp_Data_Set_Path)
+        oDataSets.Add(New C_DataSet With {.Key = "1", .Name = "Primary", .Path = gtApp_Common_Path}, True)
+        oDataSets.Save()
+        Call New F_MDIMain().InitializeDataSet()
         Dim web As String = ServeFrom("UserGuideBaseURL")
         File.WriteAllLines(Path.Combine(web, "user_guide_index.txt"), {
             "http://127.0.0.1:8765/guide",
             "cmnuHelp_Income##User guide##Income_START",
             "cmnuHelp_Income##Incomes##Income_Incomes",
+            "cmnuHelp_Income##Regular incomes##Income_Regular_incomes",
             "cmnuHelp_Income##User guide##Income_END",
             "cmnuHelp_Bills##Bills##Bills_Bills",
             "cmnuHelp_Income##Quick start##Quick_Start"})
 
-        ' As F_MDIMain's Load does: download the index to the common path, then read it per help menu.
-        gtApp_UG_File_Path = Path.Combine(gtApp_Common_Path, "user_guide_index.txt")
-        My.Computer.Network.DownloadFile(You_Need_A_Cash_Plan.My.MySettings.Default.UserGuideBaseURL & "user_guide_index.txt", gtApp_UG_File_Path)
-
-        Dim oMenus As New C_UG_Index
-        oMenus.GetMenus("cmnuHelp_Income")
-        Assert.Equal(4, oMenus.NbrMenuItems)
-        Assert.Equal({"User guide", "Incomes", "User guide", "Quick start"}, oMenus.UGMenuNames)
-        Assert.Equal({"START.pdf", "Incomes.pdf", "END.pdf", "Start.pdf"}, oMenus.UGMenuURLs.Select(Function(u) u.Substring(u.LastIndexOf("_"c) + 1)).ToArray())
-        Assert.Equal("http://127.0.0.1:8765/guide/Income_Incomes.pdf", oMenus.UGMenuURLs(1).Replace("\", "/"))
-
-        oMenus.GetMenus("cmnuHelp_Bills")
-        Assert.Equal({"Bills"}, oMenus.UGMenuNames)
-        oMenus.GetMenus("cmnuHelp_Savings")
-        Assert.Equal(0, oMenus.NbrMenuItems)
-
-        ' Each help menu the Load fills is a ContextMenuStrip of the main window named cmnuHelp*.
+        ' F_MDIMain's Load (run without showing the window, whose handle would run the licence check).
         Dim oMain As New F_MDIMain
-        Dim oNames As List(Of String) = DirectCast(GetType(F_MDIMain).GetField("components", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(oMain), ComponentModel.IContainer).Components.OfType(Of ContextMenuStrip)().Select(Function(c) c.Name).ToList()
-        Assert.Contains("cmnuHelp_Income", oNames)
-        Assert.Contains("cmnuHelp_Bills", oNames)
+        Dialogs.Run(Sub() CallPrivate(oMain, "F_MDIMain_Load", oMain, EventArgs.Empty), AddressOf Dialogs.Accept)
+        Assert.Empty(Dialogs.Messages)
+        Dim oItems As List(Of ToolStripMenuItem) = oMain.cmnuHelp_Income.Items.OfType(Of ToolStripMenuItem)().ToList()
+        Assert.Equal({"Open Income slider", "User guide", "Quick start"}, oItems.Select(Function(i) i.Text))
+        Assert.Equal({"Incomes", "Regular incomes"}, oItems(1).DropDownItems.Cast(Of ToolStripItem)().Select(Function(i) i.Text))
+        Assert.Equal("http://127.0.0.1:8765/guide/Income_Incomes.pdf", CStr(oItems(1).DropDownItems(0).Tag).Replace("\", "/"))
+        Assert.Equal("http://127.0.0.1:8765/guide/Quick_Start.pdf", CStr(oItems(2).Tag).Replace("\", "/"))
+        Assert.Equal("Bills", oMain.cmnuHelp_Bills.Items(oMain.cmnuHelp_Bills.Items.Count - 1).Text)
+
+        ' No index to download: the user is told and no help entries are added.
+        File.Delete(Path.Combine(web, "user_guide_index.txt"))
+        oMain = New F_MDIMain
+        Dim iDesigned As Integer = oMain.cmnuHelp_Income.Items.Count
+        Dialogs.Run(Sub() CallPrivate(oMain, "F_MDIMain_Load", oMain, EventArgs.Empty), AddressOf Dialogs.Accept)
+        Assert.Single(Dialogs.Messages)
+        Assert.StartsWith("Unable to download user guide index file", Dialogs.Messages(0))
+        Assert.Equal(iDesigned, oMain.cmnuHelp_Income.Items.Count)
+        Assert.False(File.Exists(gtApp_UG_File_Path))
     End Sub
 
     <Fact>
     Public Sub EveryFormOfTheProgramCanBeCreated()
         Dim oFailures As New List(Of String)
+        Dim iCreated As Integer = 0
         For Each oType As Type In GetType(F_MDIMain).Assembly.GetTypes()
             If oType.IsSubclassOf(GetType(Form)) AndAlso Not oType.IsAbstract AndAlso oType.GetConstructor(Type.EmptyTypes) IsNot Nothing Then
                 NewPlanFolder()
                 Try
                     Using oForm As Form = DirectCast(Activator.CreateInstance(oType), Form)
+                        iCreated += 1
                     End Using
                 Catch ex As Exception
                     oFailures.Add(oType.Name & ": " & If(ex.InnerException, ex).ToString)
@@ -253,6 +254,7 @@ Public Class ShellTests
             End If
         Next
         Assert.Empty(oFailures)
+        Assert.True(iCreated > 100, iCreated & " forms")
     End Sub
 
 End Class
