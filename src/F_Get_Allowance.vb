@@ -406,7 +406,7 @@ Public Class F_Get_Allowance
         ' earlier "Save & Enter another".
         moLedgers = New C_Ledgers(gtApp_Ledgers_Path)
         moSpendingMoneyLedgerIndex = moLedgers.IndexOfParent(strSPENDING_MONEY_KEY)
-        moSpendingMoneyLedger = moLedgers.ItemByParentKey(CStr(moSpendingMoneyLedgerIndex))
+        moSpendingMoneyLedger = moLedgers.Item(moSpendingMoneyLedgerIndex)
 
         ' The whole total is checked against the stored balance, not against the planned amount.
         ' On failure nothing is posted and both ledger references are dropped.

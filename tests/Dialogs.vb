@@ -16,6 +16,9 @@ Friend Module Dialogs
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                     If f.Visible AndAlso Not oSeen.Contains(f) AndAlso f.Modal Then
                         oSeen.Add(f)
+                        ' Mono's finalizer of a dialog that had an owner fails when the test domain
+                        ' unloads; the forms a test answers are left to the test.
+                        GC.SuppressFinalize(f)
                         If f.GetType().Name = "MessageBoxForm" Then
                             Messages.Add(MessageText(f))
                         End If

@@ -17,14 +17,27 @@ Public Class MoneyTests
     ' Fill runs from the form's own message loop (Mono's timer does not tick again while a tick runs),
     ' so the message boxes it raises are answered too.
     Private Sub ShowModal(ByVal oForm As Form, ByVal Fill As Action)
-        Dialogs.Run(Sub() oForm.ShowDialog(),
-                    Sub(f)
-                        If f Is oForm Then
-                            Later(f, Fill)
-                        Else
-                            Dialogs.Accept(f)
-                        End If
-                    End Sub)
+        Drive(Sub() oForm.ShowDialog(),
+              Sub(f)
+                  If f Is oForm Then
+                      Later(f, Fill)
+                  Else
+                      Dialogs.Accept(f)
+                  End If
+              End Sub)
+    End Sub
+
+    ' Dialogs.Run, then disposes the windows it answered (left to the finalizer, Mono's Form.Dispose
+    ' lays out the owner after its fonts are gone and ends the run).
+    Private Sub Drive(ByVal Job As Action, ByVal Respond As Action(Of Form))
+        Dim oSeen As New List(Of Form)
+        Dialogs.Run(Job, Sub(f)
+                             oSeen.Add(f)
+                             Respond(f)
+                         End Sub)
+        For i As Integer = oSeen.Count - 1 To 0 Step -1
+            oSeen(i).Dispose()
+        Next
     End Sub
 
     Private Sub Later(ByVal f As Form, ByVal Act As Action)
@@ -188,6 +201,43 @@ Public Class MoneyTests
     End Sub
 
     <Fact>
+    Public Sub PercentSavingsOfOneIncomeWarnOverAHundredPercentAndAnEditCountsItsOwnPercentOnce()
+        NewPlan()
+        Dim oIncomes As New C_Incomes(gtApp_Incomes_Path)
+        oIncomes.Add(New C_Income With {.Key = "INC1", .Name = "Job", .Shown = True, .TypeOfPattern = PatternType.Unpredictable, .Pattern = New C_BlankPattern})
+        oIncomes.Save()
+        For Each sPercent As String In {"150", "50", "20"}
+            Dim oForm As New F_Savings With {.Mode = EventMode.NewEvent, .PaymentsStartDate = New C_Date(Now.Date)}
+            Dim sNow As String = sPercent
+            ShowModal(oForm, Sub()
+                                 oForm.txtName.Text = "Save " & sNow
+                                 oForm.rdoPercent.Checked = True
+                                 oForm.cmbIncomes.SelectedIndex = 0
+                                 oForm.txtPercent.Text = sNow
+                                 oForm.btnOK.PerformClick()
+                                 If oForm.Visible Then oForm.txtPercent.Text = "40" : oForm.btnOK.PerformClick()
+                             End Sub)
+            If sNow = "150" Then Assert.Equal("The percent cannot be more than 100", Dialogs.Messages.Single())
+            If sNow = "50" Then Assert.Empty(Dialogs.Messages)
+        Next
+        ' 40 + 50 + 20 is over 100: warned, and saved all the same.
+        Assert.StartsWith("The total percent savings set aside amount for the selected income could at times now be more than 100%", Dialogs.Messages.Single())
+
+        ' Edited to 5, the last one counts once: 40 + 50 + 5 stays under 100.
+        Dim sKey As String = New C_Savings(gtApp_Savings_Path).Items.Single(Function(x) x.Name = "Save 20").Key
+        Dim oEdit As New F_Savings With {.Mode = EventMode.EditEvent, .Key = sKey, .PaymentsStartDate = New C_Date(Now.Date)}
+        ShowModal(oEdit, Sub()
+                             oEdit.txtPercent.Text = "5"
+                             oEdit.btnOK.PerformClick()
+                         End Sub)
+        Assert.Empty(Dialogs.Messages)
+        Dim oSavings As New C_Savings(gtApp_Savings_Path)
+        Assert.Equal({40D, 50D, 5D}, oSavings.Items.Select(Function(x) x.Amount).ToArray())
+        Assert.True(oSavings.Items.All(Function(x) x.TypeOfSavings = SavingsType.Percent AndAlso x.IncomeKey = "INC1"))
+        Assert.Equal(95D, oSavings.TotalIncomeSavingPercent("INC1"))
+    End Sub
+
+    <Fact>
     Public Sub UnscheduledSetAsidesAreAddedEditedAndDeleted()
         NewPlan()
         Dim oForm As New F_Savings With {.Mode = EventMode.NewEvent, .PaymentsStartDate = New C_Date(Now.Date)}
@@ -196,12 +246,12 @@ Public Class MoneyTests
                              oForm.rdoUnscheduled.Checked = True
                              oForm.btnOK.PerformClick()
                          End Sub)
-        Dim sKey As String = oForm.Key
+        Dim sKey As String = New C_Savings(gtApp_Savings_Path).Items.Single().Key
 
         Dim oList As New F_Savings_Unscheduled With {.SavingKey = sKey, .FirstColumnDate = Now.Date.ToShortDateString}
         Dim iStep As Integer = 0
         Dim sEdited As String = "", sShown As String = ""
-        Dialogs.Run(Sub() oList.ShowDialog(),
+        Drive(Sub() oList.ShowDialog(),
                     Sub(f)
                         Dim oSetaside = TryCast(f, F_Savings_Unscheduled_Setaside)
                         If f Is oList Then
@@ -392,7 +442,7 @@ Public Class MoneyTests
     ' ---- 29: transaction register ----
 
     <Fact>
-    Public Sub RegisterEditsAndVoidsAWithdrawalAndFindsText()
+    Public Sub RegisterEditsVoidsFindsAndPrints()
         PlanWithUnclearedEntries()
         Dim oForm As New F_Transaction_Register
         oForm.Show()
@@ -401,7 +451,7 @@ Public Class MoneyTests
         Assert.Equal(2, oForm.lvwRegister.Items.Count)
 
         oForm.lvwRegister.Items(0).Selected = True
-        Dialogs.Run(Sub() CallPrivate(oForm, "cmnuRegister_Edit_Click", oForm, EventArgs.Empty),
+        Drive(Sub() CallPrivate(oForm, "cmnuRegister_Edit_Click", oForm, EventArgs.Empty),
                     Sub(f)
                         Dim oEdit = TryCast(f, F_Transaction_Edit)
                         If oEdit Is Nothing Then
@@ -424,16 +474,16 @@ Public Class MoneyTests
 
         oForm.lvwRegister.SelectedItems.Clear()
         oForm.txtSearchString.Text = "refund"
-        Dialogs.Run(Sub() CallPrivate(oForm, "picSearch_Click", oForm, EventArgs.Empty), AddressOf Dialogs.Accept)
+        Drive(Sub() CallPrivate(oForm, "picSearch_Click", oForm, EventArgs.Empty), AddressOf Dialogs.Accept)
         Assert.Empty(Dialogs.Messages)
         Assert.Equal(1, oForm.lvwRegister.SelectedIndices(0))
         oForm.txtSearchString.Text = "nowhere"
-        Dialogs.Run(Sub() CallPrivate(oForm, "picSearch_Click", oForm, EventArgs.Empty), AddressOf Dialogs.Accept)
+        Drive(Sub() CallPrivate(oForm, "picSearch_Click", oForm, EventArgs.Empty), AddressOf Dialogs.Accept)
         Assert.Equal("Search string not found", Dialogs.Messages.Single())
 
         oForm.lvwRegister.SelectedItems.Clear()
         oForm.lvwRegister.Items(0).Selected = True
-        Dialogs.Run(Sub() CallPrivate(oForm, "cmnuRegister_VoidCheck_Click", oForm, EventArgs.Empty), AddressOf Dialogs.Accept)
+        Drive(Sub() CallPrivate(oForm, "cmnuRegister_VoidCheck_Click", oForm, EventArgs.Empty), AddressOf Dialogs.Accept)
         Assert.StartsWith("Void selected withdrawal (check number 101)?", Dialogs.Messages.Single())
         Dim oEntries As List(Of C_Transaction_Register_Entry) = New C_Transaction_Register_Entries(gtApp_Transaction_Register_Path).Items
         Assert.Equal("Void (check number 101)", oEntries(0).Description)
@@ -443,6 +493,22 @@ Public Class MoneyTests
         Assert.Equal(120D, oMove.Amount)
         Assert.Equal(500D, Balance(strCUSHION_KEY))
         Assert.Equal(3, oForm.lvwRegister.Items.Count)
+
+        Dim oPrinted As C_Print_Source = Nothing
+        Drive(Sub() CallPrivate(oForm, "picPrint_Click", oForm, EventArgs.Empty),
+              Sub(f)
+                  If TypeOf f Is F_Print_Window Then
+                      Later(f, Sub()
+                                   oPrinted = f.GetType().GetField("moSource", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+                                   f.Close()
+                               End Sub)
+                  Else
+                      Dialogs.Accept(f)
+                  End If
+              End Sub)
+        Assert.Contains("Include All", oPrinted.HeaderText)
+        Assert.Contains(oPrinted.PageLines(1), Function(x) x.Contains("101") AndAlso x.Contains("Void (check number 101)"))
+        Assert.Contains(oPrinted.PageLines(1), Function(x) x.Contains("Move to Unallocated"))
         oForm.Close()
     End Sub
 
@@ -460,7 +526,7 @@ Public Class MoneyTests
         For Each iRow As Integer In {1, 2}
             oForm.lvwRegister.SelectedItems.Clear()
             oForm.lvwRegister.Items(iRow).Selected = True
-            Dialogs.Run(Sub() CallPrivate(oForm, "lvwRegister_MouseUp", oForm.lvwRegister, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)), AddressOf Dialogs.Accept)
+            Drive(Sub() CallPrivate(oForm, "lvwRegister_MouseUp", oForm.lvwRegister, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)), AddressOf Dialogs.Accept)
             oSeen.AddRange(Dialogs.Messages)
         Next
         Assert.Equal({"Only withdrawals may be edited or voided", "Cleared items cannot be edited or voided"}, oSeen.ToArray())
@@ -475,7 +541,7 @@ Public Class MoneyTests
         AddToLedger(strCUSHION_KEY, 500D)
         Dim oForm As New F_Write_A_Check
         Dim sConfirm As String = ""
-        Dialogs.Run(Sub() oForm.ShowDialog(),
+        Drive(Sub() oForm.ShowDialog(),
                     Sub(f)
                         If f Is oForm Then
                             Later(f, Sub()
@@ -591,7 +657,7 @@ Public Class MoneyTests
         oForm.Show()
         Application.DoEvents()
         Dim sPrefilled As String = "", sConfirm As String = ""
-        Dialogs.Run(Sub() oForm.btnMoveMoney.PerformClick(),
+        Drive(Sub() oForm.btnMoveMoney.PerformClick(),
                     Sub(f)
                         Dim oMove = TryCast(f, F_Move_Money)
                         If oMove IsNot Nothing Then
@@ -670,7 +736,7 @@ Public Class MoneyTests
         Dim oForm As New F_Consolidate_Money With {.CallingForm = oMain}
         Dim oClick As New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)
         Dim sList As String = ""
-        Dialogs.Run(Sub() oForm.ShowDialog(),
+        Drive(Sub() oForm.ShowDialog(),
                     Sub(f)
                         Dim oBox = TryCast(f, F_NumericInputBox)
                         If f Is oForm Then
@@ -729,7 +795,7 @@ Public Class MoneyTests
     Private Function MapAndTest(ByVal oForm As F_Map_Transaction_File, ByVal Map As Decimal(), ByVal Act As Action) As String()
         Dim sFile As String = BankFile()
         Dim aTested As String() = Nothing
-        Dialogs.Run(Sub() oForm.ShowDialog(),
+        Drive(Sub() oForm.ShowDialog(),
                     Sub(f)
                         If f Is oForm Then
                             Later(f, Sub()
@@ -795,7 +861,7 @@ Public Class MoneyTests
     Public Sub AllowanceSetUpWithANameAndAChangeIsSaved()
         NewPlan()
         Dim oForm As New F_Setup_Spending_Money With {.CallingForm = moF_MDIMain}
-        Dialogs.Run(Sub() oForm.ShowDialog(),
+        Drive(Sub() oForm.ShowDialog(),
                     Sub(f)
                         Dim oChange = TryCast(f, F_Amount_Change)
                         If f Is oForm Then
@@ -848,7 +914,7 @@ Public Class MoneyTests
         Dim oMain As F_MDIMain = PlanWithAllowance()
         Dim oForm As New F_Get_Allowance With {.Balance = New C_StringMethods().DecimalFromText(oMain.AllowanceBalance())}
         Dim sPlanned As String = "", sTotal As String = ""
-        Dialogs.Run(Sub() oForm.ShowDialog(),
+        Drive(Sub() oForm.ShowDialog(),
                     Sub(f)
                         Dim oBox = TryCast(f, F_NumericInputBox)
                         Dim oCheck = TryCast(f, F_Enter_Check_Number)
@@ -897,18 +963,22 @@ Public Class MoneyTests
     Public Sub AllowanceCannotBeTakenFromAnEmptyLedgerAndIsCutToWhatIsThere()
         PlanWithAllowance()
         Dim oEmpty As New F_Get_Allowance With {.Balance = 0D}
-        Dialogs.Run(Sub() oEmpty.ShowDialog(), AddressOf Dialogs.Accept)
+        Drive(Sub() oEmpty.ShowDialog(), AddressOf Dialogs.Accept)
         Assert.Equal("There is no " & gtSpendingMoneyName & " available", Dialogs.Messages.Single())
         Assert.Equal(DialogResult.Cancel, oEmpty.DialogResult)
 
+        ' Shown warns, then cuts the planned amount to the balance.
         Dim oShort As New F_Get_Allowance With {.Balance = 25D}
-        Dim sCut As String = ""
-        ShowModal(oShort, Sub()
-                              sCut = oShort.txtWithdrawalAmount.Text
-                              oShort.Close()
-                          End Sub)
+        Drive(Sub()
+                        oShort.Show()
+                        Dim dStart As Date = Now
+                        Do While Dialogs.Messages.Count = 0 AndAlso (Now - dStart).TotalSeconds < 20
+                            Application.DoEvents()
+                        Loop
+                    End Sub, AddressOf Dialogs.Accept)
         Assert.Equal("The " & gtSpendingMoneyName & " ledger balance is less than the planned withdrawal amount", Dialogs.Messages.Single())
-        Assert.Equal("25.00", sCut)
+        Assert.Equal("25.00", oShort.txtWithdrawalAmount.Text)
+        oShort.Close()
     End Sub
 
     <Fact>

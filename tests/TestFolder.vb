@@ -7,6 +7,9 @@
 Friend Module TestFolder
 
     Friend Function NewPlanFolder() As String
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            GC.SuppressFinalize(f)
+        Next
         Dim folder As String = Path.Combine(Path.GetTempPath(), "ycp_" & Guid.NewGuid().ToString("N")) & "\"
         Directory.CreateDirectory(folder)
         OpenPlanFolder(folder)
