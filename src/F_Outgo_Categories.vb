@@ -347,7 +347,7 @@ Public Class F_Outgo_Categories
     If mbListChanged Then UpdateListorder()
 
     ' Create the form object
-    Dim oForm As New F_Outgo_Categories_New()
+    Dim oForm As New F_TextInputBox()
 
     ' Configure it
     oForm.FormText = "New Outgo Category"
@@ -470,7 +470,7 @@ Public Class F_Outgo_Categories
     Dim iIndex As Integer = oLVI.Index
 
     ' Create the form object
-    Dim oForm As New F_Outgo_Categories_New
+    Dim oForm As New F_TextInputBox
 
     ' Get the item name before it gets changed
     Dim sName As String = oLVI.SubItems(0).Text

@@ -553,8 +553,8 @@ Public Class BillTests
                             Row(oForm.lvwCategories, 0, "Animals").Selected = True
                             ClickOn(oForm.picDown)
                             oForm.Close()
-                        ElseIf TypeOf f Is F_Outgo_Categories_New Then
-                            Dim oName = DirectCast(f, F_Outgo_Categories_New)
+                        ElseIf TypeOf f Is F_TextInputBox Then
+                            Dim oName = DirectCast(f, F_TextInputBox)
                             oName.txtValue.Text = tNames.Dequeue()
                             ClickOn(oName.btnOK)
                         ElseIf TypeOf f Is F_Auto_Fill_List Then

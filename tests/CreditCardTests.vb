@@ -623,7 +623,7 @@ Public Class CreditCardTests
                     oTran.txtMemo.Text = "latte"
                     ClickOn(oTran.btnOK)
                 ElseIf f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm" Then
-                    OpenFileInDialog(f, sFile)
+                    Dialogs.OpenFile(f, sFile)
                 Else
                     Dialogs.Accept(f)
                 End If
@@ -677,13 +677,6 @@ Public Class CreditCardTests
         Assert.Equal(sCash, oNew.OutgoCategoryKey)
         Assert.Equal(M_Enums.LedgerTransType.CashAdvance, oNew.TransType)
         Assert.Equal(80D, oNew.Amount)
-    End Sub
-
-    ' Mono's open-file dialog: type the file name and press Open.
-    Private Shared Sub OpenFileInDialog(ByVal f As Form, ByVal FileName As String)
-        Dim oControls = Dialogs.AllControls(f).ToList()
-        oControls.OfType(Of ComboBox)().Single(Function(c) c.Text = "").Text = FileName
-        ClickOn(oControls.OfType(Of Button)().Single(Function(b) b.Text = "Open"))
     End Sub
 
     <Fact>

@@ -40,8 +40,23 @@ Friend Module Dialogs
         Click(f, "OK", "&OK", "Yes", "&Yes")
     End Sub
 
+    ''' <summary>Types a file name into Mono's file dialog and presses Open.</summary>
+    Friend Sub OpenFile(ByVal f As Form, ByVal FileName As String)
+        AllControls(f).OfType(Of ComboBox)().Single(Function(c) c.Text = "").Text = FileName
+        Click(f, "Open")
+    End Sub
+
     ''' <summary>Clicks the button whose text is one of Texts (a message box's, or a form's).</summary>
     Friend Sub Click(ByVal f As Form, ParamArray Texts As String())
+        If f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm" Then
+            ' Mono's file dialog lists its folder on a worker thread, which fails (and ends the
+            ' process) when the dialog is closed before it is done: let it finish first.
+            Dim dUntil As Date = Now.AddSeconds(1)
+            Do While Now < dUntil
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
+        End If
         Dim oButton As Button = AllControls(f).OfType(Of Button)().FirstOrDefault(Function(b) Texts.Contains(b.Text))
         If oButton Is Nothing Then
             f.DialogResult = DialogResult.Cancel

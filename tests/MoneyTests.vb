@@ -775,13 +775,6 @@ Public Class MoneyTests
 
     ' ---- 32: map a bank CSV layout and test it ----
 
-    ' Mono's open-file dialog: type the file name and press Open.
-    Private Sub OpenFileInDialog(ByVal f As Form, ByVal FileName As String)
-        Dim oControls As List(Of Control) = Dialogs.AllControls(f).ToList()
-        oControls.OfType(Of ComboBox)().Single(Function(c) c.Text = "").Text = FileName
-        oControls.OfType(Of Button)().Single(Function(b) b.Text = "Open").PerformClick()
-    End Sub
-
     Private Function BankFile() As String
         Dim sPath As String = Path.Combine(gtApp_Common_Path, "bank.csv")
         File.WriteAllLines(sPath, {"Date,Check,Description,Debit,Credit",
@@ -814,7 +807,7 @@ Public Class MoneyTests
                                 Function(x) String.Join("|", x.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(c) c.Text))).ToArray()
                             f.Close()
                         ElseIf Dialogs.AllControls(f).OfType(Of Button)().Any(Function(b) b.Text = "Open") Then
-                            Later(f, Sub() OpenFileInDialog(f, sFile))
+                            Later(f, Sub() Dialogs.OpenFile(f, sFile))
                         Else
                             Dialogs.Accept(f)
                         End If

@@ -6,10 +6,14 @@
 ''' </summary>
 Friend Module TestFolder
 
+    <ThreadStatic> Private mbWatching As Boolean
+
     Friend Function NewPlanFolder() As String
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            GC.SuppressFinalize(f)
-        Next
+        If Not mbWatching Then
+            AddHandler Application.Idle, AddressOf KeepFormsFromFinalizers
+            mbWatching = True
+        End If
+        KeepFormsFromFinalizers(Nothing, EventArgs.Empty)
         Dim folder As String = Path.Combine(Path.GetTempPath(), "ycp_" & Guid.NewGuid().ToString("N")) & "\"
         Directory.CreateDirectory(folder)
         OpenPlanFolder(folder)
@@ -23,6 +27,16 @@ Friend Module TestFolder
         GlobalINIValues.ReadDSKey()
         paths.BuildDataPaths()
         LocalINIValues.ReadINI()
+    End Sub
+
+    ''' <summary>
+    ''' Mono's finalizer of a form that had an owner fails when the test domain unloads, and the run
+    ''' then ends without its summary: the forms a job shows are left to the test process.
+    ''' </summary>
+    Private Sub KeepFormsFromFinalizers(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            GC.SuppressFinalize(f)
+        Next
     End Sub
 
 End Module
