@@ -301,6 +301,22 @@ Public Class PayHistoryTests
         Assert.Equal({"Acme Power"}, oMain.lvwContacts_Contacts.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text))
     End Sub
 
+    <Fact>
+    Public Sub CalculatorLinkIsStoredAsAContactAndListedOnTheCalculatorsPage()
+        Dim oMain As F_MDIMain = NewPlanAndMain()
+        AddRow(oMain.btnCalculators_AddLink,
+            Sub(f)
+                With DirectCast(f, F_Contact)
+                    .txtName.Text = "Mortgage calculator"
+                    .txtURL.Text = "http://127.0.0.1/mortgage"
+                End With
+            End Sub)
+
+        Assert.Equal({"Mortgage calculator|http://127.0.0.1/mortgage"},
+                     oMain.lvwCalculators_Links.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text & "|" & r.SubItems(1).Text))
+        Assert.Empty(New C_Contacts(gtApp_Contacts_Path).Items(True))
+    End Sub
+
     ''' <summary>Opens a calculator from the main window, fills it, presses Calculate and reads the result.</summary>
     Private Function Calculate(Of T As Form)(ByVal Button As Control, ByVal Fill As Action(Of T)) As Double
         Dim dResult As Double = Double.NaN
