@@ -13,11 +13,6 @@ Public Class BillTests
         Return oMain
     End Function
 
-    ''' <summary>A user's click on a control (buttons and picture boxes).</summary>
-    Private Shared Sub ClickOn(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Calls a form's own Private routine or event handler.</summary>
     Private Shared Function CallPrivate(ByVal Target As Object, ByVal Name As String, ParamArray Args As Object()) As Object
         Return Target.GetType().GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, Args)

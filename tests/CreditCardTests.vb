@@ -13,11 +13,6 @@ Public Class CreditCardTests
         Return oMain
     End Function
 
-    ' A user's click on a control (buttons and picture boxes alike).
-    Private Shared Sub ClickOn(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     Private Shared Function AddCategory(ByVal Name As String) As String
         Dim oCategories As New C_Outgo_Categorys(gtApp_Outgo_Categories_Path)
         Dim oCategory As New C_Outgo_Category With {.Name = Name}

@@ -65,6 +65,19 @@ Friend Module Dialogs
         End If
     End Sub
 
+    ''' <summary>A user's click on a control (buttons and picture boxes alike).</summary>
+    Friend Sub ClickOn(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Runs Action on the form's own message loop: a dialog it opens is then answered too (Mono
+    ''' does not run the answering timer again while one of its answers is still running).
+    ''' </summary>
+    Friend Sub Later(ByVal f As Form, ByVal Action As Action)
+        f.BeginInvoke(Action)
+    End Sub
+
     Friend Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
         Return Parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function

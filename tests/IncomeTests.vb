@@ -1,10 +1,5 @@
 Public Class IncomeTests
 
-    ''' <summary>Raises a control's Click as a user's click does (picture boxes have no PerformClick).</summary>
-    Private Shared Sub ClickOn(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Runs Action once the current timer tick is over: a dialog it opens is then answered too (Mono does not re-enter a busy timer).</summary>
     Private Shared Sub Later(ByVal f As Form, ByVal Action As Action)
         f.BeginInvoke(Sub()

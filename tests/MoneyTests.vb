@@ -40,10 +40,6 @@ Public Class MoneyTests
         Next
     End Sub
 
-    Private Sub Later(ByVal f As Form, ByVal Act As Action)
-        f.BeginInvoke(Act)
-    End Sub
-
     Private Function Balance(ByVal ParentKey As String) As Decimal
         Return New C_Ledgers(gtApp_Ledgers_Path).ItemByParentKey(ParentKey).CurrentBalance
     End Function

@@ -45,11 +45,6 @@ Public Class PayHistoryTests
         Return oBill.Key
     End Function
 
-    ''' <summary>Runs Action on the form's own message loop, so a dialog it opens is answered too.</summary>
-    Private Sub Later(ByVal f As Form, ByVal Action As Action)
-        f.BeginInvoke(Action)
-    End Sub
-
     ''' <summary>Pays the bills of the first column as a user does: every row ticked, a check number given, Done, Yes.</summary>
     ''' <summary>The bills charged to a card, as F_Credit_Card_Payments had them after the last PayTheFirstColumn.</summary>
     Private moCardPayments As New List(Of C_Pay_Bills_Credit_Card)
@@ -159,11 +154,6 @@ Public Class PayHistoryTests
         Assert.Equal({"Rent", "Water"}, oPayees)
         Assert.Equal({"|Rent|" & sDue & "|" & sDue & "|700.00|Online|"}, oPayments)
         Assert.Equal("Home|740.00|100.0|||740.00|100.0", oCategories(0))
-    End Sub
-
-    ''' <summary>A user's click on a button of a window that is not on screen.</summary>
-    Private Sub ClickOn(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
     ''' <summary>Clicks Button on the main window and fills the row dialog it opens: Fill, then OK.</summary>
