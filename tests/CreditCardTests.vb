@@ -759,6 +759,7 @@ Public Class CreditCardTests
         AddBill("Phone", sKey)
         Dim oAmortize As New F_Credit_Card_Amortize With {.BillStartDate = dStart, .CallingForm = oMain, .ClearPayments = False, .CreditCardKey = sKey}
         Dialogs.Run(Sub() oAmortize.ShowDialog(), AddressOf Dialogs.Accept)
+        oAmortize.Dispose()
         Assert.Contains("The selected credit card is used to pay at" & vbNewLine & "least one bill and cannot be amortized", Dialogs.Messages)
         Assert.False(Card(sKey).Amortized)
         Assert.Equal(0, Card(sKey).PaymentCount)

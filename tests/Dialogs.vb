@@ -14,11 +14,11 @@ Friend Module Dialogs
         AddHandler oTimer.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    ' Mono's finalizer of a dialog that had an owner fails when the test domain
+                    ' unloads (a form that closes itself while loading is never visible here).
+                    GC.SuppressFinalize(f)
                     If f.Visible AndAlso Not oSeen.Contains(f) AndAlso f.Modal Then
                         oSeen.Add(f)
-                        ' Mono's finalizer of a dialog that had an owner fails when the test domain
-                        ' unloads; the forms a test answers are left to the test.
-                        GC.SuppressFinalize(f)
                         If f.GetType().Name = "MessageBoxForm" Then
                             Messages.Add(MessageText(f))
                         End If
@@ -51,11 +51,7 @@ Friend Module Dialogs
         If f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm" Then
             ' Mono's file dialog lists its folder on a worker thread, which fails (and ends the
             ' process) when the dialog is closed before it is done: let it finish first.
-            Dim dUntil As Date = Now.AddSeconds(1)
-            Do While Now < dUntil
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Loop
+            Threading.Thread.Sleep(1000)
         End If
         Dim oButton As Button = AllControls(f).OfType(Of Button)().FirstOrDefault(Function(b) Texts.Contains(b.Text))
         If oButton Is Nothing Then
