@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Builds and starts You Need A Cash Plan under Mono, with the stand-ins of stubs/:
-# the licence library (libDNA.so beside the program) and the download server on 127.0.0.1:8765,
+# the licence library (DNA.DLL beside the program) and the download server on 127.0.0.1:8765,
 # to which the program's download settings are pointed. Xvfb is used where there is no display.
 set -euo pipefail
 cd "$(dirname "$0")"

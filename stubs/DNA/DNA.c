@@ -8,8 +8,8 @@
  * string. DNA_SetCDMPathName takes the path and answers success. There is no key, setting or
  * mode that grants activation or evaluation.
  *
- * Build: gcc -shared -fPIC -o libDNA.so DNA.c
- * Mono finds it through the dllmap DNA.DLL -> libDNA.so in YouNeedACashPlan.exe.config.
+ * Build: gcc -shared -fPIC -o DNA.DLL DNA.c, placed beside YouNeedACashPlan.exe (start.sh and
+ * tests/run do this), where Mono finds it under the name the program declares.
  */
 
 #define DNA_REFUSED 1
