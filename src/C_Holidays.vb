@@ -26,6 +26,14 @@ Public Class C_Holidays
 	Public Sub Add(NewItem As C_Holiday)
 		' The new item goes to the end: with 3 holidays it gets ListOrder 3.
 		NewItem.ListOrder = moHolidays.Count
+		If ItemByKey(NewItem.Key) IsNot Nothing Then		' ...a key made in the same second is bumped until unused
+			Dim K As New C_Key
+			K.PreviousKey = NewItem.Key
+			Do
+				K.IncrementKey()
+			Loop While ItemByKey(K.Key) IsNot Nothing
+			NewItem.Key = K.Key
+		End If
 		moHolidays.Add(NewItem)
 		Call SortIntoListOrderSequence()
 	End Sub

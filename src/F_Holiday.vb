@@ -451,6 +451,7 @@ Public Class F_Holiday
                 Dim iKey As Integer = oEvents(mtEditKey)
                 Dim oHol As C_Holiday = oEvents.Item(iKey)
                 oEvent.ListOrder = oHol.ListOrder
+                oEvent.Key = oHol.Key
                 oHol = Nothing
 
                 'replace

@@ -269,7 +269,7 @@ Public Class PlanDataTests
         Assert.Equal(New Date(2030, 7, 5), oSaved(2030).First())
     End Sub
 
-    ''' <summary>A yearly holiday as F_Holiday saves one (every year, from 2020); keyed by its name (keys made in one second are alike).</summary>
+    ''' <summary>A yearly holiday as F_Holiday saves one (every year, from 2020); keyed by its name.</summary>
     Private Function NewHoliday(ByVal Name As String, ByVal Type As TypeOfYearlyPattern, ByVal Nth As Integer,
                                 ByVal Day As OrdinalSelection, ByVal Month As Integer) As C_Holiday
         Dim oHoliday As New C_Holiday With {.Key = Name, .Name = Name, .NextObservance = 2020}
@@ -429,6 +429,56 @@ Public Class PlanDataTests
         Dim oSaved As List(Of C_Holiday) = New C_Holidays(gtApp_Holiday_Events_Path).Items
         Assert.Equal({"Autumn", "Spring"}, oSaved.Select(Function(h) h.Name))
         Assert.Equal({0, 1}, oSaved.Select(Function(h) h.ListOrder))
+    End Sub
+
+    <Fact>
+    Public Sub HolidaysAddedInTheSameSecondGetTheirOwnKeys()
+        PrimaryPlan()
+        Dim oForm As New F_Holidays
+        Dim oNames As New Queue(Of String)({"Family Day", "Founders Day"})
+        Answer(Sub() oForm.ShowDialog(),
+            Sub(f)
+                If f Is oForm Then
+                    Threading.Thread.Sleep(1000 - Now.Millisecond) ' both added early in one second
+                    ClickPicture(oForm.picNew)
+                    ClickPicture(oForm.picNew)
+                    f.Close()
+                ElseIf TypeOf f Is F_Holiday Then
+                    DirectCast(f, F_Holiday).txtName.Text = oNames.Dequeue()
+                    DirectCast(f, F_Holiday).btnOK.PerformClick()
+                Else
+                    Dialogs.Accept(f)
+                End If
+            End Sub)
+        Assert.Equal(2, New C_Holidays(gtApp_Holiday_Events_Path).Items.Select(Function(h) h.Key).Distinct().Count())
+    End Sub
+
+    <Fact>
+    Public Sub AnEditedHolidayKeepsItsKeySoABillStillHasItTicked()
+        PrimaryPlan()
+        Dim oHolidays As New C_Holidays(gtApp_Holiday_Events_Path)
+        Dim oFamily As C_Holiday = NewHoliday("Family Day", TypeOfYearlyPattern.Ordinal, 3, OrdinalSelection.Monday, 2)
+        oHolidays.Add(oFamily)
+        oHolidays.Save()
+        SaveBill("Rent", oFamily.Key)
+        Dim oForm As New F_Holidays
+        Dim sBillCount As String = Nothing
+        Answer(Sub() oForm.ShowDialog(),
+            Sub(f)
+                If f Is oForm Then
+                    oForm.lvwHolidays.Items(0).Selected = True
+                    ClickPicture(oForm.picEdit)
+                    sBillCount = oForm.lvwHolidays.Items(0).SubItems(3).Text
+                    f.Close()
+                ElseIf TypeOf f Is F_Holiday Then
+                    DirectCast(f, F_Holiday).txtName.Text = "Islander Day"
+                    DirectCast(f, F_Holiday).btnOK.PerformClick()
+                Else
+                    Dialogs.Accept(f)
+                End If
+            End Sub)
+        Assert.Equal("1", sBillCount)
+        Assert.Equal(oFamily.Key, New C_Holidays(gtApp_Holiday_Events_Path).Items.Single().Key)
     End Sub
 
     ' ---------------------------------------------------------------- 42 remembered descriptions and memos
