@@ -175,7 +175,7 @@ Public Class C_Contacts
       Get
          ' Matches the letter as passed and its lower case. For example, "A" finds "Apple" and
          ' "apple", but "a" does not find "Apple".
-         Return moContacts.FindAll(Function(x As C_Contact) x.Name.StartsWith(FirstLetter) OrElse x.Name.StartsWith(FirstLetter.ToLower))
+         Return moContacts.FindAll(Function(x As C_Contact) x.Type = M_Enums.ContactType.Contact AndAlso (x.Name.StartsWith(FirstLetter) OrElse x.Name.StartsWith(FirstLetter.ToLower)))
       End Get
    End Property
 

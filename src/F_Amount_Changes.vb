@@ -372,7 +372,7 @@ Public Class F_Amount_Changes
 
   Private Sub EditItem()
 
-    Dim lfrmAmountChange As New F_Amount_Change With {.ItemType = Me.meItemType, .Mode = EventMode.EditEvent, .ItemKey = Me.mtItemKey, .AmountChangeKey = CStr(Me.lvwChanges.SelectedItems(0).Tag)}
+    Dim lfrmAmountChange As New F_Amount_Change With {.ItemType = Me.meItemType, .TypeOfIncome = Me.meTypeOfIncome, .Mode = EventMode.EditEvent, .ItemKey = Me.mtItemKey, .AmountChangeKey = CStr(Me.lvwChanges.SelectedItems(0).Tag)}
 
     If lfrmAmountChange.ShowDialog = System.Windows.Forms.DialogResult.OK Then
       Me.mbChangesMade = True

@@ -115,10 +115,10 @@ Public Class F_Bill_Reorder_Bills
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         Select Case mbChangeMade
             Case True
-                Me.DialogResult = DialogResult.OK
                 ' Only set when there are changes. OK with no changes closes with Cancel and goes
                 ' through the prompt path.
                 mbOKClicked = True
+                Me.DialogResult = DialogResult.OK
             Case False
                 Me.DialogResult = DialogResult.Cancel
         End Select

@@ -23,10 +23,9 @@ Public Class F_Credit_Card_Card
             Select Case oFM.KeepChangedData(Me, mbChangesMade, "")
 
                 Case M_Enums.YesNCancel.Yes
-                    ' Do nothing. Will use this case value in the future when perhaps you'd want to only ask if there were changes
+                    Me.DialogResult = DialogResult.OK
 
                 Case M_Enums.YesNCancel.No
-                    Me.DialogResult = DialogResult.OK
 
                 Case M_Enums.YesNCancel.Cancel
                     txtAccountNumber.Focus()

@@ -183,8 +183,8 @@ Public Class F_Credit_Card_Reorder
             Case True
 
                 ' Change made
-                Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 mbOKClicked = True
+                Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
             ' With nothing changed, mbOKClicked stays False and closing goes through the
             ' keep-changes prompt with mbChangeMade False.

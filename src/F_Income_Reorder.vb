@@ -102,8 +102,8 @@ Public Class F_Income_Reorder
         ' mbOKClicked is set only when something changed. Otherwise the close takes the prompt
         ' path with nothing changed.
         If mbChangeMade = lbYesNo Then
-            DialogResult = Windows.Forms.DialogResult.OK
             mbOKClicked = True
+            DialogResult = Windows.Forms.DialogResult.OK
         Else
             DialogResult = Windows.Forms.DialogResult.Cancel
         End If

@@ -192,10 +192,10 @@ Public Class F_Savings_Reorder
             Case True
                 If mbChangeMade = True Then
                     'Changes made by dropping to a new position
-                    Me.DialogResult = Windows.Forms.DialogResult.OK
                     ' When nothing changed, this stays False and the close takes the prompt path
                     ' with mbChangeMade False.
                     mbOKClicked = True
+                    Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
             Case False
                 'No changes made

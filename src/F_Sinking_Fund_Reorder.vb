@@ -105,8 +105,8 @@ Public Class F_Sinking_Fund_Reorder
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         Select Case mbChangeMade
             Case True
-                Me.DialogResult = DialogResult.OK
                 mbOKClicked = True
+                Me.DialogResult = DialogResult.OK
             Case Else
                 Me.DialogResult = DialogResult.Cancel
         End Select

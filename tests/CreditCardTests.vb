@@ -484,7 +484,6 @@ Public Class CreditCardTests
         NewMain()
         Dim oForm As New F_Credit_Card With {.Mode = M_Enums.EventMode.NewEvent}
         Dim iRows As Integer = -1
-        Dim bInCardDialog As Boolean = False
         Dialogs.Run(Sub() oForm.ShowDialog(),
             Sub(f) f.BeginInvoke(
                 Sub()
@@ -496,14 +495,10 @@ Public Class CreditCardTests
                         oForm.DialogResult = DialogResult.Cancel
                     ElseIf TypeOf f Is F_Credit_Card_Card Then
                         Dim oCard = DirectCast(f, F_Credit_Card_Card)
-                        bInCardDialog = True
                         oCard.txtNameOnCard.Text = "Pat"
                         ClickOn(oCard.btnOK)
-                        ' Leaving with changes: "Save changes?" Yes closes the dialog without a card.
+                        ' Leaving with changes: "Save changes?" No closes the dialog without a card.
                         oCard.DialogResult = DialogResult.Cancel
-                        bInCardDialog = False
-                    ElseIf bInCardDialog Then
-                        Dialogs.Click(f, "Yes", "&Yes", "OK")
                     Else
                         Dialogs.Click(f, "No", "&No", "OK")
                     End If
@@ -512,6 +507,34 @@ Public Class CreditCardTests
         Assert.Contains("An Account Number is required", Dialogs.Messages)
         Assert.Contains("A Name is required", Dialogs.Messages)
         Assert.Equal(0, New C_Credit_Cards(gtApp_Credit_Card_Path).Count)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAPhysicalCardWithChangesKeepsItOnYesAndDropsItOnNo()
+        NewPlanFolder()
+        NewMain()
+        Dim oForm As New F_Credit_Card With {.Mode = M_Enums.EventMode.NewEvent}
+        ' "Save changes?" on closing the first card with X, the second, then the card form.
+        Dim oAnswers As New Queue(Of String)({"Yes", "No", "No"})
+        Dim oNumbers As New Queue(Of String)({"1111", "2222"})
+        Dim aRows As String() = Nothing
+        Dialogs.Run(Sub() oForm.ShowDialog(),
+            Sub(f) f.BeginInvoke(
+                Sub()
+                    If f Is oForm Then
+                        ClickOn(oForm.picCards_New)
+                        ClickOn(oForm.picCards_New)
+                        aRows = oForm.lvwCards.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text).ToArray()
+                        oForm.Close()
+                    ElseIf TypeOf f Is F_Credit_Card_Card Then
+                        DirectCast(f, F_Credit_Card_Card).txtAccountNumber.Text = oNumbers.Dequeue()
+                        f.Close()
+                    Else
+                        Dim sAnswer As String = oAnswers.Dequeue()
+                        Dialogs.Click(f, sAnswer, "&" & sAnswer)
+                    End If
+                End Sub))
+        Assert.Equal({"1111"}, aRows)
     End Sub
 
     <Fact>

@@ -211,6 +211,34 @@ Public Class IncomeTests
     End Sub
 
     <Fact>
+    Public Sub EditingAFutureChangeOfAnHourlyIncomeAsksForTheNewHourlyRate()
+        NewPlanWithMainWindow()
+        Dim tKey As String = AddHourlyIncome("Shop", "20.00", Date.Today.AddDays(7))
+        Dim oIncomes As New C_Incomes(gtApp_Incomes_Path)
+        oIncomes.ItemByKey(tKey).AddAmountChange(New C_Income_Amount_Change With {.Description = "Raise", .Amount = 22D,
+            .LifeSpan = New C_Lifespan(M_Enums.LifespanEnding.NoEndDate, Date.Today.AddMonths(1))})
+        oIncomes.Save()
+        ' As cmnuLA_Income_FutureAmountChanges_Click opens it; Edit the change.
+        Dim oForm As New F_Amount_Changes With {.ItemType = M_Enums.ProjectionItemType.Income, .ItemKey = tKey, .TypeOfIncome = M_Enums.IncomeType.Hourly}
+        Dim tLabel As String = Nothing
+        RunDialogs(Sub() oForm.ShowDialog(),
+                    Sub(f)
+                        If f Is oForm Then
+                            Later(f, Sub()
+                                         ClickOn(oForm.picEdit)
+                                         oForm.Close()
+                                     End Sub)
+                        ElseIf TypeOf f Is F_Amount_Change Then
+                            tLabel = DirectCast(f, F_Amount_Change).lblAmount.Text
+                            f.DialogResult = DialogResult.Cancel
+                        Else
+                            Dialogs.Accept(f)
+                        End If
+                    End Sub)
+        Assert.Equal("New hourly rate", tLabel)
+    End Sub
+
+    <Fact>
     Public Sub WeeklyScheduleOfAnHourlyIncomeIsSavedForItsWeek()
         NewPlanWithMainWindow()
         Dim tKey As String = AddHourlyIncome("Shop", "20.00", Date.Today.AddDays(7))
@@ -485,6 +513,32 @@ Public Class IncomeTests
         Dim oSaved As New C_Incomes(gtApp_Incomes_Path)
         Assert.Equal({"A", "C", "B"}, oSaved.Items.Select(Function(i) i.Name).ToArray())
         Assert.Equal({True, True, False}, oSaved.Items.Select(Function(i) i.Shown).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub ReorderOKSavesWithoutAskingToSave()
+        NewPlanFolder()
+        Dim oIncomes As New C_Incomes(gtApp_Incomes_Path)
+        For Each tName As String In {"A", "B"}
+            oIncomes.Add(New C_Income With {.Key = tName, .Name = tName, .TypeOfPattern = M_Enums.PatternType.Unpredictable, .Pattern = New C_BlankPattern})
+        Next
+        oIncomes.Save()
+        ' As ReorderIncome opens it: move B up and press OK; a "Save changes?" would get No.
+        Dim oForm As New F_Income_Reorder
+        RunDialogs(Sub() oForm.ShowDialog(),
+                   Sub(f)
+                       If f Is oForm Then
+                           Later(f, Sub()
+                                        oForm.lvwIncomes.Items(1).Selected = True
+                                        ClickOn(oForm.picUp)
+                                        oForm.btnOK.PerformClick()
+                                    End Sub)
+                       Else
+                           Dialogs.Click(f, "No", "&No")
+                       End If
+                   End Sub)
+        Assert.Empty(Dialogs.Messages)
+        Assert.Equal({"B", "A"}, New C_Incomes(gtApp_Incomes_Path).Items.Select(Function(i) i.Name).ToArray())
     End Sub
 
     <Fact>

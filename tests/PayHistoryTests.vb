@@ -307,6 +307,15 @@ Public Class PayHistoryTests
         Assert.Empty(New C_Contacts(gtApp_Contacts_Path).Items(True))
     End Sub
 
+    <Fact>
+    Public Sub ContactsFilteredByALetterLeaveOutCalculatorLinks()
+        Dim oMain As F_MDIMain = NewPlanAndMain()
+        AddRow(oMain.btnCalculators_AddLink, Sub(f) DirectCast(f, F_Contact).txtName.Text = "Amortization site")
+        oMain.mnuProjection_Accessories_Contacts.PerformClick()
+        oMain.cmbContacts_Contacts.SelectedItem = "A"
+        Assert.Empty(oMain.lvwContacts_Contacts.Items)
+    End Sub
+
     ''' <summary>Opens a calculator from the main window, fills it, presses Calculate and reads the result.</summary>
     Private Function Calculate(Of T As Form)(ByVal Button As Control, ByVal Fill As Action(Of T)) As Double
         Dim dResult As Double = Double.NaN
