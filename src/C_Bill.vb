@@ -142,9 +142,9 @@ Public Class C_Bill
 		Dim ltLedgers As New C_Ledgers(M_Members.gtApp_Ledgers_Path)
 		Dim ltLedger As C_Ledger
 
-		' The ledger shares this bill's key. Its entries are removed before the ledger itself, and
+		' The ledger's parent is this bill. Its entries are removed before the ledger itself, and
 		' the collection is saved last.
-		ltLedger = ltLedgers.Item(Key)
+		ltLedger = ltLedgers.ItemByParentKey(Key)
 		ltLedger.RemoveLedgerEntries()
 		ltLedgers.Remove(ltLedger)
 		ltLedgers.Save()

@@ -64,12 +64,12 @@ Public Class F_Chart_Income_vs
         End With
 
         ' Do the totals
-        Dim laOutgoTotals(moOutgoRows(0).SubItems.Count - 2) As Integer
+        Dim laOutgoTotals(moIncomeRows(0).SubItems.Count - 2) As Integer
         Dim loConv As New C_StringMethods()
         Dim loRow As ListViewItem
         Dim lnColumn As Integer
-        ' The totals array is sized from the first row, so at least one Outgo row must be set
-        ' before Shown. Subitem 0 holds the row label, and subitem n adds into total n-1.
+        ' The totals array is sized from the first Income row, so there may be no Outgo rows.
+        ' Subitem 0 holds the row label, and subitem n adds into total n-1.
         For lnRow As Integer = moOutgoRows.Count - 1 To 0 Step -1
             loRow = moOutgoRows(lnRow)
             For lnColumn = 1 To loRow.SubItems.Count - 1

@@ -208,7 +208,10 @@ Partial Public Class F_MDIMain
 
         End If
 
-        If lcHideSpendingMoneyWhenNoSetAsideScheduled_YN Then Exit Sub
+        If lcHideSpendingMoneyWhenNoSetAsideScheduled_YN Then
+            Me.miSMRowIndex = -1
+            Exit Sub
+        End If
 
         AddLine_Blank(CInt(2).ToString, False, M_Members.LocalINIValues.HiliteOutgoNumbersOnly, True)
 

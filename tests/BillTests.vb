@@ -199,6 +199,20 @@ Public Class BillTests
         Assert.NotNull(BillByKey(tKey))
     End Sub
 
+    ' Issue 14: what DeleteBill does once the user agrees (its grey-out would start the licence check).
+    <Fact>
+    Public Sub ADeletedBillTakesItsLedgerWithIt()
+        NewPlanFolder()
+        NewCategory("Housing")
+        NewMain()
+        Dim tKey As String = MonthlyBill("Rent")
+        Dim oBills As New C_Bills(gtApp_Bills_Path)
+        oBills.RemoveAt(oBills.IndexOf(tKey))
+        oBills.Save()
+        Assert.Null(BillByKey(tKey))
+        Assert.Null(New C_Ledgers(gtApp_Ledgers_Path).ItemByParentKey(tKey))
+    End Sub
+
     ' Issue 9: the pattern combos filled by C_Populate_Pattern_Tabs give the chosen dates, and survive an edit.
     <Fact>
     Public Sub YearlySecondMondayOfMarchGivesThoseDatesAndSurvivesAnEdit()

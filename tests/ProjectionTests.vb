@@ -206,6 +206,30 @@ Public Class ProjectionTests
         Assert.True(Clipboard.ContainsImage())
     End Sub
 
+    ' Issue 14: a plan with no spending-money row (none set aside, so the row is hidden) offers no chart of it.
+    <Fact>
+    Public Sub SpendingMoneyChartIsNotOfferedWithoutItsRow()
+        NewMainWindow()
+        moMain.PopulateProjection()
+        moMain.mnuProjection_Budget_Charts.ShowDropDown()
+        Assert.False(moMain.mnuProjection_Budget_Charts_SpendingMoney.Enabled)
+    End Sub
+
+    ' Issue 14: Net Income vs. Outgo of a plan with incomes but no outgo yet, as the Charts menu hands it the rows.
+    <Fact>
+    Public Sub IncomeVsOutgoChartShowsTheIncomeAgainstNoOutgo()
+        NewMainWindow()
+        AddIncome("Job", "2000", FirstOfNextMonth, "chk1st")
+        moMain.PopulateProjection()
+        Dim oChart As New F_Chart_Income_vs With {.yCaption = "Net Income vs. Outgo", .Income = Row("Job")}
+        oChart.SetDates(moMain.moProjectionDates)
+        Dim oSeries As SeriesCollection = ShownChart(oChart).Series
+        oChart.Close()
+        Dim nPaid As Integer = Row("Job").SubItems.Cast(Of ListViewItem.ListViewSubItem)().Count(Function(c) c.Text = "2,000.00")
+        Assert.Equal(2000.0 * nPaid, oSeries("Income").Points.Sum(Function(p) p.YValues(0)))
+        Assert.Equal(0.0, oSeries("Outgo").Points.Sum(Function(p) p.YValues(0)))
+    End Sub
+
     Private moMain As F_MDIMain
 
     ''' <summary>A new plan, and the main window (not shown) as its first start leaves it.</summary>
