@@ -10,55 +10,59 @@ Public Class C_Clear_Contact_Info
     ''' </summary>
     Public Sub ClearTheInfo(BillsFileCopy As String, CreditCardsFileCopy As String)
         'bills
-        System.IO.File.Delete(BillsFileCopy)
-        System.IO.File.Copy(M_Members.gtApp_Bills_Path, BillsFileCopy)
-        Dim lBills As New C_Bills(M_Members.gtApp_Bills_Path)
-        For i = 0 To lBills.Items.Count - 1
-            Dim lTobe As C_Bill = lBills.Items.Item(i)
-            ' The edited bill is written back at the position found by its key.
-            Dim lIndex As Integer = lBills.IndexOf(lTobe.Key)
+        If System.IO.File.Exists(M_Members.gtApp_Bills_Path) Then
+            System.IO.File.Delete(BillsFileCopy)
+            System.IO.File.Copy(M_Members.gtApp_Bills_Path, BillsFileCopy)
+            Dim lBills As New C_Bills(M_Members.gtApp_Bills_Path)
+            For i = 0 To lBills.Items.Count - 1
+                Dim lTobe As C_Bill = lBills.Items.Item(i)
+                ' The edited bill is written back at the position found by its key.
+                Dim lIndex As Integer = lBills.IndexOf(lTobe.Key)
 
-            lTobe.AccountNumber = String.Empty
-            lTobe.Address = String.Empty
-            lTobe.Contact = String.Empty
-            lTobe.Email = String.Empty
-            lTobe.Telephone = String.Empty
-            lTobe.URL = String.Empty
-            lTobe.LogonID = String.Empty
-            lTobe.Password = String.Empty
-            lTobe.Notes = String.Empty
+                lTobe.AccountNumber = String.Empty
+                lTobe.Address = String.Empty
+                lTobe.Contact = String.Empty
+                lTobe.Email = String.Empty
+                lTobe.Telephone = String.Empty
+                lTobe.URL = String.Empty
+                lTobe.LogonID = String.Empty
+                lTobe.Password = String.Empty
+                lTobe.Notes = String.Empty
 
-            lBills.Item(lIndex) = lTobe
-        Next i
+                lBills.Item(lIndex) = lTobe
+            Next i
 
-        lBills.Save()
-        lBills = Nothing
+            lBills.Save()
+            lBills = Nothing
+        End If
 
         '-------------------------------------------------------------------------------------------
         'credit cards
-        System.IO.File.Delete(CreditCardsFileCopy)
-        System.IO.File.Copy(M_Members.gtApp_Credit_Card_Path, CreditCardsFileCopy)
-        Dim lCCards As New C_Credit_Cards(M_Members.gtApp_Credit_Card_Path)
-        For j = 0 To lCCards.Items.Count - 1
-            Dim lTobe As C_Credit_Card = lCCards.Items.Item(j)
-            Dim lIndex As Integer = lCCards.IndexOf(lTobe.Key)
+        If System.IO.File.Exists(M_Members.gtApp_Credit_Card_Path) Then
+            System.IO.File.Delete(CreditCardsFileCopy)
+            System.IO.File.Copy(M_Members.gtApp_Credit_Card_Path, CreditCardsFileCopy)
+            Dim lCCards As New C_Credit_Cards(M_Members.gtApp_Credit_Card_Path)
+            For j = 0 To lCCards.Items.Count - 1
+                Dim lTobe As C_Credit_Card = lCCards.Items.Item(j)
+                Dim lIndex As Integer = lCCards.IndexOf(lTobe.Key)
 
-            lTobe.CompanyName = String.Empty
-            lTobe.DisputeAddress = String.Empty
-            lTobe.EmergencyContact = String.Empty
-            lTobe.Email = String.Empty
-            lTobe.Telephone = String.Empty
-            lTobe.URL = String.Empty
-            lTobe.LogonID = String.Empty
-            lTobe.Password = String.Empty
-            lTobe.Notes = String.Empty
-            ' Card items are removed along with the contact fields.
-            lTobe.CardItems.Clear()
+                lTobe.CompanyName = String.Empty
+                lTobe.DisputeAddress = String.Empty
+                lTobe.EmergencyContact = String.Empty
+                lTobe.Email = String.Empty
+                lTobe.Telephone = String.Empty
+                lTobe.URL = String.Empty
+                lTobe.LogonID = String.Empty
+                lTobe.Password = String.Empty
+                lTobe.Notes = String.Empty
+                ' Card items are removed along with the contact fields.
+                lTobe.CardItems.Clear()
 
-            lCCards.Item(lIndex) = lTobe
-        Next
-        lCCards.Save()
-        lCCards = Nothing
+                lCCards.Item(lIndex) = lTobe
+            Next
+            lCCards.Save()
+            lCCards = Nothing
+        End If
 
     End Sub
 

@@ -36,6 +36,11 @@ Public Class F_Data_Sets
             End If
             .WriteDSKey()
         End With
+
+        ' Selecting a plan pointed gtApp_INI_Path and LocalINIValues at it: the open plan's are in
+        ' force again whatever closes the dialog.
+        gtApp_INI_Path = New C_BuildPaths().BuildOnePath("IncComp_ini.txt", gtApp_Data_Folder)
+        LocalINIValues.ReadINI()
     End Sub
 
     Private Sub F_Data_Sets_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
@@ -328,8 +333,8 @@ Public Class F_Data_Sets
                 End Select
 
                 BP = New C_BuildPaths
-                ' This is not restored: selecting a plan leaves gtApp_INI_Path and LocalINIValues
-                ' pointing at that plan.
+                ' Selecting a plan points gtApp_INI_Path and LocalINIValues at it until the dialog
+                ' closes (FormClosing points them back at the open plan).
                 gtApp_INI_Path = BP.BuildOnePath("IncComp_ini.txt", .Path)
                 LocalINIValues.ReadINI()
 

@@ -71,7 +71,7 @@ Public Class F_List
 
                 oBuildPaths = New C_BuildPaths
 
-                Dim tPath As String = String.Empty
+                Dim tPath As String = If(meImportType = ImportType.OutgoCategories, "IncComp_outgo_categories.xml", "IncComp_holidays.xml")
 
                 oData_Sets = New C_DataSets(gtApp_Data_Set_Path)
                 For Each oDataSet In oData_Sets.Items
@@ -79,10 +79,10 @@ Public Class F_List
                     If oDataSet.Key = GlobalINIValues.CurrentDataSetKey Then
                         'Skip it.
                     Else
-                        ' A plan is listed only if its folder exists and holds
-                        ' IncComp_holidays.xml. The Tag keeps the folder path for the caller.
+                        ' A plan is listed only if its folder exists and holds the file
+                        ' tPath. The Tag keeps the folder path for the caller.
                         If Directory.Exists(oDataSet.Path) Then
-                            If File.Exists(oBuildPaths.BuildOnePath("IncComp_holidays.xml", oDataSet.Path)) Then
+                            If File.Exists(oBuildPaths.BuildOnePath(tPath, oDataSet.Path)) Then
                                 oItem = New ListViewItem
                                 With oItem
                                     .SubItems(0).Text = oDataSet.Name

@@ -624,13 +624,17 @@ Partial Public Class F_MDIMain
       '   before zipping, then we need to call this routine to restore the information.
       '*****************************************************************************************************************************************
 
-      System.IO.File.Delete(M_Members.gtApp_Bills_Path)
-      System.IO.File.Copy(billsFileCopy, M_Members.gtApp_Bills_Path)
-      System.IO.File.Delete(billsFileCopy)
+      If System.IO.File.Exists(billsFileCopy) Then
+         System.IO.File.Delete(M_Members.gtApp_Bills_Path)
+         System.IO.File.Copy(billsFileCopy, M_Members.gtApp_Bills_Path)
+         System.IO.File.Delete(billsFileCopy)
+      End If
 
-      System.IO.File.Delete(M_Members.gtApp_Credit_Card_Path)
-      System.IO.File.Copy(creditcardsFileCopy, M_Members.gtApp_Credit_Card_Path)
-      System.IO.File.Delete(creditcardsFileCopy)
+      If System.IO.File.Exists(creditcardsFileCopy) Then
+         System.IO.File.Delete(M_Members.gtApp_Credit_Card_Path)
+         System.IO.File.Copy(creditcardsFileCopy, M_Members.gtApp_Credit_Card_Path)
+         System.IO.File.Delete(creditcardsFileCopy)
+      End If
 
    End Sub
 

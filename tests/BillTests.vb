@@ -594,10 +594,10 @@ Public Class BillTests
     <Fact>
     Public Sub OutgoCategoryImportOffersTheOtherPlans()
         Dim tCabin As String = NewPlanFolder()
-        File.WriteAllText(tCabin & "IncComp_holidays.xml", "")
+        File.WriteAllText(tCabin & "IncComp_outgo_categories.xml", "")
         Dim tEmpty As String = NewPlanFolder()
         Dim tHome As String = NewPlanFolder()
-        File.WriteAllText(tHome & "IncComp_holidays.xml", "")
+        File.WriteAllText(tHome & "IncComp_outgo_categories.xml", "")
         NewMain()
         Dim oDataSets As New C_DataSets(gtApp_Data_Set_Path)
         oDataSets.Add(New C_DataSet With {.Key = "2", .Name = "Cabin", .Path = tCabin}, True)

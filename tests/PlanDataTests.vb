@@ -235,6 +235,26 @@ Public Class PlanDataTests
         Assert.Equal(DialogResult.Cancel, oForm.DialogResult)
     End Sub
 
+    <Fact>
+    Public Sub ClosingThePlansWithoutASwitchLeavesTheOpenPlansSettingsInForce()
+        PrimaryPlan()
+        Dim oOther As C_DataSet = AddPlan("Other", NewFolder())
+        Dim oForm As New F_Data_Sets
+        Answer(Sub() oForm.ShowDialog(),
+            Sub(f)
+                SelectRow(oForm.lvwDataSets, oOther.Key)
+                f.Close()
+            End Sub)
+        ' Options > "show zero", changed next, goes into the open plan's settings.
+        Answer(Sub() Call New F_Options().ShowDialog(),
+            Sub(f)
+                DirectCast(f, F_Options).chkShowZeros.Checked = True
+                DirectCast(f, F_Options).btnOK.PerformClick()
+            End Sub)
+        OpenPlanFolder(gtApp_Common_Path)
+        Assert.True(LocalINIValues.ShowZeros)
+    End Sub
+
     ' ---------------------------------------------------------------- 41 holidays
 
     <Fact>
@@ -368,6 +388,21 @@ Public Class PlanDataTests
             End Sub)
         Assert.Equal({"With holidays"}, lsOffered)
         Assert.Equal(oWith.Path, sFolder)
+    End Sub
+
+    <Fact>
+    Public Sub OutgoCategoryImportOffersOtherPlansThatHaveAnOutgoCategoryFile()
+        PrimaryPlan()
+        File.WriteAllText(Path.Combine(AddPlan("With categories", NewFolder()).Path, "IncComp_outgo_categories.xml"), "")
+        File.WriteAllText(Path.Combine(AddPlan("With holidays", NewFolder()).Path, "IncComp_holidays.xml"), "")
+        Dim oList As New F_List With {.TypeOfList = F_List.ListType.DataSets, .TypeOfImport = F_List.ImportType.OutgoCategories}
+        Dim lsOffered As List(Of String) = Nothing
+        Answer(Sub() oList.ShowDialog(),
+            Sub(f)
+                lsOffered = Rows(oList.lvwList)
+                oList.btnOK.PerformClick()
+            End Sub)
+        Assert.Equal({"With categories"}, lsOffered)
     End Sub
 
     <Fact>
@@ -576,6 +611,26 @@ Public Class PlanDataTests
         Assert.Equal("555-0199", New C_Credit_Cards(gtApp_Credit_Card_Path).Items.Single().Telephone)
         Assert.False(File.Exists(sBillsCopy))
         Assert.False(File.Exists(sCardsCopy))
+    End Sub
+
+    <Fact>
+    Public Sub AZipWithoutContactInfoSkipsAFileThePlanHasNot()
+        Dim oMain As F_MDIMain = PrimaryPlan()
+        SaveBill("Rent")
+        Dim sBills As String = File.ReadAllText(gtApp_Bills_Path)
+        ' The same steps on a plan with no credit cards file.
+        Dim sBillsCopy As String = gtApp_Bills_Path & ".copy"
+        Dim sCardsCopy As String = gtApp_Credit_Card_Path & ".copy"
+        Call New C_Clear_Contact_Info().ClearTheInfo(sBillsCopy, sCardsCopy)
+        Dim sTemp As String = NewFolder()
+        Dim oBackup As New C_Backup_Data_Set(gtApp_Data_Folder, sTemp, True, False)
+        CallPrivate(oMain, "ZipRestore", sBillsCopy, sCardsCopy)
+
+        Assert.False(oBackup.AnError)
+        Assert.True(File.Exists(Path.Combine(sTemp, "IncComp_bills.xml.gz")))
+        Assert.Equal(sBills, File.ReadAllText(gtApp_Bills_Path))
+        Assert.False(File.Exists(gtApp_Credit_Card_Path))
+        Assert.False(File.Exists(sBillsCopy))
     End Sub
 
 End Class
