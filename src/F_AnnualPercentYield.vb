@@ -88,10 +88,10 @@ Public Class F_AnnualPercentYield
         '             n = compounding interval
 
         ' Variables
-        Dim sCalculatedValue As Single
+        Dim sCalculatedValue As Double
 
         ' (interest rate)
-        Dim sRate As Single
+        Dim sRate As Double
         Dim sCompoundingIntervals As Single
 
         ' Objects
@@ -115,7 +115,7 @@ Public Class F_AnnualPercentYield
         ' fractions.
         sRate = objMath.RoundSingle(sRate, objCNS.OriginalDecimalPlaces)
 
-        ' Interest rates (Single)
+        ' Interest rates (Double)
         ' If numerator is greater than 1 (> 100%)
         If sRate > 1.0F Then
 

@@ -98,7 +98,7 @@ Public Class F_AnnuityGrowing
         End If
 
         Dim oCC As C_CleanNumericString = New C_CleanNumericString
-        Dim r4PMT As Single = Convert.ToSingle(oCC.CleanString(txtFirstPayment.Text, False))
+        Dim r4PMT As Double = Convert.ToSingle(oCC.CleanString(txtFirstPayment.Text, False))
         Dim oM As C_Math = New C_Math
         r4PMT = oM.RoundSingle(r4PMT, oCC.OriginalDecimalPlaces)
 
@@ -115,23 +115,23 @@ Public Class F_AnnuityGrowing
         If txtRate.TextLength <= 0 Then
             txtRate.Text = "0"
         End If
-        Dim r4RateYr As Single = Convert.ToSingle(oCC.CleanString(txtRate.Text, False))
+        Dim r4RateYr As Double = Convert.ToSingle(oCC.CleanString(txtRate.Text, False))
         r4RateYr = oM.RoundSingle(r4RateYr, oCC.OriginalDecimalPlaces)
         ' Values above 1 are read as percent and values of 1 or below as a fraction. 5 becomes
         ' 0.05, but 0.5 stays as 50%.
         If r4RateYr > 1 Then r4RateYr = r4RateYr / 100
         ' The yearly rate is split evenly over 12 months, so 0.06 gives 0.005 a month.
-        Dim r4RateMth As Single = r4RateYr / 12
+        Dim r4RateMth As Double = r4RateYr / 12
 
         'Validate growth Rate
         If txtGrowthRate.TextLength <= 0 Then
             txtGrowthRate.Text = "0"
         End If
-        Dim r4RateGrowthYr As Single = Convert.ToSingle(oCC.CleanString(txtGrowthRate.Text, False))
+        Dim r4RateGrowthYr As Double = Convert.ToSingle(oCC.CleanString(txtGrowthRate.Text, False))
         r4RateGrowthYr = oM.RoundSingle(r4RateGrowthYr, oCC.OriginalDecimalPlaces)
         If r4RateGrowthYr > 1 Then r4RateGrowthYr = r4RateGrowthYr / 100
         ' Growth is also treated as a yearly figure and divided by 12.
-        Dim r4RateGrowthMth As Single = r4RateGrowthYr / 12
+        Dim r4RateGrowthMth As Double = r4RateGrowthYr / 12
 
         'validate periods
         If txtPeriods.TextLength <= 0 Then
@@ -139,7 +139,7 @@ Public Class F_AnnuityGrowing
             txtPeriods.Focus()
             Exit Sub
         End If
-        Dim r4Periods As Single = Convert.ToSingle(oCC.CleanString(txtPeriods.Text, False))
+        Dim r4Periods As Double = Convert.ToSingle(oCC.CleanString(txtPeriods.Text, False))
         r4Periods = oM.RoundSingle(r4Periods, oCC.OriginalDecimalPlaces)
         If r4Periods <= 0 Then
             Dim dummy As C_DisplayError = New C_DisplayError("The number of periods must be more than zero", "Error", False)
@@ -150,16 +150,16 @@ Public Class F_AnnuityGrowing
             If rdoYears.Checked = True Then r4Periods *= 12      'convert to months. All factors are now monthly.
         End If
 
-        Dim r4NetResult As Single = 0
+        Dim r4NetResult As Double = 0
         Try
             ' Equal monthly rates would make the divisor below zero, so the limit form n * PMT *
-            ' (1 + r)^(n - 1) is used instead. The test is exact Single equality.
+            ' (1 + r)^(n - 1) is used instead. The test is exact Double equality.
             If r4RateGrowthMth = r4RateMth Then
-                r4NetResult = CSng(r4PMT * r4Periods * (1 + r4RateMth) ^ (r4Periods - 1))
+                r4NetResult = CDbl(r4PMT * r4Periods * (1 + r4RateMth) ^ (r4Periods - 1))
             Else
                 ' Growing annuity future value. Example: PMT 100, monthly rate 0.01, growth 0, 2
                 ' periods gives 100 * (1.0201 - 1) / 0.01 = 201.
-                r4NetResult = CSng(r4PMT * ((((1 + r4RateMth) ^ r4Periods) - ((1 + r4RateGrowthMth) ^ r4Periods)) / (r4RateMth - r4RateGrowthMth)))
+                r4NetResult = CDbl(r4PMT * ((((1 + r4RateMth) ^ r4Periods) - ((1 + r4RateGrowthMth) ^ r4Periods)) / (r4RateMth - r4RateGrowthMth)))
             End If
             ' Index 0 is "Beginning (Due)", so this relies on the item order set in Load. Each
             ' payment earns one more month of interest.

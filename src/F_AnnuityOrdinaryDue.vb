@@ -109,7 +109,7 @@ Public Class F_AnnuityOrdinaryDue
         ' An empty payment becomes 0 so it is rejected below with a message.
         If txtPayment.TextLength <= 0 Then txtPayment.Text = "0"
         Dim mcCNS As New C_CleanNumericString
-        Dim mnPayment As Single = mcCNS.CleanString(txtPayment.Text, False)
+        Dim mnPayment As Double = mcCNS.CleanString(txtPayment.Text, False)
         Dim mcMath As New C_Math
         mnPayment = mcMath.RoundSingle(mnPayment, mcCNS.OriginalDecimalPlaces)
         If mnPayment <= 0 Then
@@ -123,7 +123,7 @@ Public Class F_AnnuityOrdinaryDue
         ' An empty rate becomes 0 and takes the zero-rate branch.
         If txtRate.TextLength <= 0 Then txtRate.Text = "0"
         ' Input rate is interest PER YEAR in PERCENT ==> convert to rate PER MONTH
-        Dim mnRate As Single = mcCNS.CleanString(txtRate.Text, False)
+        Dim mnRate As Double = mcCNS.CleanString(txtRate.Text, False)
         mnRate = mcMath.RoundSingle(mnRate, mcCNS.OriginalDecimalPlaces)
         ' A rate above 1 is read as a percent and divided by 100; 1 or less is taken as a fraction
         ' already. Either way it is then split into a monthly rate, e.g. 6 becomes 0.06, then
@@ -137,7 +137,7 @@ Public Class F_AnnuityOrdinaryDue
             txtPeriods.Focus()
             Exit Sub
         End If
-        Dim mnPeriod As Single = mcCNS.CleanString(txtPeriods.Text, False)
+        Dim mnPeriod As Double = mcCNS.CleanString(txtPeriods.Text, False)
         mnPeriod = mcMath.RoundSingle(mnPeriod, mcCNS.OriginalDecimalPlaces)
         If mnPeriod <= 0 Then
             Dim mcDE As New C_DisplayError("The number of periods must be more than zero", "Error", False)
@@ -147,7 +147,7 @@ Public Class F_AnnuityOrdinaryDue
         ' The rate is monthly, so a term in years is turned into months.
         If rdoYears.Checked Then mnPeriod = mnPeriod * 12
 
-        Dim result As Single
+        Dim result As Double
         Try
             If mnRate > 0 Then
                 ' Future value of an ordinary annuity. Example: payment 100, 12% a year (0.01 a

@@ -64,10 +64,10 @@ Public Class F_AnnuityPayment
     End Sub
 
     Private Sub CalculateIt()
-        Dim lnVal, lnRate, lnPeriods As Single
+        Dim lnVal, lnRate, lnPeriods As Double
         Dim loCCN As New C_CleanNumericString
         Dim lmMath As New C_Math
-        Dim lnPayment As Single = 0
+        Dim lnPayment As Double = 0
 
         If txtValue.TextLength <= 0 Then
             txtValue.Text = "0"

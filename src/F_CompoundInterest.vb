@@ -84,7 +84,7 @@ Public Class F_CompoundInterest
       ' An empty value is set to 0 so the more-than-zero check reports it.
       If .txtValue.TextLength <= 0 Then .txtValue.Text = "0"
       Dim loClean As New C_CleanNumericString
-      Dim lnValue As Single = Convert.ToSingle(loClean.CleanString(.txtValue.Text, False))
+      Dim lnValue As Double = Convert.ToSingle(loClean.CleanString(.txtValue.Text, False))
       Dim lo As New C_Math
       lnValue = lo.RoundSingle(lnValue, loClean.OriginalDecimalPlaces)
       If lnValue <= 0 Then
@@ -98,7 +98,7 @@ Public Class F_CompoundInterest
       Dim lnIntervalValue As Single = CSng(CType(.cmbIntervals.SelectedItem, C_ComboboxItemWithTag).ItemTag)
       ' An empty rate becomes 0, which is allowed and leaves the value unchanged.
       If .txtRate.TextLength <= 0 Then .txtRate.Text = "0"
-      Dim lnRate As Single = Convert.ToSingle(loClean.CleanString(.txtRate.Text, False))
+      Dim lnRate As Double = Convert.ToSingle(loClean.CleanString(.txtRate.Text, False))
       lnRate = lo.RoundSingle(lnRate, loClean.OriginalDecimalPlaces)
       ' A rate above 1 is read as a percentage and divided by 100, so 5 becomes 0.05; a rate of 1
       ' or less is kept as a fraction, so 1 means 100% and 0.5 means 50%.
@@ -108,7 +108,7 @@ Public Class F_CompoundInterest
         .txtPeriods.Focus()
         Return
       End If
-      Dim lnPeriods As Single = Convert.ToSingle(loClean.CleanString(.txtPeriods.Text, False))
+      Dim lnPeriods As Double = Convert.ToSingle(loClean.CleanString(.txtPeriods.Text, False))
       lnPeriods = lo.RoundSingle(lnPeriods, loClean.OriginalDecimalPlaces)
       If lnPeriods <= 0 Then
         Dim oError As New C_DisplayError("The number of periods must be more than zero", "Error", False)
@@ -119,17 +119,17 @@ Public Class F_CompoundInterest
         'We need periods in years
         lnPeriods = lnPeriods / 12
       End If
-      Dim lnValueCalculated As New Single
+      Dim lnValueCalculated As New Double
       Try
         ' An interval tag of 0 means continuous compounding, P·e^(r·t): 1000 at 5% for 2 years
         ' gives 1000·e^0.1 ≈ 1105.17.
         If lnIntervalValue = 0 Then
           'Continuous compounding
-          lnValueCalculated = CSng(lnValue * (Math.E ^ (lnRate * lnPeriods)))
+          lnValueCalculated = CDbl(lnValue * (Math.E ^ (lnRate * lnPeriods)))
         Else
           ' Discrete compounding (1 + r/n)^(n·t): 1000 at 12% monthly (n = 12) for 1 year gives
           ' 1000·1.01^12 ≈ 1126.83.
-          lnValueCalculated = CSng((1 + (lnRate / lnIntervalValue)) ^ (lnIntervalValue * lnPeriods))
+          lnValueCalculated = CDbl((1 + (lnRate / lnIntervalValue)) ^ (lnIntervalValue * lnPeriods))
           lnValueCalculated = lnValue * lnValueCalculated
         End If
       Catch ex As Exception

@@ -368,7 +368,7 @@ Public Class F_DebtPayoffPlan
         ' information.
         Try
             Dim fResultingBalance As Single = Convert.ToSingle(oSM.DecimalFromText(txtBalance.Text))
-            Dim fRate As Single = Convert.ToSingle(oSM.DecimalFromText(txtRate.Text))
+            Dim fRate As Double = Convert.ToSingle(oSM.DecimalFromText(txtRate.Text))
             If fRate > 1 Then fRate = fRate / 100
             fRate = fRate / 12
             Dim DueDate As DueDate = Microsoft.VisualBasic.DueDate.EndOfPeriod
@@ -403,6 +403,7 @@ Public Class F_DebtPayoffPlan
                     Case Is < 0D
                         lblRemainingBalance.Visible = True
                         iPayment -= 1
+                        txtResultingRemainingBalance.Text = oSM.MoneyFormat((dblPayment + fRegularPayment) / (1 + fRate), True, 2, False)
                     Case Else
                         lblRemainingBalance.Visible = False
                 End Select

@@ -360,7 +360,7 @@ Public Class F_DebtSnowball
             If lcLastBalance < 0 Then
                 lcFinalAmount += lcLastBalance
                 lcLastBalance = 0
-            Else
+            ElseIf lcLastBalance > 0 Then
                 lcFinalAmount = lcLastBalance
             End If
         End If
@@ -528,7 +528,7 @@ Public Class F_DebtSnowball
             If lcLastBalance < 0 Then
                 lcFinalAmount += lcLastBalance
                 lcLastBalance = 0
-            Else
+            ElseIf lcLastBalance > 0 Then
                 lcFinalAmount = lcLastBalance
             End If
         End If

@@ -385,16 +385,52 @@ Public Class PayHistoryTests
                          Sub(f)
                              f.txtLoanAmount.Text = "10,000.00" : f.txtRate.Text = "6" : f.txtPayment.Text = dPmt.ToString("0.00") : f.txtNumberOfPayments.Text = "6"
                          End Sub), 10000 * (1 + r) ^ 6 - Math.Round(dPmt, 2) * ((1 + r) ^ 6 - 1) / r)}
-        ' The forms work in Single and show 2 or 3 decimals.
+        ' Some forms work in Single and show 2 or 3 decimals.
         For Each oCase In oCases
             Assert.True(Math.Abs(oCase.Item2 - oCase.Item3) <= Math.Max(0.01, oCase.Item3 * 0.00005), oCase.Item1 & ": " & oCase.Item2 & " <> " & oCase.Item3)
         Next
+        ' Worked in Single these came out cents off (the APY in its 4th decimal).
+        Assert.Equal({16470.09, 32775.87, 7489.33, 320.66, 6.7153}, {
+            Calculate(Of F_CompoundInterest)(oMain.btnCalculators_CompoundInterest,
+                Sub(f)
+                    f.txtValue.Text = "10000" : f.txtRate.Text = "5" : f.txtPeriods.Text = "10" : f.rdoYears.Checked = True
+                End Sub),
+            Calculate(Of F_AnnuityOrdinaryDue)(oMain.btnCalculators_AnnuityOrdinaryDue,
+                Sub(f)
+                    f.txtPayment.Text = "200" : f.txtRate.Text = "6" : f.txtPeriods.Text = "10" : f.rdoYears.Checked = True
+                End Sub),
+            Calculate(Of F_AnnuityGrowing)(oMain.btnCalculators_GrowingAnnuity,
+                Sub(f)
+                    f.txtFirstPayment.Text = "100" : f.txtRate.Text = "6" : f.txtGrowthRate.Text = "3" : f.txtPeriods.Text = "5" : f.rdoYears.Checked = True
+                End Sub),
+            Calculate(Of F_AnnuityPayment)(oMain.btnCalculators_PaymentAnnuity,
+                Sub(f)
+                    f.txtValue.Text = "50000" : f.txtRate.Text = "5" : f.txtPeriods.Text = "10" : f.rdoYears.Checked = True : f.cmbDueAt.SelectedIndex = 0
+                End Sub),
+            Calculate(Of F_AnnualPercentYield)(oMain.btnCalculators_AnnualPercentYield,
+                Sub(f)
+                    f.txtRate.Text = "6.5" : f.cmbIntervals.SelectedIndex = 0 : f.nudDecimalPlaces.Value = 4
+                End Sub)})
     End Sub
 
     <Fact>
-    Public Sub DebtSnowballPaysTheSmallestDebtFirstThenRollsItsPaymentOn()
+    Public Sub DebtPayoffPlanByPaymentShowsTheBalanceLeftAfterThePaymentsShown()
         Dim oMain As F_MDIMain = NewPlanAndMain()
-        Dim oDebts As New Queue(Of String())({New String() {"Store card", "500.00", "50.00"}, New String() {"Car", "2,000.00", "100.00"}})
+        Dim sShown As String = Nothing
+        Look(Sub() ClickOn(oMain.btnCalculators_OneDebt),
+            Sub(f)
+                With DirectCast(f, F_DebtPayoffPlan)
+                    .txtBalance.Text = "5,000.00" : .txtRate.Text = "18" : .txtPayment.Text = "200"
+                    sShown = .txtResultingNumberOfPayments.Text & " + " & .txtResultingRemainingBalance.Text
+                End With
+            End Sub)
+        ' 5000 * 1.015^31 - 200 * (1.015^31 - 1) / 0.015 is left after 31 payments.
+        Assert.Equal("31 + 112.28", sShown)
+    End Sub
+
+    ''' <summary>Lists Debts (name, balance, minimum, rate), all checked, in the debt snowball and returns the schedule it shows for Paying a month.</summary>
+    Private Function SnowballSchedule(ByVal oMain As F_MDIMain, ByVal Paying As String, ParamArray Debts As String()()) As List(Of String)
+        Dim oDebts As New Queue(Of String())(Debts)
         Dim oSchedule As List(Of String) = Nothing
         Dialogs.Run(Sub() ClickOn(oMain.btnCalculators_DebtSnowball),
             Sub(f)
@@ -406,7 +442,7 @@ Public Class PayHistoryTests
                                  For Each oRow As ListViewItem In oSnowball.lvwCards.Items
                                      oRow.Checked = True
                                  Next
-                                 oSnowball.txtPaying.Text = "300.00"
+                                 oSnowball.txtPaying.Text = Paying
                                  ClickOn(oSnowball.picCalculate)
                                  Dim oShown As F_Snowball_Schedule = Application.OpenForms.OfType(Of F_Snowball_Schedule)().Single()
                                  oSchedule = Rows(oShown.lvwSchedule)
@@ -416,7 +452,7 @@ Public Class PayHistoryTests
                 ElseIf TypeOf f Is F_Snowball_Debt Then
                     With DirectCast(f, F_Snowball_Debt)
                         Dim sDebt As String() = oDebts.Dequeue()
-                        .txtName.Text = sDebt(0) : .txtBalance.Text = sDebt(1) : .txtMinimumPayment.Text = sDebt(2) : .txtInterestRate.Text = "12"
+                        .txtName.Text = sDebt(0) : .txtBalance.Text = sDebt(1) : .txtMinimumPayment.Text = sDebt(2) : .txtInterestRate.Text = sDebt(3)
                         .dtpDueDate.Value = Today.AddDays(10)
                     End With
                     Dialogs.Click(f, "OK")
@@ -424,6 +460,13 @@ Public Class PayHistoryTests
                     Dialogs.Accept(f)
                 End If
             End Sub)
+        Return oSchedule
+    End Function
+
+    <Fact>
+    Public Sub DebtSnowballPaysTheSmallestDebtFirstThenRollsItsPaymentOn()
+        Dim oMain As F_MDIMain = NewPlanAndMain()
+        Dim oSchedule As List(Of String) = SnowballSchedule(oMain, "300.00", {"Store card", "500.00", "50.00", "12"}, {"Car", "2,000.00", "100.00", "12"})
 
         ' The textbook snowball at 1% a month: minimums on the later debt, the rest on the first,
         ' and what the first leaves in its last month goes to the next.
@@ -457,6 +500,14 @@ Public Class PayHistoryTests
                 Assert.True(Math.Abs(dShown - oExpected(m)(d)) <= 0.02, "month " & (m + 1) & " debt " & (d + 1) & ": " & dShown & " <> " & oExpected(m)(d))
             Next
         Next
+    End Sub
+
+    <Fact>
+    Public Sub DebtSnowballKeepsTheLastPaymentOfADebtPaidOffExactly()
+        Dim oMain As F_MDIMain = NewPlanAndMain()
+        ' At 0 %: 600 takes 3 x 200 (300 less the car's 100 minimum), and the car's 600 left then takes 2 x 300.
+        Assert.Equal({"200.00|100.00", "200.00|100.00", "200.00|100.00", "|300.00", "|300.00"},
+                     SnowballSchedule(oMain, "300.00", {"Store card", "600.00", "80.00", "0"}, {"Car", "900.00", "100.00", "0"}).Select(Function(r) r.Split("|"c)(3) & "|" & r.Split("|"c)(5)))
     End Sub
 
     ''' <summary>A pay-bills file of the plan now open, as Pay Bills leaves it, for the period of Column.</summary>
