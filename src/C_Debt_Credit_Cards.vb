@@ -45,7 +45,8 @@ Public Class C_Debt_Credit_Cards
     If Not ItemByKey(NewItem.Key) Is Nothing Then
       Dim loKey As New C_Key
       'Key already exists, assign new key.
-      loKey.PreviousKey = NewItem.Key
+      ' A key C_Key did not make (a new snowball row's payment result) is not stepped but replaced.
+      If NewItem.Key.Length = loKey.Key.Length Then loKey.PreviousKey = NewItem.Key
       While Not ItemByKey(loKey.Key) Is Nothing
         loKey.IncrementKey()
       End While

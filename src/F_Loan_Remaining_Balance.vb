@@ -142,9 +142,8 @@ Public Class F_Loan_Remaining_Balance
         ' A rate above 1 is read as a percentage and one of 1 or below as a fraction already, so
         ' both 6 and 0.06 mean 6% per year.
         If ldRate > 1 Then ldRate = ldRate / 100                                            'Normalize rate if > 1
-        ' Dividing by 12 assumes monthly payments. For example, 6 becomes 0.06 and then 0.005. The
-        ' Single conversion keeps only about seven significant digits of the rate.
-        ldRate = CDec(CSng(ldRate) / 12)                                                    'Convert from annual rate to monthly rate
+        ' Dividing by 12 assumes monthly payments. For example, 6 becomes 0.06 and then 0.005.
+        ldRate = ldRate / 12                                                                'Convert from annual rate to monthly rate
         Dim ldNumberOfPayments As Decimal = loStringMeth.DecimalFromText(txtNumberOfPayments.Text)      'Number of periods
 
         'Number of payments made is required and must be > 0
@@ -155,21 +154,21 @@ Public Class F_Loan_Remaining_Balance
             Return False
         End If
 
-        Dim lnRemainingBalance As Single            'Remaining balance calc
+        Dim lnRemainingBalance As Double            'Remaining balance calc
 
         ' The zero-rate branch keeps the formula from dividing by r = 0, as in 1000 - 100 * 3 =
         ' 700. Leaving through Exit Function returns False, the Boolean default.
         Try
             ' The closing-balance formula is B = P(1+r)^n - A((1+r)^n - 1)/r. For example, P =
             ' 1000, a 12% yearly rate (r = 0.01), A = 100 and n = 1 give 1010 - 100 = 910. The "^"
-            ' operator works in Double, so the result is rounded to Single before display.
+            ' operator works in Double, so the result is kept in Double.
             If ldRate > 0 Then
                 'Balance formula for interest bearing loan
-                lnRemainingBalance = CSng(ldLoanAmount * ((1 + ldRate) ^ ldNumberOfPayments) -
+                lnRemainingBalance = CDbl(ldLoanAmount * ((1 + ldRate) ^ ldNumberOfPayments) -
                                           ldPayment * ((((1 + ldRate) ^ ldNumberOfPayments) - 1) / ldRate))
             Else
                 'Balance formula for non-interest bearing loan
-                lnRemainingBalance = CSng(ldLoanAmount - ldPayment * ldNumberOfPayments)
+                lnRemainingBalance = CDbl(ldLoanAmount - ldPayment * ldNumberOfPayments)
             End If
         Catch loEx As Exception
             Dim loError As C_DisplayError = New C_DisplayError("Calculation failed with given values", "Error", False)

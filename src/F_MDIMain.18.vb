@@ -92,8 +92,7 @@ Partial Public Class F_MDIMain
 
 #End Region
 
-  Private Sub btnCalculators_LinkGo_Click(sender As Object, e As MouseEventArgs) _
-  Handles btnCalculators_LinkGo.Click, lvwCalculators_Links.MouseDoubleClick
+  Private Sub btnCalculators_LinkGo_Click(sender As Object, e As MouseEventArgs)
 
   End Sub
 

@@ -68,7 +68,7 @@ Public Class F_SimpleInterest
         'If we can't calculate stop now.
         If txtValue.TextLength <= 0 Then txtValue.Text = "0"
         Dim oCNS As New C_CleanNumericString
-        Dim nValue As Single = Convert.ToSingle(oCNS.CleanString(txtValue.Text, False))
+        Dim nValue As Double = Convert.ToSingle(oCNS.CleanString(txtValue.Text, False))
         Dim oMath As New C_Math
         nValue = oMath.RoundSingle(nValue, oCNS.OriginalDecimalPlaces)
         If nValue <= 0 Then
@@ -85,7 +85,7 @@ Public Class F_SimpleInterest
 
         ' An empty rate counts as zero and is allowed, so the result equals the present value.
         If txtRate.TextLength <= 0 Then txtRate.Text = "0"
-        Dim nRate As Single = Convert.ToSingle(oCNS.CleanString(txtRate.Text, False))
+        Dim nRate As Double = Convert.ToSingle(oCNS.CleanString(txtRate.Text, False))
         nRate = oMath.RoundSingle(nRate, oCNS.OriginalDecimalPlaces)
         ' A rate above 1 is read as a percentage and one of 1 or less as a fraction: 6 becomes
         ' 0.06, while 0.5 stays as 50%.
@@ -99,7 +99,7 @@ Public Class F_SimpleInterest
             Exit Sub
         End If
 
-        Dim nAdjustTo As Single = Convert.ToSingle(oCNS.CleanString(txtPeriods.Text, False))
+        Dim nAdjustTo As Double = Convert.ToSingle(oCNS.CleanString(txtPeriods.Text, False))
         nAdjustTo = oMath.RoundSingle(nAdjustTo, oCNS.OriginalDecimalPlaces)
         If nAdjustTo <= 0 Then
             Dim oError As New C_DisplayError("The number of periods must be more than zero", "Error", False)
@@ -111,7 +111,7 @@ Public Class F_SimpleInterest
         If rdoYears.Checked Then nAdjustTo *= 12
 
         'A = P + PRT
-        Dim nCalcValue As Single
+        Dim nCalcValue As Double
         Try
             ' Example: 1000 at 6% for 2 years is 1000 + 1000 * 0.005 * 24 = 1120.
             nCalcValue = nValue + (nValue * nRate * nAdjustTo)

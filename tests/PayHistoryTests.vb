@@ -169,7 +169,7 @@ Public Class PayHistoryTests
             End Sub)
     End Sub
 
-    ''' + "'''" + ''' <summary>Selects a row as a click does (Mono keeps no selection in a list that has no window yet).</summary>
+    ''' <summary>Selects a row as a click does (Mono keeps no selection in a list that has no window yet).</summary>
     Private Sub SelectRow(ByVal List As ListView, ByVal Text As String)
         Dim h As IntPtr = List.Handle
         List.Items.Cast(Of ListViewItem)().First(Function(r) r.Text = Text).Selected = True
@@ -316,6 +316,20 @@ Public Class PayHistoryTests
         Assert.Empty(oMain.lvwContacts_Contacts.Items)
     End Sub
 
+    <Fact>
+    Public Sub CalculatorLinkGoButtonAsksHowToOpenTheLink()
+        Dim oMain As F_MDIMain = NewPlanAndMain()
+        AddRow(oMain.btnCalculators_AddLink,
+            Sub(f)
+                With DirectCast(f, F_Contact)
+                    .txtName.Text = "Budget tool" : .txtURL.Text = "http://budget.example.org/"
+                End With
+            End Sub)
+        SelectRow(oMain.lvwCalculators_Links, "Budget tool")
+        Dialogs.Run(Sub() ClickOn(oMain.btnCalculators_LinkGo), Sub(f) Dialogs.Click(f, "Cancel"))
+        Assert.Equal({"Copy the link to the clipboard?" & vbCrLf & vbCrLf & "(Click on No to open the default browser)"}, Dialogs.Messages)
+    End Sub
+
     ''' <summary>Opens a calculator from the main window, fills it, presses Calculate and reads the result.</summary>
     Private Function Calculate(Of T As Form)(ByVal Button As Control, ByVal Fill As Action(Of T)) As Double
         Dim dResult As Double = Double.NaN
@@ -399,7 +413,7 @@ Public Class PayHistoryTests
             Assert.True(Math.Abs(oCase.Item2 - oCase.Item3) <= Math.Max(0.01, oCase.Item3 * 0.00005), oCase.Item1 & ": " & oCase.Item2 & " <> " & oCase.Item3)
         Next
         ' Worked in Single these came out cents off (the APY in its 4th decimal).
-        Assert.Equal({16470.09, 32775.87, 7489.33, 320.66, 6.7153}, {
+        Assert.Equal({16470.09, 32775.87, 7489.33, 320.66, 6.7153, 364582.97, 232635.63}, {
             Calculate(Of F_CompoundInterest)(oMain.btnCalculators_CompoundInterest,
                 Sub(f)
                     f.txtValue.Text = "10000" : f.txtRate.Text = "5" : f.txtPeriods.Text = "10" : f.rdoYears.Checked = True
@@ -419,6 +433,14 @@ Public Class PayHistoryTests
             Calculate(Of F_AnnualPercentYield)(oMain.btnCalculators_AnnualPercentYield,
                 Sub(f)
                     f.txtRate.Text = "6.5" : f.cmbIntervals.SelectedIndex = 0 : f.nudDecimalPlaces.Value = 4
+                End Sub),
+            Calculate(Of F_SimpleInterest)(oMain.btnCalculators_SimpleInterest,
+                Sub(f)
+                    f.txtValue.Text = "333333" : f.txtRate.Text = "3.75" : f.txtPeriods.Text = "30" : f.rdoMonths.Checked = True
+                End Sub),
+            Calculate(Of F_Loan_Remaining_Balance)(oMain.btnCalculators_RemainingBalance,
+                Sub(f)
+                    f.txtLoanAmount.Text = "250,000.00" : f.txtRate.Text = "6" : f.txtPayment.Text = "1,498.88" : f.txtNumberOfPayments.Text = "60"
                 End Sub)})
     End Sub
 
@@ -446,17 +468,22 @@ Public Class PayHistoryTests
                 If TypeOf f Is F_DebtSnowball Then
                     Dim oSnowball As F_DebtSnowball = DirectCast(f, F_DebtSnowball)
                     Later(f, Sub()
-                                 ClickOn(oSnowball.picNew)
-                                 ClickOn(oSnowball.picNew)
-                                 For Each oRow As ListViewItem In oSnowball.lvwCards.Items
-                                     oRow.Checked = True
-                                 Next
-                                 oSnowball.txtPaying.Text = Paying
-                                 ClickOn(oSnowball.picCalculate)
-                                 Dim oShown As F_Snowball_Schedule = Application.OpenForms.OfType(Of F_Snowball_Schedule)().Single()
-                                 oSchedule = Rows(oShown.lvwSchedule)
-                                 oShown.Close()
-                                 oSnowball.Close()
+                                 Try
+                                     ClickOn(oSnowball.picNew)
+                                     ClickOn(oSnowball.picNew)
+                                     For Each oRow As ListViewItem In oSnowball.lvwCards.Items
+                                         oRow.Checked = True
+                                     Next
+                                     oSnowball.txtPaying.Text = Paying
+                                     ClickOn(oSnowball.picCalculate)
+                                     Dim oShown As F_Snowball_Schedule = Application.OpenForms.OfType(Of F_Snowball_Schedule)().Single()
+                                     oSchedule = Rows(oShown.lvwSchedule)
+                                     oShown.Close()
+                                     oSnowball.Close()
+                                 Finally
+                                     ' A step that throws still ends the dialog, so the test fails instead of waiting.
+                                     oSnowball.Hide()
+                                 End Try
                              End Sub)
                 ElseIf TypeOf f Is F_Snowball_Debt Then
                     With DirectCast(f, F_Snowball_Debt)
@@ -517,6 +544,15 @@ Public Class PayHistoryTests
         ' At 0 %: 600 takes 3 x 200 (300 less the car's 100 minimum), and the car's 600 left then takes 2 x 300.
         Assert.Equal({"200.00|100.00", "200.00|100.00", "200.00|100.00", "|300.00", "|300.00"},
                      SnowballSchedule(oMain, "300.00", {"Store card", "600.00", "80.00", "0"}, {"Car", "900.00", "100.00", "0"}).Select(Function(r) r.Split("|"c)(3) & "|" & r.Split("|"c)(5)))
+    End Sub
+
+    <Fact>
+    Public Sub DebtSnowballSavesTwoNewDebtsThatBothClearExactly()
+        Dim oMain As F_MDIMain = NewPlanAndMain()
+        SnowballSchedule(oMain, "300.00", {"Dentist", "1,000.00", "100.00", "0"}, {"Family loan", "500.00", "100.00", "0"})
+        Dim oListed As List(Of String) = Nothing
+        Look(Sub() ClickOn(oMain.btnCalculators_DebtSnowball), Sub(f) oListed = Rows(DirectCast(f, F_DebtSnowball).lvwCards))
+        Assert.Equal({"|Dentist|1,000.00|100.00|0", "|Family loan|500.00|100.00|0"}, oListed.Select(Function(r) r.Substring(0, r.LastIndexOf("|"c, r.LastIndexOf("|"c) - 1))))
     End Sub
 
     ''' <summary>A pay-bills file of the plan now open, as Pay Bills leaves it, for the period of Column.</summary>
