@@ -84,9 +84,9 @@ Public Class F_CompoundInterest
       ' An empty value is set to 0 so the more-than-zero check reports it.
       If .txtValue.TextLength <= 0 Then .txtValue.Text = "0"
       Dim loClean As New C_CleanNumericString
-      Dim lnValue As Double = Convert.ToSingle(loClean.CleanString(.txtValue.Text, False))
+      Dim lnValue As Double = Convert.ToDouble(loClean.CleanString(.txtValue.Text, False))
       Dim lo As New C_Math
-      lnValue = lo.RoundSingle(lnValue, loClean.OriginalDecimalPlaces)
+      lnValue = Math.Round(CDec(lnValue), loClean.OriginalDecimalPlaces, MidpointRounding.AwayFromZero)
       If lnValue <= 0 Then
         Dim oError As New C_DisplayError("The " & mtValueText & " Value must be more than zero", "Error", False)
         .txtValue.Focus()

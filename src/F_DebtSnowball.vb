@@ -560,8 +560,8 @@ Public Class F_DebtSnowball
         Next
 
         ' A positive final amount gets its own red row and is kept in TotalPaid for the next debt.
-        ' Otherwise TotalPaid is 0 and no transfer row is made.
-        If lcFinalAmount > 0 Then
+        ' Otherwise TotalPaid is 0 and no transfer row is made. A debt with no payment left gets none.
+        If lcFinalAmount > 0 AndAlso liLastCardMos > 0 Then
 
             loItem = New ListViewItem
 

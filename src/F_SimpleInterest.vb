@@ -68,9 +68,9 @@ Public Class F_SimpleInterest
         'If we can't calculate stop now.
         If txtValue.TextLength <= 0 Then txtValue.Text = "0"
         Dim oCNS As New C_CleanNumericString
-        Dim nValue As Double = Convert.ToSingle(oCNS.CleanString(txtValue.Text, False))
+        Dim nValue As Double = Convert.ToDouble(oCNS.CleanString(txtValue.Text, False))
         Dim oMath As New C_Math
-        nValue = oMath.RoundSingle(nValue, oCNS.OriginalDecimalPlaces)
+        nValue = Math.Round(CDec(nValue), oCNS.OriginalDecimalPlaces, MidpointRounding.AwayFromZero)
         If nValue <= 0 Then
             Dim tcMessage As String = "The " & mtValueText & " Value must be more than zero"
             Dim oError As New C_DisplayError(tcMessage, "Error", False)

@@ -413,7 +413,8 @@ Public Class PayHistoryTests
             Assert.True(Math.Abs(oCase.Item2 - oCase.Item3) <= Math.Max(0.01, oCase.Item3 * 0.00005), oCase.Item1 & ": " & oCase.Item2 & " <> " & oCase.Item3)
         Next
         ' Worked in Single these came out cents off (the APY in its 4th decimal).
-        Assert.Equal({16470.09, 32775.87, 7489.33, 320.66, 6.7153, 364582.97, 232635.63}, {
+        ' Read in Single, an amount above 262,144 lost its cents (the last two).
+        Assert.Equal({16470.09, 32775.87, 7489.33, 320.66, 6.7153, 364582.97, 232635.63, 314999.99, 494102.83}, {
             Calculate(Of F_CompoundInterest)(oMain.btnCalculators_CompoundInterest,
                 Sub(f)
                     f.txtValue.Text = "10000" : f.txtRate.Text = "5" : f.txtPeriods.Text = "10" : f.rdoYears.Checked = True
@@ -441,6 +442,14 @@ Public Class PayHistoryTests
             Calculate(Of F_Loan_Remaining_Balance)(oMain.btnCalculators_RemainingBalance,
                 Sub(f)
                     f.txtLoanAmount.Text = "250,000.00" : f.txtRate.Text = "6" : f.txtPayment.Text = "1,498.88" : f.txtNumberOfPayments.Text = "60"
+                End Sub),
+            Calculate(Of F_SimpleInterest)(oMain.btnCalculators_SimpleInterest,
+                Sub(f)
+                    f.txtValue.Text = "299,999.99" : f.txtRate.Text = "5" : f.txtPeriods.Text = "1" : f.rdoYears.Checked = True
+                End Sub),
+            Calculate(Of F_CompoundInterest)(oMain.btnCalculators_CompoundInterest,
+                Sub(f)
+                    f.txtValue.Text = "299,999.99" : f.txtRate.Text = "5" : f.txtPeriods.Text = "10" : f.rdoYears.Checked = True
                 End Sub)})
     End Sub
 
@@ -549,7 +558,9 @@ Public Class PayHistoryTests
     <Fact>
     Public Sub DebtSnowballSavesTwoNewDebtsThatBothClearExactly()
         Dim oMain As F_MDIMain = NewPlanAndMain()
-        SnowballSchedule(oMain, "300.00", {"Dentist", "1,000.00", "100.00", "0"}, {"Family loan", "500.00", "100.00", "0"})
+        ' Both are paid off in month 5, so no sixth month pays the family loan again.
+        Assert.Equal(Enumerable.Repeat("200.00|100.00", 5),
+                     SnowballSchedule(oMain, "300.00", {"Dentist", "1,000.00", "100.00", "0"}, {"Family loan", "500.00", "100.00", "0"}).Select(Function(r) r.Split("|"c)(3) & "|" & r.Split("|"c)(5)))
         Dim oListed As List(Of String) = Nothing
         Look(Sub() ClickOn(oMain.btnCalculators_DebtSnowball), Sub(f) oListed = Rows(DirectCast(f, F_DebtSnowball).lvwCards))
         Assert.Equal({"|Dentist|1,000.00|100.00|0", "|Family loan|500.00|100.00|0"}, oListed.Select(Function(r) r.Substring(0, r.LastIndexOf("|"c, r.LastIndexOf("|"c) - 1))))
