@@ -136,7 +136,8 @@ Public Class C_AdvanceDate
                                 While mdNewDate.Month <> iMonth
                                     mdNewDate = mdNewDate.AddDays(-1)
                                 End While
-                            Else
+                            ElseIf miEOM_Day > 15 Then
+                                ' Only a remembered day from the second half applies here.
                                 mdNewDate = CheckForEOM(mdNewDate)
                             End If
                     End Select
