@@ -177,7 +177,7 @@ Public Class C_Bill
 					Case Else
 						tlFoundPayments.Add(moUnscheduledPayments.IndexOf(toPayment))
 				End Select
-				Count += 1
+				Count = tlFoundPayments.Count
 			End If
 		Next
 
