@@ -15,10 +15,12 @@ Public Class C_Bills
 
    'read the file
    Try
-    ' A file that cannot be read leaves the collection empty.
+    ' A file that cannot be read leaves the collection empty. It is copied aside first, so a
+    ' later Save does not lose it.
     moBills = DirectCast(oXmlSerializer.Deserialize(oReader), List(Of C_Bill))
    Catch ex As Exception
     'return empty collection
+    File.Copy(CollectionPath, CollectionPath & ".bad", True)
    End Try
 
    'tidy up
