@@ -22,6 +22,7 @@ Public Class C_Chart_Chg_In_Cushion_Balance
             Dim loG As New C_GreyOutForm(F_MDIMain)
             .ShowDialog(F_MDIMain)
             Dim loCF As New C_ClearForm(F_MDIMain)
+            .Dispose()
         End With
     End Sub
 End Class
