@@ -49,8 +49,10 @@ Public Class C_CleanNumericString
     Private Sub CleaningProcess(ByVal OriginalString As String)
         ' In cases where the OriginalString has unwanted characters, this
         ' class is probably used to remove those unwanted characters.
+        miDecimalPlaces = 0
+        miOriginalDecimalPlaces = 0
         Dim DecimalLocation As Integer = OriginalString.IndexOf(gtDecimalPoint)
-        ' Left unchanged when there is no decimal point.
+        ' Stays zero when there is no decimal point.
         If DecimalLocation > -1 Then
             miOriginalDecimalPlaces = OriginalString.Length - DecimalLocation - 1
         End If
