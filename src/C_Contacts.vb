@@ -35,7 +35,10 @@ Public Class C_Contacts
             ' Deserialize returns Object, and the assignment depends on an implicit conversion to
             ' the list type.
             moContacts = srlzr.Deserialize(rdr)
-         Catch ex As Exception : End Try
+         Catch ex As Exception
+            ' Keep the unreadable file aside, so a later Save does not lose it.
+            File.Copy(CollectionPath, CollectionPath & ".bad", True)
+         End Try
 
          rdr.Close()
          rdr.Dispose()
@@ -79,27 +82,32 @@ Public Class C_Contacts
    End Sub
 
    ''' <summary>
-   ''' The file is deleted first. With an empty list nothing is written, so the next load finds no
-   ''' file and starts empty.
+   ''' The XML is built in memory, then the file is deleted. With an empty list nothing is written,
+   ''' so the next load finds no file and starts empty.
    ''' </summary>
    Public Sub Save()
-      ' Delete the existing file.
-      File.Delete(mtCollectionPath)
+      Dim xmlData As Byte() = Nothing
 
       ' Don't write out an empty file.
       If moContacts.Count > 0 Then
-         ' Set up a File Stream.
-         Dim wtr As New StreamWriter(mtCollectionPath)
+         ' Set up a Memory Stream.
+         Using wtr As New MemoryStream()
+            ' Set up an XML Serializer.
+            Dim srlzr As New XmlSerializer(moContacts.GetType)
 
-         ' Set up an XML Serializer.
-         Dim srlzr As New XmlSerializer(moContacts.GetType)
+            ' Save the Collection as XML, through a text writer as before.
+            Dim txt As New StreamWriter(wtr)
+            srlzr.Serialize(txt, moContacts)
+            txt.Flush()
 
-         ' Save the Collection as XML.
-         srlzr.Serialize(wtr, moContacts)
-
-         wtr.Close()
-         wtr.Dispose()
+            xmlData = wtr.ToArray()
+         End Using
       End If
+
+      ' Delete the existing file.
+      File.Delete(mtCollectionPath)
+
+      If xmlData IsNot Nothing Then File.WriteAllBytes(mtCollectionPath, xmlData)
    End Sub
 
    ''' <summary>
