@@ -35,6 +35,7 @@ Get
 End Get
 End Property
 Private Sub ConvertListview(SkipHeaders As Boolean)
+    moListbox.Items.Clear()
     ' Courier New is monospaced, so padding by character count lines up the columns on screen.
     moListbox.Font = New System.Drawing.Font("Courier New", mlFontSize)
     Dim iLastCol As Integer = moListview.Columns.Count - 1
