@@ -12,6 +12,7 @@ Public Class C_CopyChart
         ' Clearing to white first gives any transparent chart areas a white background.
         g.Clear(Color.White)
         TheChart.Printing.PrintPaint(g, New Rectangle(Point.Empty, TheChart.Size))
+        g.Dispose()
 	
         Windows.Forms.Clipboard.SetImage(bm)
         MsgBox("Chart copied to clipboard", MsgBoxStyle.OkOnly, "You Need A Cash Plan")
