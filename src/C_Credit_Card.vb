@@ -145,7 +145,7 @@ Public Class C_Credit_Card
             If HasStatement = True Then
                 Dim loLastStatement As C_Credit_Cards_Statement = LastStatement
                 loNextPaymentDueDate.BaseDate = loLastStatement.PaymentDueDate
-                If loNextPaymentDueDate.BaseDate.Day = 0 Then
+                If PaymentDueDay = 0 Then
                     loNextPaymentDueDate.BaseDate = loDateMethods.GetFirstDateInMonth(loNextPaymentDueDate.BaseDate)
                     loNextPaymentDueDate.AddMonths(1)
                     loNextPaymentDueDate.BaseDate = loDateMethods.GetLastDateInMonth(loNextPaymentDueDate.BaseDate)
