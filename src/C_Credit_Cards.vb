@@ -19,6 +19,7 @@ Public Class C_Credit_Cards
             Try
                 moCreditCards = oXML.Deserialize(oReader)
             Catch ex As Exception
+                File.Copy(CollectionPath, CollectionPath & ".bad", True)
             End Try
             oReader.Close()
             oReader.Dispose()
