@@ -87,7 +87,7 @@ Public Class C_Credit_Cards_Statement
             Dim oDates As New C_DateMethods
             oDate.BaseDate = Me.ClosingDate
 
-            If oDate IsNot Nothing Then ' find the next probable closing date
+            If Me.ClosingDate <> Nothing Then ' find the next probable closing date
                 dtToDate = New C_Date
 
                 ' A closing day of zero or less means the statement closes on the last day of
@@ -113,9 +113,7 @@ Public Class C_Credit_Cards_Statement
                         oDate.AddMonths(1)
                     Loop
 
-                    ' The result is one month before the first candidate that is not earlier
-                    ' than dtToDate.
-                    oDate.AddMonths(-1)
+                    ' The result is the first candidate that is not earlier than dtToDate.
                 End If
 
             Else ' there is NO current or last closing date
