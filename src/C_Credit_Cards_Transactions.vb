@@ -25,7 +25,8 @@ Public Class C_Credit_Cards_Transactions
                 ' converted to the list type implicitly.
                 moCreditCardTransactions = loXmlSerialiser.Deserialize(loStreamReader)
             Catch ex As Exception
-
+                ' The unreadable file is kept aside, so a later Save does not lose it.
+                System.IO.File.Copy(CollectionPath, CollectionPath & ".bad", True)
             End Try
             ' The reader is closed outside the Try, so the file is released whether or not
             ' deserialising succeeded.
@@ -85,23 +86,25 @@ Public Class C_Credit_Cards_Transactions
         For Each ldItem As C_Credit_Cards_Transaction In loStatements
             moCreditCardTransactions.Remove(ldItem)
         Next
+        UpdateListOrder()
 
     End Sub
     ''' <summary>
     ''' Save collection.
     ''' </summary>
     Public Sub Save()
-        ' File.Delete does not throw when the file is absent. Deleting before the count check
-        ' means an empty collection leaves no file, and the constructor then starts empty.
-        System.IO.File.Delete(mtCollectionPath)
-
+        ' The list is written to memory first, so a failed write leaves the old file as it was. An
+        ' empty collection leaves no file, and the constructor then starts empty.
         If moCreditCardTransactions.Count > 0 Then
-            Dim loStreamWriter As New System.IO.StreamWriter(mtCollectionPath)
+            Dim loBuffer As New System.IO.MemoryStream
+            Dim loStreamWriter As New System.IO.StreamWriter(loBuffer)
             Dim loXmlSerialiser As New System.Xml.Serialization.XmlSerializer(moCreditCardTransactions.GetType)
 
             loXmlSerialiser.Serialize(loStreamWriter, moCreditCardTransactions)
-            loStreamWriter.Close()
-            loStreamWriter.Dispose()
+            loStreamWriter.Flush()
+            System.IO.File.WriteAllBytes(mtCollectionPath, loBuffer.ToArray())
+        Else
+            System.IO.File.Delete(mtCollectionPath)
         End If
     End Sub
     ''' <summary>
