@@ -4,6 +4,7 @@ Imports System.Xml.Serialization
 Public Class C_DTIRatios
 	Private moDTI_Items As New List(Of C_DTIRatio)
 	Private mtCollectionPath As String = String.Empty
+	Private mbLoadFailed As Boolean = False
 
 	''' <summary>
 	''' A missing file leaves the list empty. A file that fails to deserialize is ignored without
@@ -19,6 +20,7 @@ Public Class C_DTIRatios
 			Try
 				moDTI_Items = CType(x.Deserialize(reader), List(Of C_DTIRatio))
 			Catch ex As Exception
+				mbLoadFailed = True
 			End Try
 
 			reader.Close()
@@ -50,17 +52,27 @@ Public Class C_DTIRatios
 		End Try
 	End Sub
 	''' <summary>
-	''' The file is deleted first, so an empty collection leaves no file. The constructor reads a
+	''' An empty collection leaves no file; otherwise the list is written to a temporary file that
+	''' then replaces the old one. A file that failed to load is copied aside first. The constructor reads a
 	''' missing file back as empty.
 	''' </summary>
 	Public Sub Save()
-		File.Delete(mtCollectionPath)
+		If mbLoadFailed AndAlso File.Exists(mtCollectionPath) Then File.Copy(mtCollectionPath, mtCollectionPath & ".bad", True)
+		mbLoadFailed = False
 		If moDTI_Items.Count > 0 Then
-			Dim w As New StreamWriter(mtCollectionPath)
-			Dim x As New XmlSerializer(moDTI_Items.GetType)
-			x.Serialize(w, moDTI_Items)
-			w.Close()
-			w.Dispose()
+			Dim ltTempPath As String = mtCollectionPath & ".tmp"
+			Dim w As New StreamWriter(ltTempPath)
+			Try
+				Dim x As New XmlSerializer(moDTI_Items.GetType)
+				x.Serialize(w, moDTI_Items)
+			Finally
+				w.Close()
+				w.Dispose()
+			End Try
+			File.Delete(mtCollectionPath)
+			File.Move(ltTempPath, mtCollectionPath)
+		Else
+			File.Delete(mtCollectionPath)
 		End If
 	End Sub
 
