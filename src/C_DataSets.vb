@@ -76,21 +76,25 @@ Public Class C_DataSets
 
     ' Saving the collection
     Public Sub Save()
-        ' Deleting first means an empty collection leaves no file behind.
-        File.Delete(mtCollectionPath)
         If moDataSets.Count > 0 Then
-            ' Create a writer
-            Dim XmlWriter As New StreamWriter(mtCollectionPath)
+            ' Create a writer over a buffer so the old file stays until the new content is ready
+            Dim Buffer As New MemoryStream
+            Dim XmlWriter As New StreamWriter(Buffer)
 
             ' Create a (ser)ializer based on type
             Dim MySerializer As New XmlSerializer(moDataSets.GetType)
 
-            ' Serialize the collection to disk.
+            ' Serialize the collection, then write it to disk.
             MySerializer.Serialize(XmlWriter, moDataSets)
+            XmlWriter.Flush()
+            File.WriteAllBytes(mtCollectionPath, Buffer.ToArray())
 
             ' Close
             XmlWriter.Close()
             XmlWriter.Dispose()
+        Else
+            ' An empty collection leaves no file behind.
+            File.Delete(mtCollectionPath)
         End If
     End Sub 'Save
 
