@@ -296,7 +296,7 @@ Public Class C_DateMethods
 				.Append(strSLANT)
 				.Append(DateYear)
 				.Append(strHASHTAG)
-				BuildADate = Convert.ToDateTime(.ToString)
+				BuildADate = Convert.ToDateTime(.ToString, System.Globalization.CultureInfo.InvariantCulture)
 			End With
 		Catch exc As Exception
 			BuildADate = Date.MinValue
