@@ -64,7 +64,7 @@ Public Class C_DateProperties
 	Dim OrdSfx As String = "th"
 	
 	' Examples: 1 gives "1st", 22 gives "22nd", and 11-13 give "th".
-	Select Case Number
+	Select Case Number Mod 100
 	Case 11 To 13
 		' --- these don't follow the rule below, but the 2-digit cases will always end with "th"
 	Case Else
