@@ -27,7 +27,8 @@ Public Class C_Debt_Credit_Cards
         ' If the file cannot be read, the collection starts empty.
         moCreditCards = CType(lhXml.Deserialize(lhFs), List(Of C_Debt_Credit_Card))
       Catch lhEx As Exception
-        'Ignore deserialization errors
+        'Keep the unreadable file aside, so a later Save does not lose it
+        IO.File.Copy(CollectionPath, CollectionPath & ".bad", True)
       End Try
       lhFs.Close()
       lhFs.Dispose()
