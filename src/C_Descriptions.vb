@@ -23,7 +23,8 @@ Public Class C_Descriptions
             Try
                 moDescriptions = DirectCast(XmlSerializer.Deserialize(FileReader), List(Of C_Description))
             Catch ex As Exception
-                ' Nothing to do
+                ' Keep the unreadable file aside, so a later Save does not lose it
+                File.Copy(CollectionPath, CollectionPath & ".bad", True)
             End Try
 
             ' close the reader
