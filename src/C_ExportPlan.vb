@@ -9,7 +9,7 @@ Public Class C_ExportPlan
         Dim oMainLVItem As ListViewItem
         Dim tItmValue As String = String.Empty
         Dim oStrBuilder As C_StringBuilder
-        Dim oSW As System.IO.StreamWriter
+        Dim oSW As System.IO.StreamWriter = Nothing
 
         Try
 
@@ -52,7 +52,7 @@ Public Class C_ExportPlan
                 .Clear()
 
                 For loopc As Integer = iStartCol To iEndCol
-                    .AppendString(SkedLView.Columns(loopc).Text)
+                    .AppendString(QuoteField(SkedLView.Columns(loopc).Text, tSeparator))
                     If loopc < iEndCol Then .AppendString(tSeparator)
                 Next
                 oSW.WriteLine(.FullText)
@@ -66,7 +66,7 @@ Public Class C_ExportPlan
                     For loop2 As Integer = iStartCol To iEndCol
                         tItmValue = oMainLVItem.SubItems(loop2).Text
 
-                        If loop2 <= iStartCol Then .AppendString(tItmValue) Else If IsNumeric(tItmValue) = True Then .AppendString(tItmValue.Replace(gtGroupSeparator, "")) Else .AppendString(tItmValue)
+                        If loop2 <= iStartCol Then .AppendString(QuoteField(tItmValue, tSeparator)) Else If IsNumeric(tItmValue) = True Then .AppendString(QuoteField(tItmValue.Replace(gtGroupSeparator, ""), tSeparator)) Else .AppendString(QuoteField(tItmValue, tSeparator))
 
                         If loop2 < iEndCol Then .AppendString(tSeparator)
                     Next
@@ -87,9 +87,17 @@ Public Class C_ExportPlan
             oSW.Close()
             oSW.Dispose()
         Finally
+            If oSW IsNot Nothing Then oSW.Dispose()
         End Try
 
     End Sub
 #End Region
+
+    Private Shared Function QuoteField(ByVal tValue As String, ByVal tSeparator As String) As String
+        If tSeparator = "," AndAlso tValue.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & tValue.Replace("""", """""") & """"
+        End If
+        Return tValue
+    End Function
 
 End Class
