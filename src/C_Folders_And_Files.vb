@@ -142,7 +142,7 @@ Public Class C_Folders_And_Files
                 Dim iLocateStringLen As Integer = tParameter.Length
 
                 ' if the locate string is longer than the base string there is no sense in racing around the loop
-                If iBaseStringLen > iLocateStringLen Then
+                If iBaseStringLen >= iLocateStringLen Then
                     'does the base string contain an instance of the locate string
                     If iLocateStringLen > 0 Then
                         If tBaseString.Contains(tParameter) = True Then
@@ -177,10 +177,11 @@ Public Class C_Folders_And_Files
         Dim bReturn As Boolean = True
         Try
 
-            Dim SxmlStream As New System.IO.FileStream(FilePath, System.IO.FileMode.Create)
-            Dim xmlSerialize As New System.Xml.Serialization.XmlSerializer(ObjType)
-            xmlSerialize.Serialize(SxmlStream, XML_Object)
-            SxmlStream.Close()
+            Using SxmlStream As New System.IO.FileStream(FilePath, System.IO.FileMode.Create)
+                Dim xmlSerialize As New System.Xml.Serialization.XmlSerializer(ObjType)
+                xmlSerialize.Serialize(SxmlStream, XML_Object)
+                SxmlStream.Close()
+            End Using
 
         Catch ex As Exception
             Dim oStrB As New C_StringBuilder
