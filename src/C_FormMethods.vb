@@ -42,6 +42,7 @@ Public Class C_FormMethods
         oPrint.Heading = Heading
         If oPrint.ShowDialog() <> DialogResult.OK Then
             LocalINIValues.PrintCenterHeading = bSaveCentered
+            oPrint.Dispose()
         Else
             Heading = oPrint.Heading
             If ShowCenteredCheckbox Then
@@ -52,6 +53,7 @@ Public Class C_FormMethods
             Else
                 LocalINIValues.PrintCenterHeading = bSaveCentered
             End If
+            oPrint.Dispose()
             oPrint = Nothing
             bReturn = MakeTrue
         End If
