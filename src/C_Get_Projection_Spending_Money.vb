@@ -119,7 +119,7 @@ Public Class C_Get_Projection_Spending_Money
       ' A payment that falls in no column is neither totalled nor kept.
       For Each oCurrentAmounts In oProjectionPayments.Items
          For iDate = 0 To moProjectionDates.UBound - 1
-            If iDate >= 0 Then
+            If iDate > 0 Then
                ' If payment date (day and month) between the dates columns (day and month) then this may not be
                ' the correct date column for this payment item if the payment day and the first day of the next
                ' month are not in the same year. So must compare by year as well
