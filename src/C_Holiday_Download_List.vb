@@ -29,8 +29,12 @@ Public Class C_Holiday_Download_List
 
             request = WebRequest.Create(HolidayListURL)
             response = request.GetResponse()
-            reader = New StreamReader(response.GetResponseStream())
-            moHolidayList.Text = reader.ReadToEnd()
+            Using response
+                reader = New StreamReader(response.GetResponseStream())
+                Using reader
+                    moHolidayList.Text = reader.ReadToEnd()
+                End Using
+            End Using
 
 
         Catch ex As Exception
