@@ -27,7 +27,7 @@ Public Class C_Incomes
       moIncomes = loXml.Deserialize(lbReader)
 
     Catch ex As Exception
-
+      File.Copy(mtIncomePath, mtIncomePath & ".bad", True)
     End Try
 
     lbReader.Close()
