@@ -20,6 +20,7 @@ Public Class C_Ledgers
 				moLedgers = CType(x.Deserialize(reader), List(Of C_Ledger))
 			Catch ex As Exception
 				MsgBox(ex.Message, , "You Need A Cash Plan")
+				File.Copy(CollectionPath, CollectionPath & ".bad", True)
 			End Try
 
 			reader.Close()
@@ -102,6 +103,7 @@ Public Class C_Ledgers
 			Try
 				moLedgers(Index) = value
 			Catch ex As Exception
+				Throw
 			End Try
 		End Set
 	End Property
