@@ -27,7 +27,8 @@ Public Class C_Ledgers_Transactions
                 moLedgerTransactions =
                     DirectCast(XmlSerializer.Deserialize(FileReader), List(Of C_Ledgers_Transaction))
             Catch ex As Exception
-                ' Nothing to do
+                ' Keep the unreadable file aside, so a later Save does not lose it
+                File.Copy(CollectionPath, CollectionPath & ".bad", True)
             End Try
 
             ' close the reader
