@@ -188,6 +188,7 @@ Public Class C_ListviewMethods
     ''' </summary>
     Public Sub SelectItemByTag(ByRef ListViewCtrl As ListView, ByVal TagString As String, Optional ByVal CaseSensitive As Boolean = True)
         Const CaseSensitiveTrue As Boolean = True
+        mbItemFound = False
         SetSelection(ListViewCtrl, False)
         If Not CaseSensitive Then
             TagString = TagString.ToLower
