@@ -13,6 +13,7 @@ Public Class C_Memos
 			Try ' ...the data in the file is valid.
 				moMemos = CType(oXmlSerializer.Deserialize(oStreamReader), List(Of C_Memo))
 			Catch ex As Exception ' ...invalid data in the file - just leave moMemos as an empty collection
+				IO.File.Copy(mtCollectionPath, mtCollectionPath & ".bad", True) ' ...kept aside for a later Save
 			End Try
 			oStreamReader.Close()
 			oStreamReader.Dispose()
@@ -49,14 +50,17 @@ Public Class C_Memos
 	End Sub
 
 	Public Sub Save()
-		' With no memos the file is deleted and not recreated; the next load starts empty.
-		IO.File.Delete(mtCollectionPath)
+		' With no memos the file is deleted and not recreated; the next load starts empty. The
+		' memos are written to memory first, so a failed write leaves the old file as it was.
 		If moMemos.Count > 0 Then
-			Dim oStreamWriter As New IO.StreamWriter(mtCollectionPath)
+			Dim oBuffer As New IO.MemoryStream
+			Dim oStreamWriter As New IO.StreamWriter(oBuffer)
 			Dim oXmlSerializer As New Xml.Serialization.XmlSerializer(moMemos.GetType)
 			oXmlSerializer.Serialize(oStreamWriter, moMemos)
-			oStreamWriter.Close()
-			oStreamWriter.Dispose()
+			oStreamWriter.Flush()
+			IO.File.WriteAllBytes(mtCollectionPath, oBuffer.ToArray())
+		Else
+			IO.File.Delete(mtCollectionPath)
 		End If
 	End Sub
 
