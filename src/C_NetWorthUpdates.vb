@@ -34,7 +34,10 @@ Public Class C_NetWorthUpdates
          ' Retrieve the collection from XML.
          Try
             moBalanceSheetUpdates = srlzr.Deserialize(rdr)
-         Catch ex As Exception : End Try
+         Catch ex As Exception
+            ' Keep the unreadable file aside, so a later Save does not lose it.
+            File.Copy(CollectionPath, CollectionPath & ".bad", True)
+         End Try
 
          rdr.Close()
          rdr.Dispose()
