@@ -4,6 +4,8 @@
 ''' </summary>
 Public Class C_NumericTextbox
     Private mbKeystrokeAllowed As Boolean = False
+    Private mbPasteMinusOK As Boolean = True
+    Private mbPasteDecimalOK As Boolean = True
     Private mtDecimalPoint As String = String.Empty
     Private mtOSDecimalPoint As String = String.Empty
     Private Const strMINUS As String = "-"
@@ -38,6 +40,10 @@ Public Class C_NumericTextbox
     Public Sub ValidateKeystroke(ByRef tBox As TextBox, ByRef e As KeyEventArgs, Optional MinusOK As Boolean = False, Optional DecimalOK As Boolean = True)
         Dim bAllowed As Boolean = True
         Dim bDecimalRelated As Boolean = False
+        ' A paste through ValidateCtrlV follows the rules of the last key checked here, the Ctrl
+        ' pressed before V.
+        mbPasteMinusOK = MinusOK
+        mbPasteDecimalOK = DecimalOK
 
         If e.Alt = True Then
             e.SuppressKeyPress = True
@@ -196,13 +202,15 @@ Public Class C_NumericTextbox
                     ' not block the paste.
                     tBox.SelectedText = String.Empty
 
-                    If tPasted.Contains(mtDecimalPoint) = False _
-                    OrElse tBox.Text.Contains(mtDecimalPoint) = False Then
+                    If (tPasted.Contains(mtDecimalPoint) = False _
+                    OrElse (mbPasteDecimalOK AndAlso tBox.Text.Contains(mtDecimalPoint) = False)) _
+                    AndAlso (tPasted.StartsWith(strMINUS) = False _
+                    OrElse (mbPasteMinusOK AndAlso nCurrentSelectionStart = 0 AndAlso tBox.Text.StartsWith(strMINUS) = False)) Then
                         tBox.SelectedText = tPasted
                         tBox.SelectionStart = nCurrentSelectionStart + tPasted.Length
 
                     Else
-                        ' Both the paste and the box hold a separator, so the original text and
+                        ' The paste breaks the separator or minus rules, so the original text and
                         ' selection are restored and nothing is pasted.
                         tBox.Text = tCurrentText
                         tBox.SelectionStart = nCurrentSelectionStart
