@@ -151,9 +151,9 @@ Public Class C_Outgo_Categorys
 
 	Public ReadOnly Property ItemsSorted As List(Of C_Outgo_Category)
 		Get
-			' This is the stored list, not a copy: sorting by name reorders it until
-			' SortByListOrder is called again.
-			Dim toList As List(Of C_Outgo_Category) = moOutgoCategories
+			' This is a copy of the stored list: sorting it by name leaves the stored
+			' order as it was.
+			Dim toList As New List(Of C_Outgo_Category)(moOutgoCategories)
 			toList.Sort(Function(x, y) x.Name.CompareTo(y.Name))
 			Return toList
 		End Get
