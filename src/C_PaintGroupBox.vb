@@ -20,6 +20,9 @@ Public Class C_PaintGroupBox
         gfx.DrawLine(pen2, grpBox.Width - 1, 10, grpBox.Width - 1, grpBox.Height - 2)
         gfx.DrawLine(pen2, 0, grpBox.Height - 2, grpBox.Width, grpBox.Height - 2)
 
+        pen1.Dispose()
+        pen2.Dispose()
+
     End Sub
 
 End Class
