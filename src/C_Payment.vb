@@ -99,6 +99,8 @@ Public Class C_Payment
       mtDueDate = String.Empty
       If Value <> Date.MinValue Then
         If IsDate(Value) Then
+          Dim loDate As New C_DateMethods
+          mtDueDate = loDate.ConvertToSortDate(Value)
         End If
       End If
     End Set
@@ -241,6 +243,8 @@ Public Class C_Payment
       mtProjectionDate = String.Empty
       If Value <> Date.MinValue Then
         If IsDate(Value) Then
+          Dim loDate As New C_DateMethods
+          mtProjectionDate = loDate.ConvertToSortDate(Value)
         End If
       End If
     End Set
