@@ -12,8 +12,14 @@ Public Class C_Payment_Files
   Public Sub New()
     moFilePaths = New List(Of String)
     moActualProjColDates = New List(Of String)
-    ' The folder is scanned only here, so setting DataFolder afterwards does not rescan it.
+    ' The folder is scanned here and again whenever DataFolder is set.
     mtDataFolder = gtApp_Data_Folder
+    LoadFiles()
+  End Sub
+
+  Private Sub LoadFiles()
+    moFilePaths.Clear()
+    moActualProjColDates.Clear()
 		Dim loPayments As C_Payments = Nothing
 		Dim loPayment As C_Payment = Nothing
     Dim loDI As New IO.DirectoryInfo(mtDataFolder)
@@ -42,6 +48,7 @@ Public Class C_Payment_Files
 	Public WriteOnly Property DataFolder As String
     Set(value As String)
       mtDataFolder = value
+      LoadFiles()
     End Set
 	End Property
 
