@@ -18,12 +18,13 @@ Public Class C_Payments
     'See if collection xml file is in app data folder, if so, import it.
     If IO.File.Exists(CollectionPath) Then
       ' If deserialization fails, the error is swallowed and the collection starts empty. A later
-      ' Save of that empty collection then deletes the file.
+      ' Save of that empty collection then deletes the file, so it is copied aside first.
       Dim loStreamReader As New IO.StreamReader(CollectionPath)
       Dim loSerializer As New XmlSerializer(GetType(List(Of C_Payment)))
       Try
         moTemp = CType(loSerializer.Deserialize(loStreamReader), List(Of C_Payment))
       Catch ex As Exception
+        IO.File.Copy(CollectionPath, CollectionPath & ".bad", True)
       End Try
       loStreamReader.Close()
       loStreamReader.Dispose()
