@@ -165,7 +165,6 @@ Public Class C_Project_Income_Daily
 		'   We have our date. Now let's loop through and build the others.
 		'   Build the base date for each income.
 		'------------------------------------------------------------------------
-		intArrayIndex = 1
 		Dim clsDate As New C_Date
 		Do
 
@@ -257,7 +256,6 @@ Public Class C_Project_Income_Daily
 		'		Now, loop through until we get the right corresponding DaysInWeek
 		'		that matches the income's days.
 		'--------------------------------------------------------------------
-		intArrayIndex = -1
 		Dim clsDate As New C_Date
 
 		' Walks one day at a time. The weekday match uses the undelayed date, while the range and
