@@ -269,10 +269,9 @@ Public Class C_Project_Income_Monthly
 								'------------------------------------------------------------------------
 								If clsGetHolidays.DateIsUnpaidHoliday(clsPreviousDate.SortDateString) = False Then
 
-									' Convert.ToInt32 rounds to a whole number with banker's
-									' rounding, so 7.5 becomes 8 and 6.5 becomes 6. A missing
-									' weekday entry gives 0.
-									decHourlyAmount = Convert.ToInt32(olDayHours.Item(CType(clsPreviousDate.BaseDate.DayOfWeek, Object)))
+									' Convert.ToDecimal keeps fractional hours, so 7.5 stays
+									' 7.5. A missing weekday entry gives 0.
+									decHourlyAmount = Convert.ToDecimal(olDayHours.Item(CType(clsPreviousDate.BaseDate.DayOfWeek, Object)))
 									decAmount += moIncome.NormalAmount * decHourlyAmount
 									dblHours += decHourlyAmount
 
