@@ -232,9 +232,8 @@ Public Class C_Project_Income_Weekly
 		Dim decAmount, decHourlyAmount As Decimal
 
 
-		' The counter restarts here, so the limit below counts only pay dates processed from this
-		' point on.
-		intCounter = 1
+		' The counter carries on from the occurrences passed above, so the limit below counts
+		' every pay date since the lifespan start.
 
 		'------------------------------------------------------------------------
 		'	Create the individual projections for each of the dates
@@ -316,9 +315,8 @@ Public Class C_Project_Income_Weekly
 								'------------------------------------------------------------------------
 								If clsGetHolidays.DateIsUnpaidHoliday(clsPreviousDate.SortDateString) = False Then
 
-									' Convert.ToInt32 rounds to a whole number with banker's
-									' rounding, so 7.5 becomes 8 and 6.5 becomes 6.
-									decHourlyAmount = Convert.ToInt32(olDayHours.Item(CType(clsPreviousDate.BaseDate.DayOfWeek, Object)))
+									' Convert.ToDecimal keeps fractional hours, so 7.5 stays 7.5.
+									decHourlyAmount = Convert.ToDecimal(olDayHours.Item(CType(clsPreviousDate.BaseDate.DayOfWeek, Object)))
 									decAmount += (moIncome.NormalAmount * decHourlyAmount)
 									dblHours += decHourlyAmount
 								End If
@@ -343,7 +341,7 @@ Public Class C_Project_Income_Weekly
 			'	are we tracking how often we want to do this?
 			'------------------------------------------
 			If moIncome.LifeSpan.LifespanEnd = M_Enums.LifespanEnding.OccursNTimes Then
-				' The counter starts at 1, so the loop ends after OccursTimes pay dates.
+				' The counter includes earlier occurrences, so the loop ends after OccursTimes pay dates in all.
 				If intCounter > moIncome.LifeSpan.OccursTimes Then Exit Do
 			End If
 
@@ -430,7 +428,6 @@ Public Class C_Project_Income_Weekly
 		'		When I get here, I have a date that needs to be added to the list of
 		'		incomes. Now loop through and create the others
 		'------------------------------------------------------------------------
-		intCounter = 1
 		Dim clsPayDate As New C_Date
 		Do
 
