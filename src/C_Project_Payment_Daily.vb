@@ -108,6 +108,11 @@ Public Class C_Project_Payment_Daily
         Do
 
 
+            If moPayment.LifeSpan.LifespanEnd = M_Enums.LifespanEnding.StopDate _
+                AndAlso loDate.SortDateString > moPayment.LifeSpan.StopDateSortString Then
+                Exit Do
+            End If
+
             ' An occurrence counts only when GetProjectionPayment produces a payment.
             If moNewProjectionPayment.GetProjectionPayment(loDate.BaseDate, SkipAdjustments) Then
                 moProjectionPayments.Add(moNewProjectionPayment.NewProjectionPayment)
