@@ -116,7 +116,7 @@ Public Class C_Project_Payment_Weekly
             loDate.BaseDate = loTypeDate.BaseDate
         End If
 
-        Do
+        Do While moProjectionDates.DateInPaymentRange(loDate)
 
             ' A date on the stop date is not paid, because the check uses >=.
             If moPayment.LifeSpan.LifespanEnd = M_Enums.LifespanEnding.StopDate _
@@ -138,7 +138,7 @@ Public Class C_Project_Payment_Weekly
 
             loDate.AddWeeks(lnEveryNthWeek)
 
-        Loop Until Not moProjectionDates.DateInPaymentRange(loDate)
+        Loop
 
     End Sub
 
