@@ -137,7 +137,7 @@ Public Class C_Projection_Dates
             Try
                 Return cDateProperties.SortDateString(maDates(Index))
             Catch exc As Exception
-                Return CStr(goCurrentDate.BaseDate)
+                Throw
             End Try
 
         End Get
