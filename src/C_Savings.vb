@@ -23,7 +23,7 @@ Public Class C_Savings
                 moSavings = DirectCast(x.Deserialize(oReader), List(Of C_Saving))
 
             Catch ex As Exception
-
+                File.Copy(CollectionPath, CollectionPath & ".bad", True)
             End Try
 
             oReader.Close()
