@@ -103,6 +103,7 @@ Public Class C_TakeABackup
         lFormMethods.TurnOnHourglass()
         Dim lBackup As New C_Backup_Data_Set(M_Members.gtApp_Data_Folder, lFilesPath, False, lIncludeContacts)
         If lBackup.AnError Then
+            lFormMethods.TurnOnArrow()
             Dim lError As New C_DisplayError("Backup failed:" & vbCrLf & vbCrLf & lBackup.ErrorMsg, _
                                              "Error", _
                                              False)
