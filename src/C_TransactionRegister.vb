@@ -77,14 +77,15 @@ Public Class C_TransactionRegister
   Public ReadOnly Property Deposits As List(Of C_Transaction_Register_Entry)
     Get
       Dim loRegisterEntries As New C_Transaction_Register_Entries(M_Members.gtApp_Transaction_Register_Path)
+      Dim loDeposits As New List(Of C_Transaction_Register_Entry)
       For Each lsh In loRegisterEntries.Items
         ' Deposits are recognised only by the "Deposit: " prefix that AddDeposit puts on the
         ' description.
         If lsh.Description.StartsWith("Deposit: ") Then
-          moRegisterEntries.Add(lsh)
+          loDeposits.Add(lsh)
         End If
       Next
-      Return moRegisterEntries
+      Return loDeposits
     End Get
   End Property
 
