@@ -27,7 +27,8 @@ Public Class C_Transaction_Register_Entries
         ' If the file cannot be read, the collection starts empty.
         moNonCheckEntries = CType(lhXml.Deserialize(lhFs), List(Of C_Transaction_Register_Entry))
       Catch lhEx As Exception
-        'Ignore deserialization errors
+        'Keep the unreadable file aside, so a later Save does not lose it
+        IO.File.Copy(CollectionPath, CollectionPath & ".bad", True)
       End Try
       lhFs.Close()
       lhFs.Dispose()
