@@ -28,7 +28,7 @@ Public Class C_UG_Index
                     tParts = tLine.Split(tSeparator, StringSplitOptions.None)
                     If tParts(0) = ControlName Then
                         oArrays.AddStringToArray(UGMenuName, tParts(1))
-                        oArrays.AddStringToArray(UGMenuURL, Path.Combine(UGUrl, tParts(2)) & ".pdf")
+                        oArrays.AddStringToArray(UGMenuURL, UGUrl.TrimEnd("/"c) & "/" & tParts(2) & ".pdf")
                     End If
                 Else
                     UGUrl = tLine
