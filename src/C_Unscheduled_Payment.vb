@@ -91,11 +91,16 @@ Public Class C_Unscheduled_Payment
     <XmlIgnore()>
     Public Property DueDate() As Date
         Get
+            ' An empty string gives Nothing, which for Date is Date.MinValue.
+            If mtDueDate.Length <= 0 Then
+                Return Nothing
+            End If
+
             Dim moDates = New C_DateMethods
 
             With mtDueDate
                 ' Splits the string by position: characters 4-5, 6 onward, then 0-3. It needs at
-                ' least seven characters; an empty or shorter string throws from Substring.
+                ' least seven characters; a shorter non-empty string throws from Substring.
                 Return moDates.BuildDate(.Substring(4, 2), .Substring(6), .Substring(0, 4))
             End With
 
