@@ -231,9 +231,9 @@ Public Class C_Pattern_Interpreter
         Dim lDate As New C_Date
         Dim liMonthNbr As Integer = Pattern.SelectedMonth
         ' liDay starts as the month's last day, which is what the "Last" cases keep.
-        ' Date.DaysInMonth accepts only years 1 to 9999, so ForYear must be a real year even when
-        ' Holiday is False.
-        Dim liDay As Integer = Date.DaysInMonth(ForYear, liMonthNbr)
+        ' Date.DaysInMonth accepts only years 1 to 9999, so when ForYear is left at 0 the current
+        ' year stands in.
+        Dim liDay As Integer = Date.DaysInMonth(If(ForYear > 0, ForYear, Date.Today.Year), liMonthNbr)
         Select Case Pattern.TypeOfPattern
             Case M_Enums.TypeOfYearlyPattern.NthDay
                 Select Case Pattern.NthValue
@@ -300,8 +300,20 @@ Public Class C_Pattern_Interpreter
                         mtHappensOn &= "weekday "
                         If Holiday Then
                             If Pattern.NthValue > 0 Then
-                                liDay = Pattern.NthValue
+                                lDate.BaseDate = lDateMethods.BuildDate(liMonthNbr.ToString, "1", ForYear.ToString)
+                                liTemp = Pattern.NthValue
+                                Do
+                                    If lDate.IsWorkday Then liTemp -= 1
+                                    If liTemp <= 0 Then Exit Do
+                                    lDate.AddDays(1)
+                                Loop
+                            Else
+                                lDate.BaseDate = lDateMethods.BuildDate(liMonthNbr.ToString, liDay.ToString, ForYear.ToString)
+                                Do Until lDate.IsWorkday
+                                    lDate.AddDays(-1 * 1)
+                                Loop
                             End If
+                            liDay = lDate.BaseDate.Day
                         End If
                     Case M_Enums.OrdinalSelection.WeekendDay
                         mtHappensOn &= "weekend day "
@@ -361,7 +373,13 @@ Public Class C_Pattern_Interpreter
                         ForYear += liDiff
                     Else
                         liDiff = (ForYear - BaseHolidayYear) Mod Pattern.EveryYYears
-                        ForYear += (Pattern.EveryYYears - liDiff)
+                        If liDiff > 0 Then ForYear += (Pattern.EveryYYears - liDiff)
+                    End If
+                    If liDiff > 0 Then
+                        ' The day found above belongs to the requested year, so the whole pattern
+                        ' is worked out again for the shifted year.
+                        InterpretYearly(Pattern, Holiday, NumberDays, OKOnWeekend, ForYear, ForYear)
+                        Exit Sub
                     End If
                 End If
         End Select
