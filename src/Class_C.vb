@@ -384,7 +384,7 @@ Public Class C_Debt_Number_Of_Payments
 
         Catch ex As Exception
             miNumberOfPayments = 0
-            meRemainingBalance = 0D
+            meRemainingBalance = meBalance
         End Try
 
     End Sub
