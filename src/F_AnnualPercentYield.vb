@@ -110,14 +110,13 @@ Public Class F_AnnualPercentYield
 
         ' Use original decimal places
         Dim objMath As New C_Math
-        ' Rounds to the decimal places the user typed. After this, values above 1 are read as
-        ' percents and divided by 100, so 5 becomes 0.05; values of 1 or less are used as
-        ' fractions.
+        ' Rounds to the decimal places the user typed. After this, the value is read as a
+        ' percent and divided by 100, so 5 becomes 0.05 and 0.5 becomes 0.005.
         sRate = objMath.RoundSingle(sRate, objCNS.OriginalDecimalPlaces)
 
         ' Interest rates (Double)
-        ' If numerator is greater than 1 (> 100%)
-        If sRate > 1.0F Then
+        ' If a non-zero rate was entered
+        If sRate <> 0.0F Then
 
             ' Convert numerator to percent
             sRate = sRate / 100.0F
