@@ -125,10 +125,10 @@ Public Class F_AnnuityOrdinaryDue
         ' Input rate is interest PER YEAR in PERCENT ==> convert to rate PER MONTH
         Dim mnRate As Double = mcCNS.CleanString(txtRate.Text, False)
         mnRate = mcMath.RoundSingle(mnRate, mcCNS.OriginalDecimalPlaces)
-        ' A rate above 1 is read as a percent and divided by 100; 1 or less is taken as a fraction
-        ' already. Either way it is then split into a monthly rate, e.g. 6 becomes 0.06, then
+        ' The rate is read as a percent and divided by 100. It is then split into a monthly
+        ' rate, e.g. 6 becomes 0.06, then
         ' 0.005 per month.
-        If mnRate > 1 Then mnRate = mnRate / 100
+        mnRate = mnRate / 100
         mnRate = mnRate / 12
 
         ' Unlike the rate, an empty period count is an error.
