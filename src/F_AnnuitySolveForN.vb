@@ -98,9 +98,9 @@ Public Class F_AnnuitySolveForN
             Exit Sub
         End If
 
-        ' A rate above 1 is read as a percentage and one up to 1 as a fraction, so 5 becomes 0.05
-        ' while 0.5 stays 0.5, meaning fifty percent.
-        If lnRate > 1 Then
+        ' The rate is always read as a percentage, so 5 becomes 0.05
+        ' and 0.5 becomes 0.005, meaning half a percent.
+        If lnRate > 0 Then
             lnRate = lnRate / 100
         End If
 
