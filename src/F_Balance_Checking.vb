@@ -139,9 +139,9 @@ Public Class F_Balance_Checking
                         For i As Integer = lvwTransactions.SelectedItems.Count - 1 To 0 Step -1
                             lvwTransactions.SelectedItems(i).Remove()
                         Next
+                        lvwTransactions.EndUpdate()
+                        lvwRegister.Focus()
                     End If
-                    lvwTransactions.EndUpdate()
-                    lvwRegister.Focus()
 
             End Select
 
@@ -452,8 +452,11 @@ Public Class F_Balance_Checking
                     If bFound = True Then
                         o_LM.SetBackcolor(lvwTransactions.Items(i_Row), mrXColor)
                         'MARK THE CLEARED TRANSACTION WITH AN "X" 
-                        lvwRegister.Items(i_Index).Selected = True
-                        ClearSelectedItem()
+                        If lvwRegister.Items(i_Index).SubItems(5).Text <> "X" Then
+                            lvwRegister.SelectedItems.Clear()
+                            lvwRegister.Items(i_Index).Selected = True
+                            ClearSelectedItem()
+                        End If
                         ' A used amount is set to -1 so a later download of the same amount cannot
                         ' match this register row again.
                         dea_CheckAmounts(i_Index) = -1
@@ -503,6 +506,7 @@ Public Class F_Balance_Checking
             If oContact.txtName.Text.Trim <> strFirmName Then
                 o_CMeth.SelectComboBoxItem(cmbContacts, oContact.txtName.Text.Trim)
             End If
+            oContact.Dispose()
 
         Else
             Beep()
@@ -523,6 +527,7 @@ Public Class F_Balance_Checking
             o_CMeth.SelectComboBoxItem(cmbContacts, oContact.txtName.Text.Trim)
             btnShowContact.Enabled = True
         End If
+        oContact.Dispose()
 
         lvwTransactions.Focus()
 
