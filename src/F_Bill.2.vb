@@ -274,6 +274,7 @@ Partial Public Class F_Bill
             If .ChangesMade Then
                 Dim loCategories As New C_Populate_Categories(cmbCategories, False)
             End If
+            .Dispose()
         End With
         cmbCategories.Focus()
     End Sub
@@ -431,7 +432,6 @@ Partial Public Class F_Bill
                         chkSelect.Enabled = False
                 End Select
             End With
-            chkSelect.Enabled = True
         End If
         cmbCreditCards.Focus()
     End Sub
