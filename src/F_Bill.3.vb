@@ -170,10 +170,8 @@ Partial Public Class F_Bill
                 End Select
 
             Case M_Enums.PatternType.Daily, M_Enums.PatternType.Weekly
-                ' Daily and weekly bills leave here. Payment style, due date, pattern amounts,
-                ' lifespan, holidays, weekend handling, active and show-always are not loaded, so
-                ' those controls keep whatever they held before.
-                Exit Sub
+                ' Daily and weekly bills go on to load payment style, due date, pattern amounts,
+                ' lifespan, holidays, weekend handling, active and show-always below.
         End Select
 
         ' when due
@@ -203,9 +201,9 @@ Partial Public Class F_Bill
                 For Each monthlyAmt As Decimal In mBill.MonthlyPatternPayments
                     iCtr += 1
                     Select Case monthlyAmt
-                        ' Only amounts above zero are shown. The -1 written for blank boxes, and
-                        ' any zero, leave the box untouched.
-                        Case Is > 0
+                        ' Amounts of zero or more are shown. The -1 written for blank boxes
+                        ' leaves the box untouched.
+                        Case Is >= 0
                             orderedTextBoxes.ElementAtOrDefault(iCtr).Text = .MoneyFormat(monthlyAmt, True, 2, False)
                     End Select
                 Next
@@ -563,10 +561,9 @@ Partial Public Class F_Bill
                         With New C_StringMethods
                             Dim mPayment As Decimal
 
-                            ' Pattern amounts are rebuilt only when the pattern style is chosen.
-                            ' Otherwise an edited bill keeps its stored MonthlyPatternPayments and
-                            ' HasMonthlyPatternPayments, and DisplayBill then forces Patterned
-                            ' style again on the next load.
+                            ' Pattern amounts are rebuilt when the pattern style is chosen.
+                            ' Otherwise they are cleared to -1 and HasMonthlyPatternPayments is
+                            ' set to False, so DisplayBill keeps the chosen style on the next load.
                             If rdoMonthlyPattern.Checked Then
                                 Dim orderedPatternBoxes As IOrderedEnumerable(Of TextBox) =
                                    grpPatternPayments.Controls.OfType(Of TextBox).OrderBy(Function(tBox As TextBox) tBox.TabIndex)
@@ -594,6 +591,11 @@ Partial Public Class F_Bill
                                 ' least twelve entries.
                                 Array.Copy(mtMonthlyPattern, oBill.MonthlyPatternPayments, mtMonthlyPattern.Length)
                                 oBill.HasMonthlyPatternPayments = bHasAmount
+                            Else
+                                For iCtr As Integer = 0 To oBill.MonthlyPatternPayments.GetUpperBound(0)
+                                    oBill.MonthlyPatternPayments(iCtr) = -1
+                                Next
+                                oBill.HasMonthlyPatternPayments = False
                             End If
                         End With
 
