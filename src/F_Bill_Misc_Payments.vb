@@ -220,6 +220,8 @@ Public Class F_Bill_Misc_Payments
             loLV.SelectItemByTag(lvwPayments, tIndex, True)
         End If
 
+        loEditEvent.Dispose()
+
         ConfigureButtons()
         lvwPayments.Focus()
 
@@ -263,6 +265,8 @@ Public Class F_Bill_Misc_Payments
             Next
 
         End If
+
+        loNewEvent.Dispose()
 
         ConfigureButtons()
         lvwPayments.Focus()
