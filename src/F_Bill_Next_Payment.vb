@@ -13,7 +13,7 @@ Public Class F_Bill_Next_Payment
             Case e.Control
                 Select Case e.KeyCode
                     Case Keys.V
-                        If ActiveControl.Name = "txtNewAmount" Then moNT.ValidateCtrlV(txtAmount)
+                        If ActiveControl.Name = "txtAmount" Then moNT.ValidateCtrlV(txtAmount)
                 End Select
             Case Else
                 Select Case e.KeyCode
