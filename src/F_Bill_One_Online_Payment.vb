@@ -102,6 +102,7 @@ Public Class F_Bill_One_Online_Payment
     If lMemo.ShowDialog = Windows.Forms.DialogResult.OK Then
       txtMemo.Text = lMemo.lvwList.SelectedItems(0).SubItems(0).Text
     End If
+    lMemo.Dispose()
     txtMemo.Focus()
 
   End Sub
