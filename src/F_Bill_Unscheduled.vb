@@ -164,7 +164,7 @@ Public Class F_Bill_Unscheduled
     End Sub
 
     Private Sub lvwPayments_DoubleClick(sender As Object, e As EventArgs) Handles lvwPayments.DoubleClick
-        Call EditItem()
+        If Me.picEdit.Enabled Then Call EditItem()
     End Sub
 
     Private Sub lvwPayments_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lvwPayments.SelectedIndexChanged
