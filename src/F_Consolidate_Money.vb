@@ -374,6 +374,7 @@ Public Class F_Consolidate_Money
             ' When the list dialog returns OK, the code assumes it has a selected row.
             txtMemo.Text = oList.lvwList.SelectedItems(0).SubItems(0).Text
         End If
+        oList.Dispose()
 
         ' -- back to where we were.
         txtMemo.Focus()
@@ -522,6 +523,7 @@ Public Class F_Consolidate_Money
             ' also keeps it hidden for ledgers already listed.
             picRight.Visible = False
         End If
+        oBox.Dispose()
     End Sub
 
     Private Sub MoveLedgerToLedger(ByVal FromItem As ListViewItem)
@@ -733,7 +735,7 @@ Public Class F_Consolidate_Money
         End If
 
         ' -- looking for the same ledgers in the list
-        If miToIndex >= 0 Then
+        If lvwTo.SelectedItems.Count > 0 AndAlso chkToATM.Checked = False AndAlso chkToCheckRegister.Checked = False AndAlso chkToETransfer.Checked = False Then
             For iCount As Integer = 0 To lvwFrom_List.Items.Count - 2
                 ' A ledger cannot be both a source and the destination. The offending row is
                 ' selected and the left arrow is shown so the user can take it back out.
