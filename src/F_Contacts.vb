@@ -101,6 +101,7 @@ Public Class F_Contacts
         If ofrmContact.ShowDialog = Windows.Forms.DialogResult.OK Then
             DisplayContacts()
         End If
+        ofrmContact.Dispose()
         ConfigureButtons()
         lvwContacts.Focus()
     End Sub
@@ -216,6 +217,7 @@ Public Class F_Contacts
         If ofrmContact.ShowDialog = Windows.Forms.DialogResult.OK Then
             DisplayContacts()
         End If
+        ofrmContact.Dispose()
         ConfigureButtons()
         lvwContacts.Focus()
     End Sub
