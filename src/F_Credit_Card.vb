@@ -165,6 +165,7 @@ Public Class F_Credit_Card
             ' Get the item at this point and popup a window
             ' stating when this holiday happens.
             Dim lIndex As Integer = clbHolidays.IndexFromPoint(e.Location)
+            If lIndex = ListBox.NoMatches Then Exit Sub
             ' A right-click shows when the holiday next falls, worked out for the year of the
             ' current base date.
             clbHolidays.SelectedIndex = lIndex
