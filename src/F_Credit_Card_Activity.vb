@@ -316,14 +316,6 @@ Public Class F_Credit_Card_Activity
       ' update the listview
       UpdateListview()
 
-      ' if there are more than 2 items
-      If lvwActivity.Items.Count > 2 Then
-         ' remove the last 2 items
-         For lix As Integer = 0 To 1
-            lvwActivity.Items.RemoveAt(lvwActivity.Items.Count - 1)
-         Next lix
-      End If
-
       ' update the total
       UpdateTotalActivity()
 
@@ -786,7 +778,7 @@ Public Class F_Credit_Card_Activity
                                                     miDescriptionColumn ,
                                                     miDebitColumn ,
                                                     miCreditColumn ,
-                                                    MapAmountCol.DebitAndCredit)
+                                                    meMapAmountCol)
 
          ' add a transaction
          Dim lbTransferAdded As Boolean = False
@@ -904,7 +896,8 @@ Public Class F_Credit_Card_Activity
                   ' if there is an item on the other credit card combobox
                   If cmbOtherCards.Items.Count > 0 Then
                      ' if this is an item
-                     If lvwActivity.SelectedItems(0).Tag.ToString().Length > 0 Then
+                     If lvwActivity.SelectedItems(0).Tag.ToString().Length > 0 AndAlso
+                        Not lvwActivity.SelectedItems(0).Tag.ToString().StartsWith("New") Then
                         ' move is available
                         btnMove.Enabled = True
                      Else
