@@ -414,7 +414,10 @@ Public Class F_Credit_Card_Amortize
                 txtResultingRemainingBalance.Text = moSP.MoneyFormat(cRB, True, 2, False)
             Else
                 Dim miNP As Single = Convert.ToSingle(txtNumberOfPayments.Text)
-                If miNP <= 0 Then Return
+                If miNP <= 0 Then
+                    txtResultingPayment.Text = String.Empty
+                    Return
+                End If
                 ' With the balance passed as negative, Pmt returns a positive payment. With 1200
                 ' at 0.01 monthly over 12 months, the payment is 106.62.
                 dResult = Math.Round(Pmt(cRT, miNP, -cPV, 0, DueType), 2)
