@@ -46,6 +46,8 @@ Public Class F_Credit_Card_Company_Info
         Dim oSecurity As C_Encrypt
         Dim oCRLF As New C_Restore_CRLF(String.Empty)
 
+        moActiveControl = txtCardName
+
         If M_Members.GlobalINIValues.ShowPasswords = True Then
             ShowPassword()
         Else
