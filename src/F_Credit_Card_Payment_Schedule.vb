@@ -340,7 +340,7 @@ Public Class F_Credit_Card_Payment_Schedule
                 ' A due day of 0 means the last day of the month.
                 Case 0
                     'choose the last day of this month
-                    maPaymentDueDate.BaseDate = oDateMethods.GetLastDateInMonth(maPaymentDueDate.BaseDate)
+                    maPaymentDueDate.BaseDate = oDateMethods.GetLastDateInMonth(M_Members.goCurrentDate.BaseDate)
                 Case Else
                     'use the normal due day of this month
                     maPaymentDueDate.BaseDate = oDateMethods.BuildDate((M_Members.goCurrentDate.BaseDate.Month).ToString, oCard.PaymentDueDay.ToString, M_Members.goCurrentDate.BaseDate.Year.ToString)
