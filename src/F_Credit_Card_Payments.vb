@@ -287,6 +287,7 @@ Public Class F_Credit_Card_Payments
               ' A positive remainder of a paid statement is shown as part of the new charges.
               If tnNewBal > 0 Then
                 tnNewCharges = tnNewCharges + tnNewBal
+                tnNewBal = 0
               ElseIf tnNewBal < 0 Then
               End If
               ' Those refunds were already taken off the remainder, so they must not be subtracted
