@@ -328,8 +328,10 @@ Public Class F_Credit_Card_Reconcile
                     oListviewMethods.SetBackcolor(lvwTransactions.Items(iRow), mrXColor)
                     ' ClearSelectedItem acts on SelectedItems(0) and clears the selection
                     ' afterward, so each call sees exactly this one row selected.
-                    lvwActivity.Items(iIndex).Selected = True
-                    ClearSelectedItem()
+                    If lvwActivity.Items(iIndex).SubItems(5).Text <> "X" Then
+                        lvwActivity.Items(iIndex).Selected = True
+                        ClearSelectedItem()
+                    End If
                     ' Sets the matched slot to -1 so a second download row with the same amount
                     ' pairs with the next equal ledger row, not the same one again.
                     adDecimals(iIndex) = -1.0D
