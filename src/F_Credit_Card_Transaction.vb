@@ -50,6 +50,8 @@ Public Class F_Credit_Card_Transaction
                     e.Cancel = True
                     Exit Sub
                 End If
+                AddAutoItems()
+                Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Case 2
                 ' Return to screen
                 dtpDate.Focus()
@@ -268,6 +270,7 @@ Public Class F_Credit_Card_Transaction
 
         ' Now select the ledger
         lFormMoveMoney.ShowDialog()
+        lFormMoveMoney.Dispose()
 
         ' Redisplay the form
         txtAmount.Focus()
@@ -281,6 +284,7 @@ Public Class F_Credit_Card_Transaction
 
         lfcm.dtpEntryDate.Value = dtpDate.Value
         lfcm.ShowDialog()
+        lfcm.Dispose()
 
         ' Redisplay the form
         txtAmount.Focus()
@@ -296,6 +300,7 @@ Public Class F_Credit_Card_Transaction
         Dim f As F_Credit_Card_Company_Info = New F_Credit_Card_Company_Info()
         f.CreditCardKey = mtCreditCardKey
         f.ShowDialog()
+        f.Dispose()
 
         ' This returns focus to the last input that had focus, as recorded by the GotFocus
         ' handler.
@@ -415,6 +420,7 @@ Public Class F_Credit_Card_Transaction
             ' selected.
             txtMemo.Text = lFormList.lvwList.SelectedItems(0).SubItems(0).Text
         End If
+        lFormList.Dispose()
         txtMemo.Focus()
 
     End Sub ' picLookUpMemo_Click
@@ -616,6 +622,8 @@ Public Class F_Credit_Card_Transaction
             cmbCategories = lcmbCombo
         End If
 
+        lDC.Dispose()
+
         ' Reset the focus back to the ComboBox
         cmbCategories.Focus()
 
@@ -650,6 +658,8 @@ Public Class F_Credit_Card_Transaction
         Else
             txtDescription.Focus()
         End If
+
+        lfDH.Dispose()
 
     End Sub ' LookUpADescription
 
