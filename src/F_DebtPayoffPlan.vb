@@ -135,6 +135,10 @@ Public Class F_DebtPayoffPlan
         DoCalculation()
     End Sub
 
+    Private Sub txtName_TextChanged(sender As Object, e As EventArgs) Handles txtName.TextChanged
+        mtHeading = ""
+    End Sub
+
     Private Sub TextboxGotFocus(sender As Object, e As EventArgs) Handles txtName.GotFocus, txtBalance.GotFocus, _
                 txtNumberOfPayments.GotFocus, txtPayment.GotFocus, txtRate.GotFocus
         CType(sender, TextBox).SelectAll()
@@ -238,14 +242,13 @@ Public Class F_DebtPayoffPlan
         Dim iPaymentNumber As Integer
         For iPaymentNumber = 1 To iNumberOfPayments
             Try
-                ' IPmt is always given the starting balance and the full term, so each row's
-                ' interest comes from the standard level-payment schedule, not from the running
-                ' balance. IPmt returns interest as a negative figure for a positive balance, so
-                ' it is negated here.
+                ' IPmt is given the running balance for a single period, so each row's interest
+                ' comes from the balance still owed. IPmt returns interest as a negative figure
+                ' for a positive balance, so it is negated here.
                 dblInterestPart = -IPmt(decAPR / fMonthsPerPeriod, _
-                                        iPaymentNumber, _
-                                        iNumberOfPayments, _
-                                        Convert.ToDouble(decStartBalance), _
+                                        1, _
+                                        1, _
+                                        dblLoanBalance, _
                                         0, _
                                         DueDate)
             Catch Ex As Exception
@@ -303,6 +306,9 @@ Public Class F_DebtPayoffPlan
                                         DueDate)
                 dblPrincipalPart = dblLoanBalance
                 decRegularPayment = dblPrincipalPart + dblInterestPart
+                dblDebtAppreciation += dblInterestPart
+                dblDebtPortion += decRegularPayment
+                dblPrincipalTotal += dblPrincipalPart
                 oLVI = New ListViewItem
                 With oLVI
                     .SubItems(0).Text = String.Empty
