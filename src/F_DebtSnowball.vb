@@ -384,13 +384,13 @@ Public Class F_DebtSnowball
                         loItem.SubItems.Add(" ")
 
                         ss.lvwSchedule.Items.Add(loItem)
+                        RowDate.AddMonths(1)
                     Case Else
                         ' These blank pairs keep column alignment in months before this debt's
                         ' first due date.
                         ss.lvwSchedule.Items(Month).SubItems.Add(" ")
                         ss.lvwSchedule.Items(Month).SubItems.Add(" ")
                 End Select
-                RowDate.AddMonths(1)
             Next
         End If
 
@@ -728,7 +728,12 @@ Public Class F_DebtSnowball
             ' and 500 to the third.
             lcFinalPaymentAmt = lcPayingEachMonth - (lcMinAmount - lcMinimums)
 
-            If AddCreditCard(loSS, loCC, loNextDate, lcFinalPaymentAmt, lbFirstCard) = False Then Exit Sub
+            If AddCreditCard(loSS, loCC, loNextDate, lcFinalPaymentAmt, lbFirstCard) = False Then
+                loSS.lvwSchedule.EndUpdate()
+                loSS.lvwDebts.EndUpdate()
+                loFM.TurnOnArrow()
+                Exit Sub
+            End If
 
             lbFirstCard = False
 
