@@ -464,6 +464,7 @@ Public Class F_Delete_History
                         oSpendingMoney.RemoveAmountChange(oSpendingMoney.AmountChangeItem(x))
                         miCounter += 1
                     Next
+                    Exit For
                 End If
             Next
         End If
