@@ -137,6 +137,7 @@ Public Class F_Deposit
 
                 End If
             End With
+            oF_Contact.Dispose()
         Else
             Beep()
         End If
@@ -151,6 +152,7 @@ Public Class F_Deposit
         If oF_List.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             txtMemo.Text = oF_List.lvwList.SelectedItems(0).SubItems(0).Text
         End If
+        oF_List.Dispose()
         txtMemo.Focus()
 
     End Sub
