@@ -165,6 +165,7 @@ Public Class F_Description_History
         lvwHistory.BeginUpdate()
         lvwHistory.Items.Clear()
         Dim tName As String = Me.mtDescription.ToLower
+        Me.miSelectedIndex = -1
         For Each lmItem As String In lmDescriptionList
             ' The split indexes must match the join order above: 0 description, 1 memo, 2 category
             ' name, 3 type number, 4 category key.
