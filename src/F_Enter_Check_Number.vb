@@ -59,6 +59,7 @@ Public Class F_Enter_Check_Number
             If .ShowDialog = DialogResult.OK Then
                 Me.txtMemo.Text = .lvwList.SelectedItems(0).SubItems(0).Text
             End If
+            .Dispose()
         End With
         Me.txtMemo.Focus()
     End Sub
