@@ -209,7 +209,7 @@ Public Class F_History_Pay_Bills
         ' Get filepath for all dates
         Me.btnApply.Enabled = False
         Dim ContinueProcessing As Boolean = True
-        If Me.cmbFirstDate.Items.Count < 0 Then
+        If Me.cmbFirstDate.Items.Count = 0 Then
             Me.cmbFirstDate.Focus()
             Exit Sub
         End If
@@ -478,6 +478,24 @@ Public Class F_History_Pay_Bills
                     Next
             End Select
         Next
+
+        ' Bill rows at the end of the history still need their last category summary.
+        If BillPaymentsRecord = True AndAlso Me.chkSummarizeBills.Checked = True Then
+            Dim lvwi As New ListViewItem
+            With lvwi
+                .UseItemStyleForSubItems = False
+                .SubItems(0).Text = PreviousBillTypeCategory
+                For a As Integer = 0 To dtpms.Count - 1
+                    If TypeTotals(a) > 0D Then
+                        .SubItems.Add(StringMethods.MoneyFormat(TypeTotals(a), True, 2, False))
+                    Else
+                        .SubItems.Add(" ")
+                    End If
+                Next
+                .Group = Me.lvwHistory.Groups.Item(PreviousGroupIndex.ToString)
+            End With
+            Call Me.lvwHistory.Items.Add(lvwi)
+        End If
 
         Select Case Me.cmbContent.SelectedIndex
             Case 1
