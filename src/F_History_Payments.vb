@@ -238,6 +238,7 @@ Public Class F_History_Payments
 
         '   CLEAR THE LISTVIEW CONTROLS
         lvwPayments.Items.Clear()
+        txtAvg.Text = " "
 
         '   CLEAR THE PAYEE LISTVIEW
         lvwPayees.BeginUpdate()
