@@ -295,10 +295,10 @@ Public Class F_Holiday
 
             Dim iLatest As Integer = iCurrentYear + iEvery
             ' The text is four characters at this point, because MaxLength is 4 and shorter text
-            ' was rejected above. Convert.ToInt32 throws on non-digit text, which is why the year
-            ' box filters keys and blocks paste.
-            Dim iNextObserved As Integer = Convert.ToInt32(txtNextObservance.Text)
-            If iNextObserved > iLatest OrElse iNextObserved < iEarliest Then
+            ' was rejected above. Text that is not a number is rejected with the same message
+            ' as a year out of range.
+            Dim iNextObserved As Integer
+            If Not Integer.TryParse(txtNextObservance.Text, iNextObserved) OrElse iNextObserved > iLatest OrElse iNextObserved < iEarliest Then
                 'bad year
                 Dim oError As New C_DisplayError("The year of the next observance must be " & iEarliest.ToString & "-" & iLatest.ToString, "Error", False)
                 txtNextObservance.Focus()
