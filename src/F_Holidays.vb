@@ -271,6 +271,7 @@ Public Class F_Holidays
             Dim loMessage As C_DisplayError = New C_DisplayError("Unable to delete the holidays file" & vbNewLine & vbNewLine &
                                                                  ex.Message, "Error", False)
             lvwHolidays.Focus()
+            loForm.TurnOnArrow()
             Exit Sub
         End Try
 
