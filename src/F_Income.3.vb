@@ -285,6 +285,7 @@ Partial Public Class F_Income
         If loC.ShowDialog() = DialogResult.OK Then
             Me.txtNetHourlyRate.Text = loC.txtNetHourlyRate.Text
         End If
+        loC.Dispose()
 
         Me.txtNetHourlyRate.Focus()
 
