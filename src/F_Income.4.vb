@@ -388,6 +388,7 @@ Partial Public Class F_Income
         dtpStopDate.Value = Now
 
         txtNormalSalaryAmount.Text = String.Empty
+        txtNetHourlyRate.Text = String.Empty
         ' Clears the loaded amount so a later save does not compare against the previous income.
         mcOriginalNormalAmt = 0
 
