@@ -217,11 +217,12 @@ Partial Public Class F_Income
                 Dim lbAbsoluteDayOfMonth As Boolean = False
                 Dim lbWorkdayAdjustment As Boolean = False
                 ' Only WeekdayInMonth builds a relative pattern (week of month plus day of week).
-                ' DaysInMonth and WorkdayInMonth both pass absolute = True, and the workday
-                ' adjustment flag is always False here.
+                ' DaysInMonth passes absolute = True and WorkdayInMonth passes the workday
+                ' adjustment flag instead.
                 If lePayPeriod = PayPeriod.WeekdayInMonth Then 'index 4 = absolute weekday dom
                 Else
-                    lbAbsoluteDayOfMonth = True
+                    lbWorkdayAdjustment = (lePayPeriod = PayPeriod.WorkdayInMonth)
+                    lbAbsoluteDayOfMonth = Not lbWorkdayAdjustment
                 End If
 
 
