@@ -205,6 +205,7 @@ Public Class F_List
                     Dim oGrey As New C_GreyOutForm(Me)
                     oM.ShowDialog(Me)
                     Dim oClear As New C_ClearForm(Me)
+                    oM.Dispose()
                 End If
             End If
         End If
