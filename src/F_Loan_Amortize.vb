@@ -200,12 +200,17 @@ Public Class F_Loan_Amortize
     Private Sub txtLoanAmount_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoanAmount.LostFocus
         Dim oStringMethods As New C_StringMethods
 
+        ' Reformatting keeps the same amount, so the schedule and heading are not cleared.
+        RemoveHandler txtLoanAmount.TextChanged, AddressOf ControlChanged
+
         If txtLoanAmount.Text.Length > 0 Then
             ' Leaving the box reformats it as money. An empty box becomes a formatted zero.
             txtLoanAmount.Text = oStringMethods.MoneyFormat(oStringMethods.DecimalFromText(txtLoanAmount.Text), True, 2, False)
         Else
             txtLoanAmount.Text = oStringMethods.MoneyFormat(0, True, 2, False)
         End If
+
+        AddHandler txtLoanAmount.TextChanged, AddressOf ControlChanged
     End Sub
 
 #End Region
