@@ -47,7 +47,7 @@ Public Class F_Loan_Interest_Rate
     ''' <summary>
     ''' Any change to an input clears the result, so a shown rate belongs to the current values.
     ''' </summary>
-    Private Sub ControlChanged(sender As Object, e As EventArgs) Handles nudDecimalPlaces.ValueChanged, txtLoanAmount.TextChanged, txtPayment.TextChanged, txtNumberOfPayments.TextChanged, rdoMonths.CheckedChanged, rdoYears.CheckedChanged
+    Private Sub ControlChanged(sender As Object, e As EventArgs) Handles nudDecimalPlaces.ValueChanged, txtLoanAmount.TextChanged, txtPayment.TextChanged, txtNumberOfPayments.TextChanged, rdoMonths.CheckedChanged, rdoYears.CheckedChanged, cmbDueAt.SelectedIndexChanged
 
         Me.txtCalculatedValue.Text = String.Empty
 
