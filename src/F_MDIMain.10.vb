@@ -656,15 +656,15 @@ Partial Public Class F_MDIMain
         Dim lPmtKey As String = String.Empty
         Dim PaymentsWithKey As List(Of C_Payment) = moPayments.ItemsByObjectKey(oCard.Key)
         ' Walks backwards so that removing an entry never shifts an entry not yet visited. A
-        ' projected payment is dropped when some recorded payment for this card has the same
-        ' amount and some recorded payment has the same due sort date. The two checks are
-        ' independent, so the amount and the date may come from different recorded payments.
+        ' projected payment is dropped when one recorded payment for this card has the same
+        ' amount and the same due sort date. The amount and the date must come from the same
+        ' recorded payment.
         For index As Integer = oProjectionPayments.Count - 1 To 0 Step -1
             Dim oProjectionPayment = oProjectionPayments.Items(index)
             lPmt = oProjectionPayment.PaymentAmount
             lPmtKey = oProjectionPayment.PaymentSortDate
             If PaymentsWithKey.Exists(Function(q)
-                                          Return q.ProjectedAmount = lPmt
+                                          Return q.ProjectedAmount = lPmt AndAlso q.DueDateSortDate = lPmtKey
                                       End Function) Then
                 If PaymentsWithKey.Exists(Function(i)
                                               Return i.DueDateSortDate = lPmtKey
