@@ -466,6 +466,8 @@ Partial Public Class F_MDIMain
             End If
         End If
 
+        loPayBills.Dispose()
+
         ' Restoring the check states sits between setting and clearing mbIgnoreClick. Keep all
         ' five assignments inside that bracket.
         mbIgnoreClick = True
