@@ -597,24 +597,27 @@ Partial Public Class F_MDIMain
       sfd.ValidateNames = True
       ' Cancelling the save dialog still removes the temporary directory and restores the files
       ' below.
-      If sfd.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
-         zfile.Save(sfd.FileName)
-      End If
-      sfd = Nothing
-
-      zfile = Nothing
-
       Try
-         System.IO.File.Delete(stZipFileName)
-      Catch ex As System.Exception
+         If sfd.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+            zfile.Save(sfd.FileName)
+         End If
+      Finally
+         sfd = Nothing
+
+         zfile = Nothing
+
+         Try
+            System.IO.File.Delete(stZipFileName)
+         Catch ex As System.Exception
+         End Try
+
+         ' Remove the temp directory and all of its contents.
+         System.IO.Directory.Delete(stDirUnique, True)
+
+         If removeContactInfo = True Then
+            ZipRestore(billsFileCopy, creditcardsFileCopy)
+         End If
       End Try
-
-      ' Remove the temp directory and all of its contents.
-      System.IO.Directory.Delete(stDirUnique, True)
-
-      If removeContactInfo = True Then
-         ZipRestore(billsFileCopy, creditcardsFileCopy)
-      End If
 
    End Sub
 
