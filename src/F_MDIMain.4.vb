@@ -385,7 +385,7 @@ Partial Public Class F_MDIMain
       If oDataSet Is Nothing Then
          bFound = False
       Else
-         Directory.Exists(oDataSet.Path)
+         bFound = Directory.Exists(oDataSet.Path)
       End If
 
       Dim oFileErrorMessage As New C_StringBuilder
