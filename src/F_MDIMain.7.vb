@@ -314,7 +314,7 @@ Partial Public Class F_MDIMain
             ' Built only for its effect on the combo. The previous category is then selected again
             ' by its tag.
             Dim obj As New C_Populate_Categories(cmbBills_OutgoCategory, False)
-            oCombo.SelectComboboxItemByTag(cmbBills_OutgoCategory, ocItem.ItemTag)
+            If ocItem IsNot Nothing Then oCombo.SelectComboboxItemByTag(cmbBills_OutgoCategory, ocItem.ItemTag)
         End If
         cmbBills_OutgoCategory.Focus()
 
