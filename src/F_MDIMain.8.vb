@@ -481,7 +481,9 @@ Partial Public Class F_MDIMain
     Private Sub lvwContacts_Bills_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwContacts_Bills.Click
 
         ' Reads the key from the first selected bill's Tag.
-        Call ShowBillsInfo(lvwContacts_Bills.SelectedItems(0).Tag.ToString)
+        If lvwContacts_Bills.SelectedItems.Count > 0 Then
+            Call ShowBillsInfo(lvwContacts_Bills.SelectedItems(0).Tag.ToString)
+        End If
         Call PopulatePage_Contacts()
         Call PopulateFavContacts()
         Call lvwContacts_CreditCards_New.Focus()
@@ -501,7 +503,7 @@ Partial Public Class F_MDIMain
     Private Sub lvwContacts_CreditCards_New_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvwContacts_CreditCards_New.Click
 
         ' Reads the key from the first selected card's Tag.
-        Call ShowCreditCardInfo(lvwContacts_CreditCards_New.SelectedItems(0).Tag.ToString)
+        If lvwContacts_CreditCards_New.SelectedItems.Count > 0 Then Call ShowCreditCardInfo(lvwContacts_CreditCards_New.SelectedItems(0).Tag.ToString)
         Call PopulatePage_Contacts()
         Call PopulateFavContacts()
         Call lvwContacts_CreditCards_New.Focus()
