@@ -162,6 +162,7 @@ Public Class F_Map_Transaction_File
                 frmPopulateListview.ShowDialog()
             End If
         End With
+        frmPopulateListview.Dispose()
         lvwRows.Focus()
 
     End Sub
