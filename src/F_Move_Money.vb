@@ -213,6 +213,7 @@ Public Class F_Move_Money
             ' The memo is taken from the first column of the row selected in the list form.
             txtMemo.Text = loListForm.lvwList.SelectedItems(0).SubItems(0).Text
         End If
+        loListForm.Dispose()
         txtMemo.Focus()
     End Sub
 
@@ -533,6 +534,7 @@ Public Class F_Move_Money
         Else
             lbOK = True
         End If
+        loFMMsg.Dispose()
 
         Return lbOK
     End Function
@@ -570,10 +572,10 @@ Public Class F_Move_Money
         Dim loDE As C_DisplayError
         Dim lbOK As Boolean = False
 
-        ' This check runs only when both indexes were set by mouse clicks. A ticked check box
-        ' resets miToIndex to -1, so the check is skipped for those destinations. The comparison
-        ' itself uses the ledger keys in Tag, not the indexes.
-        If miFromIndex >= 0 AndAlso miToIndex >= 0 AndAlso lvwFrom.SelectedItems(0).Tag.ToString = lvwTo.SelectedItems(0).Tag.ToString Then
+        ' This check runs only for a ledger-to-ledger move with a ledger selected in both lists.
+        ' A ticked check box skips it for those destinations. The comparison itself uses the
+        ' ledger keys in Tag, not the indexes.
+        If Not chkToCheckRegister.Checked AndAlso Not chkToETransfer.Checked AndAlso Not chkToATM.Checked AndAlso lvwFrom.SelectedItems.Count > 0 AndAlso lvwTo.SelectedItems.Count > 0 AndAlso lvwFrom.SelectedItems(0).Tag.ToString = lvwTo.SelectedItems(0).Tag.ToString Then
             loDE = New C_DisplayError("Money cannot be moved from and to the same ledger", "Error", False)
             lvwFrom.Focus()
             Exit Function
