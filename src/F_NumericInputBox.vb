@@ -104,7 +104,11 @@ Public Class F_NumericInputBox
         'Value not more than maximum
         '#######################
         If mcMaxValue > 0 Then
-            If CDec(lsValue) > mcMaxValue Then
+            Dim lcValue As Decimal
+            If Not Decimal.TryParse(txtValue.Text, System.Globalization.NumberStyles.Float Or System.Globalization.NumberStyles.AllowThousands, Nothing, lcValue) Then
+                lcValue = CDec(lsValue)
+            End If
+            If lcValue > mcMaxValue Then
                 Dim sMoneyFormat As New C_StringMethods
                 txtValue.Text = sMoneyFormat.MoneyFormat(mcMaxValue, True, 2, False)
                 Dim Display As New C_DisplayError("The value cannot be more than " & txtValue.Text, "Error", False)
