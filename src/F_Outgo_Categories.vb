@@ -394,6 +394,7 @@ Public Class F_Outgo_Categories
     End If
 
     ' Tidy up
+    oForm.Dispose()
     Dim oLV As New C_ListviewMethods
     oLV.ClearFocus(Me.lvwCategories)
 
@@ -526,6 +527,7 @@ Public Class F_Outgo_Categories
       End If
 
     End If
+    oForm.Dispose()
 
   End Sub
 
@@ -667,6 +669,7 @@ Public Class F_Outgo_Categories
       End If
 
     End With
+    oForm.Dispose()
 
     Me.picList.Focus()
 
