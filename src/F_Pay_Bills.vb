@@ -847,7 +847,6 @@ Public Class F_Pay_Bills
                 colpPayment.CheckNumber = coUCompCodeItem.CheckNumber
                 colpPayment.CheckMemo = coUCompCodeItem.CheckMemo
                 colpPayment.CreditCardUsedForPayment = coUCompCodeItem.CreditCardKey
-                moPayments.Item(coCheckedItems.IndexOf(colpPayment.ObjectKey)) = colpPayment
                 lviElement.Checked = True
             End If
             lviElement = Nothing
