@@ -107,7 +107,7 @@ Public Class F_Preview
             ' These are copied into locals because the lambdas below read them.
             lmProjectedAmount = oPayment.PaymentAmount
             ltDueSortDate = oPayment.PaymentSortDate
-            If oPaymentsProcessed.Exists(Function(x As C_Payment) x.ProjectedAmount = lmProjectedAmount) Then
+            If oPaymentsProcessed.Exists(Function(x As C_Payment) x.ProjectedAmount = lmProjectedAmount AndAlso x.DueDateSortDate = ltDueSortDate) Then
                 'search for matching duedatesortdate for stricter match
                 If oPaymentsProcessed.Exists(Function(y As C_Payment) y.DueDateSortDate = ltDueSortDate) Then
                     'remove payment from display collection
