@@ -4,7 +4,7 @@ Public Class F_PrintSaveDialog
     Private mbPropertyChanged As Boolean = False
 
     ''' <summary>
-    ''' If the settings have been changed, they are saved to disk.
+    ''' If the settings have been changed and the dialog was confirmed, they are saved to disk.
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
@@ -14,7 +14,7 @@ Public Class F_PrintSaveDialog
      ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Runs on every close, Escape included. Loading stored values that differ from the
         ' designer defaults (12, 2, checked) also sets the flag.
-        If mbPropertyChanged Then
+        If mbPropertyChanged AndAlso Me.DialogResult = Windows.Forms.DialogResult.OK Then
             ' The heading is not stored here; the caller reads it through Heading.
             With M_Members.LocalINIValues
                 .PrintCenterHeading = chkCenter.Checked
