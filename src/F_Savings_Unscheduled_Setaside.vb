@@ -112,6 +112,7 @@ Public Class F_Savings_Unscheduled_Setaside
         If frmF.ShowDialog = Windows.Forms.DialogResult.OK Then
             If frmF.Description.Length > 0 Then txtDescription.Text = frmF.Description
         End If
+        frmF.Dispose()
         txtDescription.Focus()
     End Sub
 
