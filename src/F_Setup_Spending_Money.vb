@@ -76,6 +76,7 @@ Public Class F_Setup_Spending_Money
             ' edit or delete are kept when the settings are written back.
             Dim lo_SM As New C_Spending_Moneys(gtApp_Spending_Money_Path)
             Dim lo_Mooney As C_Spending_Money = lo_SM.Item(0)
+            If IsNothing(lo_Mooney) Then lo_Mooney = New C_Spending_Money
 
             ' These casts depend on the combo order matching the enum order. The pay weekday list
             ' runs Sunday to Saturday, matching DayOfWeek 0 to 6.
