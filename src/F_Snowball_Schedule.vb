@@ -95,6 +95,7 @@ Public Class F_Snowball_Schedule
         PrintWindow.Heading = mtHeading
         If PrintWindow.ShowDialog() = Windows.Forms.DialogResult.OK Then
             mtHeading = PrintWindow.Heading
+            PrintWindow.Dispose()
             PrintWindow = Nothing
             Dim lConvert As New C_ConvertListviewToListbox(lvwSchedule, LocalINIValues.PrintColumnSpacing, 8, True)
             lConvert.FontSize = LocalINIValues.PrintFontSize 'default = 8
@@ -110,6 +111,8 @@ Public Class F_Snowball_Schedule
             Dim lPrint_Window As New F_Print_Window
             lPrint_Window.DocumentName = "Snowball Plan"
             lPrint_Window.Go(lPrintSource, Me)
+        Else
+            PrintWindow.Dispose()
         End If
     End Sub
 
