@@ -38,6 +38,7 @@ Public Class F_Transaction_Edit
       ' Takes the first column of the first selected row in the list.
       Me.txtMemo.Text = loFrmList.lvwList.SelectedItems(0).SubItems(0).Text
     End If
+    loFrmList.Dispose()
     Me.txtMemo.Focus()
 
   End Sub
