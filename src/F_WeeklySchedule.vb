@@ -339,6 +339,7 @@ Public Class F_WeeklySchedule
                 loWSs.Item(miScheduleIndex) = loWS
             End If
             loWSs.Save()
+            miScheduleIndex = loWSs.Items.IndexOf(loWS)
             mbChangesMade = True
             ' Clearing this lets the close from btnDone pass the FormClosing check with nothing
             ' pending.
