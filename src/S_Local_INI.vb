@@ -930,6 +930,7 @@ Public Structure S_Local_INI
 
       ' Reads until the end of the stream. A value that fails to convert throws out of this loop.
       ' Fields already read keep their file values, and every later field keeps its default.
+      Try
       While (srReader.Peek() <> -1)
 
          ' The limit of 2 splits only at the first "=", so values that contain "=" survive. For
@@ -1269,7 +1270,7 @@ Public Structure S_Local_INI
                ShowPaymentCategories = BoolValue(items(1))
 
             Case strKey_ColumnAdjustment
-               ColumnAdjustment = IntValue(items(1))
+               ColumnAdjustment = DecValue(items(1))
 
             Case strKey_SubtotalIncome
                SubtotalIncome = BoolValue(items(1))
@@ -1418,8 +1419,10 @@ Public Structure S_Local_INI
          End Select
       End While
 
+      Finally
       ' Close the stream
       srReader.Close()
+      End Try
 
    End Sub
 
