@@ -17,6 +17,7 @@ Public Class C_Holidays
 			Try ' ...the data in the file is valid.
 				moHolidays = CType(oXmlSerializer.Deserialize(oStreamReader), List(Of C_Holiday))
 			Catch ex As Exception ' ...invalid data in the file - just leave moHolidays as an empty collection
+				IO.File.Copy(mtCollectionPath, mtCollectionPath & ".bad", True) ' ...kept aside for a later Save
 			End Try
 			oStreamReader.Close()
 			oStreamReader.Dispose()
