@@ -20,7 +20,8 @@ Public Class C_Sinking_Funds
             Try
                 moSpecialFocuses = loXmlSerialiser.Deserialize(loStreamReader)
             Catch ex As Exception
-
+                ' The unreadable file is kept aside, so a later Save does not lose it.
+                System.IO.File.Copy(CollectionPath, CollectionPath & ".bad", True)
             End Try
 
             loStreamReader.Close()
