@@ -27,7 +27,7 @@ Public Class C_WeeklySchedules
       moWeeklySchedules = loXml.Deserialize(lbReader)
 
     Catch ex As Exception
-
+      File.Copy(CollectionPath, CollectionPath & ".bad", True)
     End Try
 
     lbReader.Close()
