@@ -128,6 +128,23 @@ Public Class BillTests
                      Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(4).Select(Function(c) c.Text))))
     End Sub
 
+    ' Job 14: a bills file cut short (as an interrupted save leaves it) still lets the bills panel
+    ' open and a bill be added, and what the file held is kept beside it.
+    <Fact>
+    Public Sub ABillsFileThatCannotBeReadIsKeptWhenABillIsAdded()
+        NewPlanFolder()
+        Dim tCategory As String = NewCategory("Housing")
+        Dim oMain As F_MDIMain = NewMain()
+        MonthlyBill("Rent")
+        Dim sCut As String = File.ReadAllText(gtApp_Bills_Path)
+        sCut = sCut.Substring(0, sCut.Length \ 2)
+        File.WriteAllText(gtApp_Bills_Path, sCut)
+        oMain.ShowCurrentPanel(M_Enums.ShownMainPanel.Bills, tCategory)
+        Assert.Empty(oMain.lvwBills_Bills.Items)
+        MonthlyBill("Water")
+        Assert.Equal(sCut, File.ReadAllText(gtApp_Bills_Path & ".bad"))
+    End Sub
+
     ' Job 14: reorder the bills of a category and include / leave out a bill.
     <Fact>
     Public Sub ReorderAndIncludeTheBillsOfACategory()

@@ -567,6 +567,24 @@ Public Class CreditCardTests
         Assert.Equal({"ATM|CashAdvance|100.00", "Late fee|FinanceCharge|3.50"}, aSaved)
     End Sub
 
+    ' Deleting old information takes a statement's charges off the card; a charge entered after
+    ' that still lists after the earlier charge of its day.
+    <Fact>
+    Public Sub AChargeEnteredAfterAStatementsChargesAreRemovedListsLastOnItsDay()
+        NewPlanFolder()
+        NewMain()
+        Dim dToday As Date = goCurrentDate.BaseDate
+        Dim sKey As String = AddCard("Visa")
+        For Each sOld As String In {"Books", "Fuel"}
+            Card(sKey).AddTransaction(New C_Credit_Cards_Transaction With {.Description = sOld, .Amount = 20D,
+                .TransactionDate = dToday.AddYears(-2), .TransType = M_Enums.LedgerTransType.Charge, .StatementKey = "S1"}, True)
+        Next
+        AddCharge(sKey, "Lunch", 12D, dToday)
+        Card(sKey).RemoveTransactionsByStatementKey("S1")
+        AddCharge(sKey, "Dinner", 30D, dToday)
+        Assert.Equal({"Lunch", "Dinner"}, Card(sKey).AllActivity.Select(Function(t) t.Description).ToArray())
+    End Sub
+
     <Fact>
     Public Sub MoveOneTransactionToAnotherCardAndDeleteAnother()
         NewPlanFolder()
