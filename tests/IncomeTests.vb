@@ -273,6 +273,42 @@ Public Class IncomeTests
         Assert.Equal(2D, oHours(2).OvertimeHours)
     End Sub
 
+    <Fact>
+    Public Sub WeeklyScheduleSavedAgainKeepsOneRecordAndLeavesOtherIncomesAlone()
+        NewPlanWithMainWindow()
+        Dim tOther As String = AddHourlyIncome("Shop", "20.00", Date.Today.AddDays(7))
+        Threading.Thread.Sleep(1000)
+        Dim tKey As String = AddHourlyIncome("Cafe", "15.00", Date.Today.AddDays(7))
+        Dim oWeek As Date = Date.Today.AddDays(14)
+        Dim oSunday As New C_Date With {.BaseDate = oWeek}
+        oSunday.SwitchToDay(DayOfWeek.Sunday, False)
+        Dim oSchedules As New C_WeeklySchedules(gtAPP_Weekly_Schedule_Path)
+        oSchedules.Add(New C_WeeklySchedule With {.Key = "1", .IncomeKey = tOther, .WeekStartSortDate = oSunday.SortDateString,
+                       .WeeksHours = Enumerable.Range(0, 7).Select(Function(d) New C_Weeks_Hours With {.RegularHours = 1D, .OvertimeMultiplier = 1D}).ToList()})
+        oSchedules.Save()
+        ' Save and enter another, then a second change to the same week, then Done.
+        Dim oForm As New F_WeeklySchedule With {.IncomeKey = tKey, .IncomeName = "Cafe"}
+        RunDialogs(Sub() oForm.ShowDialog(),
+                    Sub(f)
+                        If f Is oForm Then
+                            Later(f, Sub()
+                                         oForm.dtpWeekStartDate.Value = oWeek
+                                         oForm.nudRegularHours_Mon.Value = 4
+                                         oForm.btnAgain.PerformClick()
+                                         oForm.nudRegularHours_Tue.Value = 6
+                                         oForm.btnDone.PerformClick()
+                                     End Sub)
+                        Else
+                            Dialogs.Accept(f)
+                        End If
+                    End Sub)
+        Assert.Empty(Dialogs.Messages)
+        oSchedules = New C_WeeklySchedules(gtAPP_Weekly_Schedule_Path)
+        Dim oSaved As C_WeeklySchedule = Assert.Single(oSchedules.Items.Where(Function(s) s.IncomeKey = tKey))
+        Assert.Equal({0D, 4D, 6D, 8D, 8D, 8D, 0D}, oSaved.WeeksHours.Select(Function(h) h.RegularHours).ToArray())
+        Assert.True(oSchedules.ItemByIncomeAndWeek(tOther, oSunday.SortDateString).WeeksHours.All(Function(h) h.RegularHours = 1D))
+    End Sub
+
     Private Shared Function NextWeekdayOn15th(ByVal From As Date) As Date
         Dim d As New Date(From.Year, From.Month, 15)
         If d < From Then d = d.AddMonths(1)
@@ -413,6 +449,51 @@ Public Class IncomeTests
         Assert.Equal(oFriday.ToShortDateString & " 800.00", oRows(0))
         Assert.Equal(oFriday.AddDays(7).ToShortDateString & " 780.00", oRows(1))
         Assert.Equal(oFriday.AddDays(14).ToShortDateString & " 800.00", oRows(2))
+    End Sub
+
+    <Fact>
+    Public Sub HourlyPayCountsTheHalfHoursOfTheUsualDays()
+        NewPlanWithMainWindow()
+        Dim oFriday As Date = Date.Today.AddDays(1)
+        While oFriday.DayOfWeek <> DayOfWeek.Friday
+            oFriday = oFriday.AddDays(1)
+        End While
+        Dim tKey As String = AddHourlyIncome("Shop", "20.00", oFriday)
+        Dim oIncomes As New C_Incomes(gtApp_Incomes_Path)
+        oIncomes.ItemByKey(tKey).HoursPerDay = {0D, 7.5D, 8D, 8D, 8D, 8D, 0D}
+        oIncomes.Save()
+        ' 20.00 an hour for 7.5 + 8 + 8 + 8 + 8 = 39.5 hours.
+        Assert.Equal(oFriday.ToShortDateString & " 790.00", PreviewRows(tKey)(0))
+    End Sub
+
+    <Fact>
+    Public Sub IncomeThatOccursNTimesProjectsOnlyThePaydaysItHasLeft()
+        NewPlanWithMainWindow()
+        Dim oFriday As Date = Date.Today.AddDays(1)
+        While oFriday.DayOfWeek <> DayOfWeek.Friday
+            oFriday = oFriday.AddDays(1)
+        End While
+        Dim oForm As New F_Income With {.Mode = M_Enums.EventMode.NewEvent}
+        RunIncomeForm(oForm, Sub()
+                                 oForm.txtName.Text = "Contract"
+                                 oForm.rdoSalary.Checked = True
+                                 oForm.txtNormalSalaryAmount.Text = "500.00"
+                                 oForm.cmbPayPeriods.SelectedIndex = 1
+                                 oForm.rdoWeeklyFriday.Checked = True
+                                 oForm.dtpStartDate.Value = oFriday
+                             End Sub)
+        Assert.Empty(Dialogs.Messages)
+        ' Fourteen weekly paydays that began twelve weeks ago: only the ones still to come in the projection are shown.
+        Dim oFirst As Date = oFriday.AddDays(-84)
+        Dim oIncomes As New C_Incomes(gtApp_Incomes_Path)
+        oIncomes.ItemByKey(oForm.NewIncomeKey).LifeSpan = New C_Lifespan(M_Enums.LifespanEnding.OccursNTimes, oFirst, 14)
+        oIncomes.Save()
+        Dim oStart As Date = New C_Calculate_Projection_Dates(12).ProjectionDates.IncomeStartDate.BaseDate
+        Dim oExpect As New List(Of String)
+        For i As Integer = 0 To 13
+            If oFirst.AddDays(7 * i) >= oStart Then oExpect.Add(oFirst.AddDays(7 * i).ToShortDateString & " 500.00")
+        Next
+        Assert.Equal(oExpect, PreviewRows(oForm.NewIncomeKey))
     End Sub
 
     <Fact>
