@@ -218,6 +218,19 @@ Public Class CreditCardTests
         Assert.Equal(dToday.AddDays(-10).ToShortDateString, oStatements.lvwStatements.Items(0).SubItems(1).Text)
         Assert.Equal("47.75", oStatements.lvwStatements.Items(0).SubItems(4).Text)
         oStatements.Close()
+
+        ' A card due on the last day of the month: after a statement due on 28 February the next
+        ' payment is offered on 31 March.
+        Dim sStore As String = AddCard("Store card")
+        Dim oCards As New C_Credit_Cards(gtApp_Credit_Card_Path)
+        oCards.ItemByKey(sStore).PaymentDueDay = 0
+        oCards.Save()
+        AddStatement(sStore, 80D, New Date(2026, 2, 5), New Date(2026, 2, 28))
+        Dim oNext As New F_Credit_Card_Reconcile With {.CreditCardKey = sStore, .Amortized = False, .BillStartDate = dToday}
+        oNext.Show()
+        Application.DoEvents()
+        Assert.Equal(New Date(2026, 3, 31), oNext.dtpPaymentDue.Value.Date)
+        Dialogs.Run(Sub() oNext.Close(), Sub(f) Dialogs.Click(f, "No", "&No"))
     End Sub
 
     ' A reconciled statement as F_Credit_Card_Reconcile saves it.

@@ -32,6 +32,14 @@ Public Class HelperTests
         Assert.Equal("20260305", o(New Date(2026, 3, 5, 23, 59, 0)))
         Assert.True(String.Compare(o(New Date(2026, 2, 28)), o(New Date(2026, 12, 1))) < 0)
         Assert.Equal(New Date(2026, 3, 5), o.BuildDate("20260305"))
+        ' A user whose dates are written day first (en-GB) reads the same date back.
+        Dim oCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+            Assert.Equal(New Date(2026, 3, 5), o.BuildDate("20260305"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = oCulture
+        End Try
         Dim oRange As New C_DateProperties
         Assert.True(oRange(New Date(2026, 3, 5, 18, 0, 0), New Date(2026, 3, 1), New Date(2026, 3, 5)))
         Assert.False(oRange(New Date(2026, 3, 6), New Date(2026, 3, 1), New Date(2026, 3, 5)))

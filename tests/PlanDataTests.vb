@@ -287,6 +287,34 @@ Public Class PlanDataTests
         Dim oSaved As C_Holiday = New C_Holidays(gtApp_Holiday_Events_Path).Items.Single()
         Assert.Equal("Founders Day", oSaved.Name)
         Assert.Equal(New Date(2030, 7, 5), oSaved(2030).First())
+
+        ' The 1st Monday of November every 2 years, next observed next year: asked for this year,
+        ' it falls on next year's 1st Monday.
+        Dim iYear As Integer = goCurrentDate.BaseDate.Year
+        oForm = New F_Holidays
+        Answer(Sub() oForm.ShowDialog(),
+            Sub(f)
+                If f Is oForm Then
+                    ClickPicture(oForm.picNew)
+                    f.Close()
+                ElseIf TypeOf f Is F_Holiday Then
+                    With DirectCast(f, F_Holiday)
+                        .txtName.Text = "Election Day"
+                        .rdoYearlyWeekdayInTheMonth.Checked = True
+                        .cmbYearlyWeekInTheMonth.SelectedIndex = 0
+                        .cmbYearlyDayOfWeek.SelectedIndex = 1
+                        .cmbYearlyMonth.SelectedIndex = 10
+                        .nudYearlyEveryYYears.Value = 2
+                        .txtNextObservance.Text = (iYear + 1).ToString
+                        .btnOK.PerformClick()
+                    End With
+                Else
+                    Dialogs.Accept(f)
+                End If
+            End Sub)
+        Dim dFirstMonday As New Date(iYear + 1, 11, 1)
+        dFirstMonday = dFirstMonday.AddDays((DayOfWeek.Monday - dFirstMonday.DayOfWeek + 7) Mod 7)
+        Assert.Equal(dFirstMonday, New C_Holidays(gtApp_Holiday_Events_Path).Items.Single(Function(h) h.Name = "Election Day")(iYear).First())
     End Sub
 
     ''' <summary>A yearly holiday as F_Holiday saves one (every year, from 2020); keyed by its name.</summary>
