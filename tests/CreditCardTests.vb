@@ -140,26 +140,35 @@ Public Class CreditCardTests
                     Dim oActivity = DirectCast(f, F_Credit_Card_Activity)
                     ClickOn(oActivity.picNew)
                     ClickOn(oActivity.picNew)
+                    ClickOn(oActivity.picNew)
                     sTotal = oActivity.txtTotal.Text
                     ClickOn(oActivity.btnOK)
                 ElseIf TypeOf f Is F_Credit_Card_Transaction Then
                     iCount += 1
                     If iCount = 1 Then
                         EnterTransaction(f, "Groceries", "Charge", "45.50")
-                    Else
+                    ElseIf iCount = 2 Then
                         EnterTransaction(f, "Returned shoes", "Refund", "10")
+                    Else
+                        ' Closed without OK, and "Save changes?" answered Yes.
+                        Dim oTran = DirectCast(f, F_Credit_Card_Transaction)
+                        oTran.txtDescription.Text = "Coffee"
+                        oTran.cmbCategories.SelectedIndex = 0
+                        oTran.SelectComboBoxItem(oTran.cmbType, "Charge")
+                        oTran.txtAmount.Text = "4.50"
+                        oTran.Close()
                     End If
                 Else
                     Dialogs.Accept(f)
                 End If
             End Sub)
-        Assert.Equal("35.50", sTotal)
+        Assert.Equal("40.00", sTotal)
         Dim oCard As C_Credit_Card = Card(sKey)
         Assert.False(oCard.NewCard)
-        Assert.Equal({45.5D, -10D}, oCard.AllActivity.Select(Function(t) t.Amount).OrderByDescending(Function(a) a).ToArray())
+        Assert.Equal({45.5D, 4.5D, -10D}, oCard.AllActivity.Select(Function(t) t.Amount).OrderByDescending(Function(a) a).ToArray())
         Assert.Equal(M_Enums.LedgerTransType.Refund, oCard.AllActivity.Single(Function(t) t.Amount < 0).TransType)
         ' With no statement yet the refund counts against the next one.
-        Assert.Equal(45.5D, oCard.NewActivityAmount.NewCharges)
+        Assert.Equal(50D, oCard.NewActivityAmount.NewCharges)
         Assert.Equal(10D, oCard.NewActivityAmount.RefundsNextStmt)
     End Sub
 

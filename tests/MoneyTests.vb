@@ -661,6 +661,10 @@ Public Class MoneyTests
                                          sPrefilled = oMove.lvwFrom.SelectedItems(0).Text & " " & oMove.txtAmount.Text
                                          oMove.txtAmount.Text = "100"
                                          oMove.txtMemo.Text = "Shingles"
+                                         ' The ledger the window opened with is also picked as the destination.
+                                         Row(oMove.lvwTo, strCUSHION).Selected = True
+                                         CallPrivate(oMove, "lvwTo_MouseClick", oMove.lvwTo, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                                         oMove.btnOK.PerformClick()
                                          Row(oMove.lvwTo, "Roof").Selected = True
                                          CallPrivate(oMove, "lvwTo_MouseClick", oMove.lvwTo, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                                          oMove.btnOK.PerformClick()
@@ -676,6 +680,7 @@ Public Class MoneyTests
                     End Sub)
         Assert.Equal(strCUSHION & " 300.00", sPrefilled)
         Assert.Equal(strCUSHION & " > Roof 100.00", sConfirm)
+        Assert.Equal({"Money cannot be moved from and to the same ledger"}, Dialogs.Messages)
         Assert.Equal(200D, Balance(strCUSHION_KEY))
         Assert.Equal(160D, Balance("SF1"))
         Dim oLedgers As New C_Ledgers(gtApp_Ledgers_Path)
@@ -744,6 +749,9 @@ Public Class MoneyTests
                                          CallPrivate(oForm, "picRight_Click", oForm.picRight, EventArgs.Empty)
                                          sList = String.Join(",", Rows(oForm.lvwFrom_List).Select(Function(x) x.Split("|"c)(0).Trim() & " " & x.Split("|"c)(1)))
                                          oForm.btnOK.PerformClick()
+                                         ' A listed ledger chosen as the destination with the keyboard (no click).
+                                         Row(oForm.lvwTo, "Roof").Selected = True
+                                         oForm.btnOK.PerformClick()
                                          Row(oForm.lvwTo, strCUSHION).Selected = True
                                          CallPrivate(oForm, "lvwTo_MouseClick", oForm.lvwTo, oClick)
                                          oForm.btnOK.PerformClick()
@@ -761,6 +769,7 @@ Public Class MoneyTests
                     End Sub)
         Assert.Equal({"Add at least one ledger to the center list", "The value cannot be more than 25.00",
                       "Select where the consolidated money is going to / through",
+                      "Money cannot be moved from and to the same ledger",
                       "Move the amounts from the listed ledgers to the selected destination?"}, Dialogs.Messages.ToArray())
         Assert.Equal("Rainy 10.00,Roof 60.00,Total 70.00", sList)
         Assert.Equal(DialogResult.OK, oForm.DialogResult)
