@@ -338,9 +338,8 @@ Public Class C_Debt_Number_Of_Payments
         Try
             sngBalance = CSng(meBalance)
             sngInterestRate = CSng(meInterestRate)
-            ' A rate above 1 is read as a percentage, so 6 becomes 0.06. A rate of 1 or less is
-            ' taken as already being a fraction, so an entry of 1 means 100%.
-            If sngInterestRate > 1 Then sngInterestRate /= 100 '...else assume entered as decimal equivalent
+            ' The rate is read as a percentage, so 6 becomes 0.06 and an entry of 1 means 1%.
+            sngInterestRate /= 100
             ' This turns the annual rate into a monthly one, for example 0.06 / 12 = 0.005.
             sngInterestRate = sngInterestRate / 12 '...Monthly interest rate
 
@@ -474,7 +473,7 @@ Public Class C_Debt_Remaining_Balance
 
         sngBalance = CSng(meBalance)
         sngInterestRate = CSng(meInterestRate)
-        If sngInterestRate > 1 Then sngInterestRate /= 100 '...else assume entered as decimal equivalent
+        sngInterestRate /= 100
         sngInterestRate = sngInterestRate / 12 '...Monthly interest rate
         sngNumberOfPayments = CSng(miNumberOfPayments)
         sngPaymentAmount = CSng(mePaymentAmount)

@@ -117,9 +117,8 @@ Public Class F_AnnuityGrowing
         End If
         Dim r4RateYr As Double = Convert.ToSingle(oCC.CleanString(txtRate.Text, False))
         r4RateYr = oM.RoundSingle(r4RateYr, oCC.OriginalDecimalPlaces)
-        ' Values above 1 are read as percent and values of 1 or below as a fraction. 5 becomes
-        ' 0.05, but 0.5 stays as 50%.
-        If r4RateYr > 1 Then r4RateYr = r4RateYr / 100
+        ' The rate is read as a percent, so 5 becomes 0.05 and 0.5 becomes 0.005.
+        r4RateYr = r4RateYr / 100
         ' The yearly rate is split evenly over 12 months, so 0.06 gives 0.005 a month.
         Dim r4RateMth As Double = r4RateYr / 12
 
@@ -129,7 +128,7 @@ Public Class F_AnnuityGrowing
         End If
         Dim r4RateGrowthYr As Double = Convert.ToSingle(oCC.CleanString(txtGrowthRate.Text, False))
         r4RateGrowthYr = oM.RoundSingle(r4RateGrowthYr, oCC.OriginalDecimalPlaces)
-        If r4RateGrowthYr > 1 Then r4RateGrowthYr = r4RateGrowthYr / 100
+        r4RateGrowthYr = r4RateGrowthYr / 100
         ' Growth is also treated as a yearly figure and divided by 12.
         Dim r4RateGrowthMth As Double = r4RateGrowthYr / 12
 

@@ -87,11 +87,9 @@ Public Class F_AnnuityPayment
         End If
         lnRate = loCCN.CleanString(txtRate.Text, False)
         lnRate = lmMath.RoundSingle(lnRate, loCCN.OriginalDecimalPlaces)
-        ' A rate above 1 is read as a percentage and one of 1 or below as a fraction, so 6 and
-        ' 0.06 both give 6 %; then it becomes monthly, e.g. 0.06 / 12 = 0.005.
-        If lnRate > 1 Then
-            lnRate /= 100
-        End If
+        ' The rate is read as a percentage, so 6 gives 0.06 and 0.5 gives 0.005; then it becomes
+        ' monthly, e.g. 0.06 / 12 = 0.005.
+        lnRate /= 100
         lnRate /= 12
 
         If txtPeriods.TextLength <= 0 Then

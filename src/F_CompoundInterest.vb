@@ -100,9 +100,9 @@ Public Class F_CompoundInterest
       If .txtRate.TextLength <= 0 Then .txtRate.Text = "0"
       Dim lnRate As Double = Convert.ToSingle(loClean.CleanString(.txtRate.Text, False))
       lnRate = lo.RoundSingle(lnRate, loClean.OriginalDecimalPlaces)
-      ' A rate above 1 is read as a percentage and divided by 100, so 5 becomes 0.05; a rate of 1
-      ' or less is kept as a fraction, so 1 means 100% and 0.5 means 50%.
-      If lnRate > 1 Then lnRate = lnRate / 100
+      ' The rate is read as a percentage and divided by 100, so 5 becomes 0.05 and 0.5 becomes
+      ' 0.005.
+      lnRate = lnRate / 100
       If .txtPeriods.TextLength <= 0 Then
         Dim oError As New C_DisplayError("Number of periods is required", "Error", False)
         .txtPeriods.Focus()

@@ -366,18 +366,15 @@ Public Class F_Credit_Card_Amortize
         If mbLoadingForm Then Return
 
         Dim moSP As New C_StringMethods
-        ' Rate and balance become Single here. Before the rate reaches 0.5 it is above 1 and
-        ' treated as a percent, so typing digits by hand does not send a wild figure through NPer.
+        ' Rate and balance become Single here.
         Dim cPV As Single = Convert.ToSingle(moSP.DecimalFromText(txtUncovered.Text))
         Dim cRT As Single = Convert.ToSingle(moSP.DecimalFromText(txtRate.Text))
         If cPV <= 0 OrElse cRT <= 0 Then Return
 
         Try
-            ' A rate above 1 is read as a percent and a rate of 1 or less as a fraction already.
-            ' Either way it is then made monthly, so 18 becomes 0.18 and then 0.015.
-            If cRT > 1 Then
-                cRT = cRT / 100
-            End If
+            ' The rate is read as a percent and then made monthly, so 18 becomes 0.18 and then
+            ' 0.015.
+            cRT = cRT / 100
             cRT = cRT / 12
 
             Dim DueType As DueDate = DueDate.EndOfPeriod

@@ -177,9 +177,8 @@ Public Class F_DebtPayoffPlan
         'Don't complain about missing rate if it's zero
         If txtRate.TextLength <= 0 Then txtRate.Text = "0"
         Dim decAPR As Decimal = oSM.DecimalFromText(txtRate.Text)
-        ' A rate above 1 is taken as a percentage, so 18 becomes 0.18. A rate of 1 or less is used
-        ' as given.
-        If decAPR > 1D Then decAPR = decAPR / 100
+        ' The rate is taken as a percentage, so 18 becomes 0.18 and 0.5 becomes 0.005.
+        decAPR = decAPR / 100
 
         ' With 12 periods a year the monthly rate is APR/12, so 0.18 becomes 0.015.
         Dim fMonthsPerPeriod As Single = 12
@@ -375,7 +374,7 @@ Public Class F_DebtPayoffPlan
         Try
             Dim fResultingBalance As Single = Convert.ToSingle(oSM.DecimalFromText(txtBalance.Text))
             Dim fRate As Double = Convert.ToSingle(oSM.DecimalFromText(txtRate.Text))
-            If fRate > 1 Then fRate = fRate / 100
+            fRate = fRate / 100
             fRate = fRate / 12
             Dim DueDate As DueDate = Microsoft.VisualBasic.DueDate.EndOfPeriod
             Dim dblPayment As Double = 0

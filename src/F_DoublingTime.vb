@@ -84,9 +84,8 @@ Public Class F_DoublingTime
             Dim oError As New C_DisplayError("The Rate must be more than zero", "Error", False)
             txtRate.Focus()
             Exit Sub
-        ElseIf fValue > 1 Then
-            ' A rate above 1 is read as a percentage, so 7 becomes 0.07; 1 or less is taken as a
-            ' fraction already, so 1 means 100%.
+        Else
+            ' The rate is read as a percentage, so 7 becomes 0.07 and 0.5 becomes 0.005.
             fValue = fValue / 100
         End If
 

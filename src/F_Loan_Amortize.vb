@@ -236,11 +236,8 @@ Public Class F_Loan_Amortize
 
         Dim nRate As Decimal = oStringMethods.DecimalFromText(txtRate.Text)
 
-        ' Values above 1 are read as percentages and values of 1 or less as fractions already. For
-        ' example, 6 becomes 0.06, while 0.75 stays 0.75.
-        If nRate > 1 Then
-            nRate = nRate / 100
-        End If
+        ' The rate is read as a percentage, so 6 becomes 0.06 and 0.75 becomes 0.0075.
+        nRate = nRate / 100
 
 
         ' The item tag is used as the number of payments per year. It divides the rate, multiplies

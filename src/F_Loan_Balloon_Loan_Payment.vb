@@ -113,9 +113,8 @@ Public Class F_Loan_Balloon_Loan_Payment
 
         If txtRate.TextLength <= 0 Then txtRate.Text = "0"
         nRate = oStr.DecimalFromText(txtRate.Text)
-        ' An entry above 1 is read as a percentage and one of 1 or less as a fraction already, so
-        ' 6 becomes 0.06 and 0.06 stays 0.06.
-        If nRate > 1 Then nRate = nRate / 100
+        ' The entry is read as a percentage, so 6 becomes 0.06 and 0.5 becomes 0.005.
+        nRate = nRate / 100
         ' Yearly rate to monthly rate, e.g. 0.06 / 12 = 0.005.
         nRate = CSng(nRate) / 12
 

@@ -179,12 +179,8 @@ Public Class F_Loan_Number_Of_Payments
         End If
         dRate = oSC.DecimalFromText(txtRate.Text)
         'Rate 5 gives 60% not 5% so divide by 100
-        If dRate > 1 Then
-            ' Rates above 1 are read as percentages and rates up to 1 as fractions, so 5 and 0.05
-            ' both give 5% a year (about 0.4167% a month after dividing by 12), while 0.5 means
-            ' 50%, not 0.5%.
-            dRate = dRate / 100
-        End If
+        ' So 5 gives 5% a year (about 0.4167% a month after dividing by 12) and 0.5 gives 0.5%.
+        dRate = dRate / 100
         'Transform annual rate to monthly
         dRate = CSng(dRate) / 12
         'Determine payment due at

@@ -123,11 +123,9 @@ Public Class F_Loan_Payment
                 .txtRate.Text = "0"
             End If
             Dim dlnRateRef As Decimal = lSt.DecimalFromText(.txtRate.Text)
-            ' Rates above 1 are read as percent and divided by 100, so 6 becomes 0.06; rates of 1
-            ' or below are taken as a fraction already.
-            If dlnRateRef > 1 Then
-                dlnRateRef /= 100
-            End If
+            ' The rate is read as percent and divided by 100, so 6 becomes 0.06 and 0.5 becomes
+            ' 0.005.
+            dlnRateRef /= 100
             ' Payments are always monthly, so the yearly rate is split into twelve: 6% gives 0.005
             ' per period.
             dlnRateRef /= 12.0F ' interest calculated per period

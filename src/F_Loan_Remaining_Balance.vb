@@ -139,9 +139,8 @@ Public Class F_Loan_Remaining_Balance
         End If
 
         Dim ldRate As Decimal = loStringMeth.DecimalFromText(txtRate.Text)                  'Periodic interest rate
-        ' A rate above 1 is read as a percentage and one of 1 or below as a fraction already, so
-        ' both 6 and 0.06 mean 6% per year.
-        If ldRate > 1 Then ldRate = ldRate / 100                                            'Normalize rate if > 1
+        ' The rate is read as a percentage, so 6 means 6% per year and 0.5 means 0.5%.
+        ldRate = ldRate / 100                                                               'Normalize rate
         ' Dividing by 12 assumes monthly payments. For example, 6 becomes 0.06 and then 0.005.
         ldRate = ldRate / 12                                                                'Convert from annual rate to monthly rate
         Dim ldNumberOfPayments As Decimal = loStringMeth.DecimalFromText(txtNumberOfPayments.Text)      'Number of periods

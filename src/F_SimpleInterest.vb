@@ -87,9 +87,8 @@ Public Class F_SimpleInterest
         If txtRate.TextLength <= 0 Then txtRate.Text = "0"
         Dim nRate As Double = Convert.ToSingle(oCNS.CleanString(txtRate.Text, False))
         nRate = oMath.RoundSingle(nRate, oCNS.OriginalDecimalPlaces)
-        ' A rate above 1 is read as a percentage and one of 1 or less as a fraction: 6 becomes
-        ' 0.06, while 0.5 stays as 50%.
-        If nRate > 1 Then nRate /= 100
+        ' The rate is read as a percentage: 6 becomes 0.06 and 0.5 becomes 0.005.
+        nRate /= 100
         ' Monthly rate to match periods counted in months, e.g. 0.06 / 12 = 0.005.
         nRate /= 12
 
