@@ -293,9 +293,11 @@ Public Class CreditCardTests
         Dim sKey As String = AddCard("Visa")
         AddStatement(sKey, 200D, dToday.AddDays(-10), dToday.AddDays(15))
         AddCharge(sKey, "Fuel", 50D, dToday.AddDays(-2))
+        ' A statement whose due date has passed with nothing paid: its 80 is uncovered once.
+        AddStatement(AddCard("Amex"), 80D, dToday.AddDays(-40), dToday.AddDays(-15))
         ' As ListCreditCardPayments does.
         Dim oPayments As New F_Credit_Card_Payments With {.BillStartDate = oMain.moProjectionDates.PaymentsStartDate.BaseDate, .CallingForm = oMain}
-        Dim sUncoveredBefore As String = Nothing, sUncoveredAfter As String = Nothing
+        Dim sUncoveredBefore As String = Nothing, sUncoveredAfter As String = Nothing, sAmexUncovered As String = Nothing
         Dim oRow As ListViewItem = Nothing
         Dim dOffered As Date
         Dialogs.Run(Sub() oPayments.ShowDialog(),
@@ -304,6 +306,7 @@ Public Class CreditCardTests
                     If f Is oPayments Then
                         oPayments.lvwCards.Items(0).Selected = True
                         sUncoveredBefore = oPayments.lvwCards.Items(0).SubItems(10).Text
+                        sAmexUncovered = oPayments.lvwCards.Items(1).SubItems(10).Text
                         ClickOn(oPayments.btnPayments)
                         oRow = oPayments.lvwCards.Items(0)
                         oPayments.Close()
@@ -322,6 +325,7 @@ Public Class CreditCardTests
                     End If
                 End Sub))
         Assert.Equal("250.00", sUncoveredBefore)
+        Assert.Equal("80.00", sAmexUncovered)
         Assert.Equal(dToday.AddDays(15).Date, dOffered.Date)
         Assert.Equal(0D, New C_StringMethods().DecimalFromText(sUncoveredAfter))
         Dim oCard As C_Credit_Card = Card(sKey)

@@ -358,6 +358,8 @@ Public Class PayHistoryTests
         Dim oCases As New List(Of Tuple(Of String, Double, Double)) From {
             Tuple.Create("APY 6% monthly", Calculate(Of F_AnnualPercentYield)(oMain.btnCalculators_AnnualPercentYield, Sub(f) f.txtRate.Text = "6"),
                          ((1 + r) ^ 12 - 1) * 100),
+            Tuple.Create("APY 0.5% monthly", Calculate(Of F_AnnualPercentYield)(oMain.btnCalculators_AnnualPercentYield, Sub(f) f.txtRate.Text = "0.5"),
+                         ((1 + 0.005 / 12) ^ 12 - 1) * 100),
             Tuple.Create("Ordinary annuity", Calculate(Of F_AnnuityOrdinaryDue)(oMain.btnCalculators_AnnuityOrdinaryDue,
                          Sub(f)
                              f.txtPayment.Text = "100" : f.txtRate.Text = "6" : f.txtPeriods.Text = "12" : f.rdoMonths.Checked = True
@@ -457,15 +459,23 @@ Public Class PayHistoryTests
     Public Sub DebtPayoffPlanByPaymentShowsTheBalanceLeftAfterThePaymentsShown()
         Dim oMain As F_MDIMain = NewPlanAndMain()
         Dim sShown As String = Nothing
+        Dim oSchedule As List(Of String) = Nothing
         Look(Sub() ClickOn(oMain.btnCalculators_OneDebt),
             Sub(f)
                 With DirectCast(f, F_DebtPayoffPlan)
                     .txtBalance.Text = "5,000.00" : .txtRate.Text = "18" : .txtPayment.Text = "200"
                     sShown = .txtResultingNumberOfPayments.Text & " + " & .txtResultingRemainingBalance.Text
+                    .txtName.Text = "Card"
+                    ClickOn(.picCalculate)
+                    oSchedule = Rows(.lvwSchedule)
                 End With
             End Sub)
         ' 5000 * 1.015^31 - 200 * (1.015^31 - 1) / 0.015 is left after 31 payments.
         Assert.Equal("31 + 112.28", sShown)
+        ' The schedule runs on the balance owed: 112.28 is left after payment 31, paid with its month's
+        ' interest in payment 32, and the totals take in that last payment.
+        Assert.Equal("112.28", oSchedule(30).Split("|"c)(6))
+        Assert.Equal("5,000.00", oSchedule.Last.Split("|"c)(4))
     End Sub
 
     ''' <summary>Lists Debts (name, balance, minimum, rate), all checked, in the debt snowball and returns the schedule it shows for Paying a month.</summary>
