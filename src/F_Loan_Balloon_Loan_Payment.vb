@@ -55,11 +55,14 @@ Public Class F_Loan_Balloon_Loan_Payment
     Private Sub TextboxLostFocus(sender As Object, e As EventArgs) Handles txtLoanAmount.LostFocus, txtBalloonAmount.LostFocus
         Dim oSTR As New C_StringMethods
         Dim otBox = DirectCast(sender, TextBox)
+        ' Reformatting keeps the same amount, so the shown payment is not cleared.
+        RemoveHandler otBox.TextChanged, AddressOf ControlChanged
         If otBox.Text.Length > 0 Then
             otBox.Text = oSTR.MoneyFormat(oSTR.DecimalFromText(otBox.Text), True, 2, False)
         Else
             otBox.Text = oSTR.MoneyFormat(0D, True, 2, False)
         End If
+        AddHandler otBox.TextChanged, AddressOf ControlChanged
     End Sub
 #End Region
 

@@ -72,6 +72,8 @@ Public Class F_Loan_Interest_Rate
     ''' </summary>
     Private Sub TextboxLostFocus(sender As Object, e As EventArgs) Handles txtLoanAmount.LostFocus, txtPayment.LostFocus
         Dim oSM As C_StringMethods = New C_StringMethods
+        ' Reformatting keeps the same amount, so the shown rate is not cleared.
+        RemoveHandler CType(sender, TextBox).TextChanged, AddressOf ControlChanged
         With CType(sender, TextBox)
             If .Text.Length <= 0 Then
                 .Text = oSM.MoneyFormat(0D, True, 2, False)
@@ -79,6 +81,7 @@ Public Class F_Loan_Interest_Rate
                 .Text = oSM.MoneyFormat(oSM.DecimalFromText(.Text), True, 2, False)
             End If
         End With
+        AddHandler CType(sender, TextBox).TextChanged, AddressOf ControlChanged
     End Sub
 
     Private Sub CopyIt()

@@ -105,6 +105,8 @@ Public Class F_Loan_Number_Of_Payments
                   txtPayment.LostFocus
         '--------------------------------------------------------------------------------------------------------
         Dim osm As New C_StringMethods
+        ' Reformatting keeps the same amount, so the shown result is not cleared.
+        RemoveHandler CType(sender, TextBox).TextChanged, AddressOf ControlChanged
         'Check value or format
         With CType(sender, TextBox)
             ' An empty amount or payment box is filled with a formatted zero. The rate box has no
@@ -115,6 +117,7 @@ Public Class F_Loan_Number_Of_Payments
                 .Text = osm.MoneyFormat(osm.DecimalFromText(.Text), True, 2, False)
             End If
         End With 'With CType
+        AddHandler CType(sender, TextBox).TextChanged, AddressOf ControlChanged
     End Sub 'TextboxLostFocus
 
     '--------------------------------------------------------------------------------------------------------

@@ -79,12 +79,15 @@ Public Class F_Loan_Payment
     Private Sub txtLoanAmount_LostFocus(sender As Object, e As EventArgs) Handles txtLoanAmount.LostFocus
         Dim lSt As New C_StringMethods
 
+        ' Reformatting keeps the same amount, so the shown payment is not cleared.
+        RemoveHandler txtLoanAmount.TextChanged, AddressOf ControlChanged
         If Me.txtLoanAmount.Text.Length > 0 Then
             Me.txtLoanAmount.Text = lSt.MoneyFormat(lSt.DecimalFromText(Me.txtLoanAmount.Text), True, 2, False)
         Else
             ' A blank amount is shown as a formatted zero.
             Me.txtLoanAmount.Text = lSt.MoneyFormat(0D, True, 2, False)
         End If ' length
+        AddHandler txtLoanAmount.TextChanged, AddressOf ControlChanged
     End Sub
 
 

@@ -84,11 +84,14 @@ Public Class F_Loan_Remaining_Balance
         Dim loTxtB As TextBox = CType(sender, TextBox)
         Dim loST As C_StringMethods = New C_StringMethods
 
+        ' Reformatting keeps the same amount, so the shown balance is not cleared.
+        RemoveHandler loTxtB.TextChanged, AddressOf ControlChanged
         If loTxtB.Text.Length > 0 Then
             loTxtB.Text = loST.MoneyFormat(loST.DecimalFromText(loTxtB.Text), True, 2, False)
         Else
             loTxtB.Text = loST.MoneyFormat(0, True, 2, False)
         End If
+        AddHandler loTxtB.TextChanged, AddressOf ControlChanged
     End Sub
 
     Private Sub CopyIt()
