@@ -126,6 +126,16 @@ Public Class BillTests
         oMain.ShowCurrentPanel(M_Enums.ShownMainPanel.Bills, tCategory)
         Assert.Equal({"Yes|Rent|Regular|Yes"}, oMain.lvwBills_Bills.Items.Cast(Of ListViewItem)().Select(
                      Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(4).Select(Function(c) c.Text))))
+
+        ' Patterned amounts, then back to the same amount each time: the change sticks.
+        SaveBill(Sub(f)
+                     f.rdoMonthlyPattern.Checked = True
+                     f.grpPatternPayments.Controls.OfType(Of TextBox)().OrderBy(Function(t) t.TabIndex).First().Text = "950"
+                 End Sub, oBill.Key)
+        Assert.True(OnlyBill().HasMonthlyPatternPayments)
+        SaveBill(Sub(f) f.rdoSameAmount.Checked = True, oBill.Key)
+        Assert.False(OnlyBill().HasMonthlyPatternPayments)
+        Assert.Equal(M_Enums.BillPaymentStyle.SameAmount, OnlyBill().PaymentStyle)
     End Sub
 
     ' Job 14: a bills file cut short (as an interrupted save leaves it) still lets the bills panel

@@ -139,6 +139,15 @@ Public Class PayHistoryTests
         Dim oPayments As List(Of String) = Nothing, oCategories As List(Of String) = Nothing
         Look(Sub() oMain.mnuProjection_Budget_PayBillsHistory_PayBills.PerformClick(),
              Sub(f) oColumns = Rows(DirectCast(f, F_History_Pay_Bills).lvwHistory))
+        Dim oSummary As List(Of String) = Nothing
+        Look(Sub() oMain.mnuProjection_Budget_PayBillsHistory_PayBills.PerformClick(),
+             Sub(f)
+                 With DirectCast(f, F_History_Pay_Bills)
+                     .chkSummarizeBills.Checked = True
+                     .btnApply.PerformClick()
+                     oSummary = Rows(.lvwHistory)
+                 End With
+             End Sub)
         Look(Sub() oMain.mnuProjection_Budget_PayBillsHistory_Payments.PerformClick(),
              Sub(f)
                  With DirectCast(f, F_History_Payments)
@@ -151,6 +160,7 @@ Public Class PayHistoryTests
              Sub(f) oCategories = Rows(DirectCast(f, F_History_Outgo_Categories).lvwHistory))
         Dim sDue As String = dDue.ToShortDateString()
         Assert.Equal({"Home|", "... Rent|700.00", "... Water|40.00"}, oColumns)
+        Assert.Equal({"Home|740.00"}, oSummary)
         Assert.Equal({"Rent", "Water"}, oPayees)
         Assert.Equal({"|Rent|" & sDue & "|" & sDue & "|700.00|Online|"}, oPayments)
         Assert.Equal("Home|740.00|100.0|||740.00|100.0", oCategories(0))
@@ -609,6 +619,12 @@ Public Class PayHistoryTests
         oRegister.Add(New C_Transaction_Register_Entry With {.Description = "Old, not cleared", .Amount = 5D, .EntryDate = Today.AddYears(-2)})
         oRegister.Add(New C_Transaction_Register_Entry With {.Description = "Recent", .Amount = 5D, .EntryDate = Today.AddMonths(-1), .DateCleared = Today.AddMonths(-1)})
         oRegister.Save()
+        ' Allowance changes made four, three, two and one years ago: only the latest of them is kept.
+        Dim oMoneys As New C_Spending_Moneys(gtApp_Spending_Money_Path)
+        For iYears As Integer = 4 To 1 Step -1
+            oMoneys.Item(0).AddAmountChange(New C_Spending_Moneys_Change With {.StartDate = Today.AddYears(-iYears), .NewAmount = iYears})
+        Next
+        oMoneys.Save()
         oMain.ShowCurrentPanel(M_Enums.ShownMainPanel.Projection)
 
         Dialogs.Run(Sub() oMain.mnuProjection_BudgetSpace_DeleteOldInfo.PerformClick(),
@@ -626,6 +642,7 @@ Public Class PayHistoryTests
         Assert.False(File.Exists(sOld))
         Assert.True(File.Exists(sRecent))
         Assert.True(File.Exists(sPrimaryOld))
+        Assert.Equal({Today.AddYears(-1)}, New C_Spending_Moneys(gtApp_Spending_Money_Path).Item(0).AmountChanges.Select(Function(c) c.StartDate).Where(Function(d) d < Today))
     End Sub
 
 End Class
