@@ -392,9 +392,9 @@ Partial Public Class F_MDIMain
                             lcPaymentAmount = loProjectionCCPayment.PaymentAmount
                             lcPaymentSortDate = loProjectionCCPayment.PaymentSortDate
 
-                            ' A projected payment is dropped only when both searches over the
-                            ' bill's recorded payments find a match.
-                            If loPayments.Exists(Function(p) p.ProjectedAmount = lcPaymentAmount) Then
+                            ' A projected payment is dropped only when one of the bill's recorded
+                            ' payments has both its amount and its sort date.
+                            If loPayments.Exists(Function(p) p.ProjectedAmount = lcPaymentAmount AndAlso p.DueDateSortDate = lcPaymentSortDate) Then
                                 If loPayments.Exists(Function(p) p.DueDateSortDate = lcPaymentSortDate) Then
                                     loProjectionPayments.Remove(loProjectionCCPayment)
                                 End If
