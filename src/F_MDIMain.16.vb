@@ -72,10 +72,9 @@ Partial Public Class F_MDIMain
                     loPayment = loProjectionPayments.Items(lz)
                     PayRemove = loPayment.PaymentAmount
                     ltPayRemove = loPayment.PaymentSortDate
-                    ' A projected payment is dropped when any recorded payment has the same amount
-                    ' and any recorded payment has the same sort date. The two checks are made
-                    ' separately.
-                    If (loPayments.Exists(Function(p) p.ProjectedAmount = PayRemove)) AndAlso (loPayments.Exists(Function(p) p.DueDateSortDate = ltPayRemove)) Then
+                    ' A projected payment is dropped when one recorded payment has both the same
+                    ' amount and the same sort date.
+                    If loPayments.Exists(Function(p) p.ProjectedAmount = PayRemove AndAlso p.DueDateSortDate = ltPayRemove) Then
                         loProjectionPayments.Remove(loPayment)
                     End If
                 Next
@@ -304,7 +303,7 @@ Partial Public Class F_MDIMain
                     loProjectionPayment = loProjectionPayments.Items(lz)
                     PayRemove = loProjectionPayment.PaymentAmount
                     PayRemoveString = loProjectionPayment.PaymentSortDate
-                    If (loPayments.Exists(Function(p) p.ProjectedAmount = PayRemove)) AndAlso (loPayments.Exists(Function(p) p.DueDateSortDate = PayRemoveString)) Then
+                    If loPayments.Exists(Function(p) p.ProjectedAmount = PayRemove AndAlso p.DueDateSortDate = PayRemoveString) Then
                         loProjectionPayments.Remove(loProjectionPayment)
                     End If
                 Next
