@@ -167,7 +167,7 @@ Partial Public Class F_MDIMain
           SavingAmountTxt = oSavingsPayment.PaymentSortDate
           ' if this savings item was paid this time it runs, remove it from the projections.
           If colPayments.Exists(Function(x) x.DueDateSortDate = SavingAmountTxt) Then
-            If colPayments.Exists(Function(y) y.ProjectedAmount = SavingAmount) Then
+            If colPayments.Exists(Function(y) y.ProjectedAmount = SavingAmount AndAlso y.DueDateSortDate = SavingAmountTxt) Then
               oSavingsPayments.Remove(oSavingsPayment)
             End If
           End If
