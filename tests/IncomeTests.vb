@@ -125,6 +125,22 @@ Public Class IncomeTests
         Assert.Equal(1300D, oIncomes.Item(0).NormalAmount)
         Assert.False(oIncomes.Item(0).Shown)
         Assert.Equal("Pay (Not included)", oIncomes.Item(0).GetNameWithStatus())
+
+        ' Paid on the 2nd workday of each month: saved as that workday, not as days of the month.
+        Threading.Thread.Sleep(1000)
+        Dim oWorkday As New F_Income With {.Mode = M_Enums.EventMode.NewEvent}
+        RunIncomeForm(oWorkday, Sub()
+                                    oWorkday.txtName.Text = "Workday pay"
+                                    oWorkday.rdoSalary.Checked = True
+                                    oWorkday.txtNormalSalaryAmount.Text = "500.00"
+                                    oWorkday.cmbPayPeriods.SelectedIndex = 3
+                                    oWorkday.cmbMonthlyWorkdayInMonth.SelectedIndex = 1
+                                    oWorkday.dtpStartDate.Value = oStart
+                                End Sub)
+        Assert.Empty(Dialogs.Messages)
+        Dim oWorkdayIncome As C_Income = New C_Incomes(gtApp_Incomes_Path).ItemByKey(oWorkday.NewIncomeKey)
+        Assert.Equal(M_Enums.TypeOfMonthlyPattern.NthWorkday, oWorkdayIncome.MonthlyPattern.TypeOfPattern)
+        Assert.Equal(2, oWorkdayIncome.MonthlyPattern.NthValue(0))
     End Sub
 
 

@@ -104,6 +104,16 @@ Public Class ProjectionTests
         ' A small page takes more pages, each numbered in its footer.
         Assert.True(oSource.Paginate(New Drawing.RectangleF(0, 0, 400, 300)) > 1)
         Assert.Equal("Page 2 of " & oSource.PageCount, oSource.PageNumberText(2))
+
+        ' A font size changed in the dialog is not kept when the dialog is cancelled.
+        Dim iFontSize As Integer = LocalINIValues.PrintFontSize
+        Dialogs.Run(Sub() Call New C_FormMethods().GetPrintParameters(moMain, tHeader, True),
+            Sub(d)
+                CType(d, F_PrintSaveDialog).nudFontSize.Value = If(iFontSize = 16, 8, 16)
+                d.DialogResult = DialogResult.Cancel
+            End Sub)
+        LocalINIValues.ReadINI()
+        Assert.Equal(iFontSize, LocalINIValues.PrintFontSize)
     End Sub
 
     <Fact>
