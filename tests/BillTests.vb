@@ -226,7 +226,7 @@ Public Class BillTests
         Assert.NotNull(BillByKey(tKey))
     End Sub
 
-    ' Issue 14: what DeleteBill does once the user agrees (its grey-out would start the licence check).
+    ' What DeleteBill does once the user agrees (its grey-out would start the licence check).
     <Fact>
     Public Sub ADeletedBillTakesItsLedgerWithIt()
         NewPlanFolder()
@@ -240,7 +240,7 @@ Public Class BillTests
         Assert.Null(New C_Ledgers(gtApp_Ledgers_Path).ItemByParentKey(tKey))
     End Sub
 
-    ' Issue 9: the pattern combos filled by C_Populate_Pattern_Tabs give the chosen dates, and survive an edit.
+    ' The pattern combos filled by C_Populate_Pattern_Tabs give the chosen dates, and survive an edit.
     <Fact>
     Public Sub YearlySecondMondayOfMarchGivesThoseDatesAndSurvivesAnEdit()
         NewPlanFolder()

@@ -216,7 +216,7 @@ Public Class ProjectionTests
         Assert.True(Clipboard.ContainsImage())
     End Sub
 
-    ' Issue 14: a plan with no spending-money row (none set aside, so the row is hidden) offers no chart of it.
+    ' A plan with no spending-money row (none set aside, so the row is hidden) offers no chart of it.
     <Fact>
     Public Sub SpendingMoneyChartIsNotOfferedWithoutItsRow()
         NewMainWindow()
@@ -225,7 +225,7 @@ Public Class ProjectionTests
         Assert.False(moMain.mnuProjection_Budget_Charts_SpendingMoney.Enabled)
     End Sub
 
-    ' Issue 14: Net Income vs. Outgo of a plan with incomes but no outgo yet, as the Charts menu hands it the rows.
+    ' Net Income vs. Outgo of a plan with incomes but no outgo yet, as the Charts menu hands it the rows.
     <Fact>
     Public Sub IncomeVsOutgoChartShowsTheIncomeAgainstNoOutgo()
         NewMainWindow()
