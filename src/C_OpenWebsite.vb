@@ -3,11 +3,11 @@ Public Class C_OpenWebsite
     Sub New(ByVal URL As String)
 
         Dim OpenDefaultBrowser As Boolean
-        Dim oJunk As New C_StringMethods
+        Dim oStringMethods As New C_StringMethods
 
         ' In CopyBrowser mode the link is only copied and no browser is started.
         If LocalINIValues.LinkOption = LinksChoice.CopyBrowser Then
-            oJunk.CopyToClipboard(URL, "Browser link copied to clipboard")
+            oStringMethods.CopyToClipboard(URL, "Browser link copied to clipboard")
             Exit Sub
         End If
 
@@ -16,7 +16,7 @@ Public Class C_OpenWebsite
             ' does nothing.
             Select Case MessageBox.Show("Copy the link to the clipboard?" & vbCrLf & vbCrLf & "(Click on No to open the default browser)", "Open Website", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Case DialogResult.Yes
-                    oJunk.CopyToClipboard(URL, "")
+                    oStringMethods.CopyToClipboard(URL, "")
                     Exit Sub
                 Case DialogResult.No
                     OpenDefaultBrowser = True

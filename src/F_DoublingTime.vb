@@ -115,9 +115,9 @@ Public Class F_DoublingTime
             Exit Sub
         End Try
 
-        Dim oStringMauler As New C_StringMethods
+        Dim oStringMethods As New C_StringMethods
 
-        txtCalculatedValue.Text = oStringMauler.MoneyFormat(Convert.ToDecimal(fAnswer), True, 2, False)
+        txtCalculatedValue.Text = oStringMethods.MoneyFormat(Convert.ToDecimal(fAnswer), True, 2, False)
 
         ' Calculate stays disabled until an input changes, because ClearCalculatedValue re-enables
         ' it and disables Copy.
@@ -136,8 +136,8 @@ Public Class F_DoublingTime
     ''' Copies txtCalculatedValue.Text to the Clipboard
     ''' </summary>
     Private Sub CopyIt()
-        Dim oStringMauler As New C_StringMethods
-        oStringMauler.CopyToClipboard(oStringMauler.DecimalFromText(txtCalculatedValue.Text).ToString, "")
+        Dim oStringMethods As New C_StringMethods
+        oStringMethods.CopyToClipboard(oStringMethods.DecimalFromText(txtCalculatedValue.Text).ToString, "")
         lblRate.Focus()
     End Sub
 

@@ -128,13 +128,13 @@ Public Class F_Pay_Bills
         Dim liGroup_IDs() As Integer = _
             CType([Enum].GetValues(GetType(ProjectionGroup)), Integer())
         Dim liGroup_Names() As String = [Enum].GetNames(GetType(ProjectionGroup))
-        Dim liSsmSSMethods As New C_StringMethods
+        Dim loStringMethods As New C_StringMethods
         Dim lvgElementGroupHeader As ListViewGroup
         For liIndex As Integer = 0 To liGroup_IDs.GetUpperBound(0)
             lvgElementGroupHeader = New ListViewGroup
             With lvgElementGroupHeader
                 .Header = ">>>  " & _
-                        liSsmSSMethods.SplitEnumName(liGroup_Names(liIndex), False) & _
+                        loStringMethods.SplitEnumName(liGroup_Names(liIndex), False) & _
                         "  "
                 ' The group name is the numeric ProjectionGroup value. ListPayments looks groups
                 ' up by this string, and other handlers read it back with Convert.ToInt32, so the
@@ -195,8 +195,8 @@ Public Class F_Pay_Bills
         ' This is only reachable with a row selected, because Opening disables the item otherwise.
         Dim liIndex As Integer = moPayments.IndexOf(lvwPayments.SelectedItems(0).Tag.ToString)
         moPayment = moPayments.Item(liIndex)
-        Dim SsmssmsStringMethods As New C_StringMethods
-        SsmssmsStringMethods.CopyToClipboard(moPayment.ProjectedAmount.ToString, "")
+        Dim loStringMethods As New C_StringMethods
+        loStringMethods.CopyToClipboard(moPayment.ProjectedAmount.ToString, "")
     End Sub
 
     Private Sub cmnuList_Info_Click(ByVal sender As Object, _
