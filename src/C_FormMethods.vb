@@ -6,7 +6,7 @@ Public Class C_FormMethods
     ''' </summary>
     Public Function DisplayDialogForm(ByRef TheForm As Form, ByRef ParentForm As Form) As DialogResult
 
-        Dim oJunk As New C_GreyOutForm(ParentForm)
+        Dim oGreyOut As New C_GreyOutForm(ParentForm)
 
         Dim tResponse As DialogResult = TheForm.ShowDialog()
 

@@ -424,18 +424,18 @@ Public Class F_Balance_Checking
 
             For i_Row As Integer = lvwTransactions.Items.Count - 1 To 0 Step -1
 
-                Dim tt As New C_Download_CC_Transaction(lvwTransactions.Items(i_Row), _
+                Dim loDLTran As New C_Download_CC_Transaction(lvwTransactions.Items(i_Row), _
                                                          miDateColumn, _
                                                          miDescriptionColumn, _
                                                          miDebitColumn, _
                                                          miCreditColumn, _
                                                          MapAmountCol.None)
 
-                str_SubmissionDate = o_DM(Convert.ToDateTime(tt.TranDate))
+                str_SubmissionDate = o_DM(Convert.ToDateTime(loDLTran.TranDate))
 
                 ' Only downloaded rows dated on or before the statement date are matched.
                 If str_SubmissionDate <= str_StatementDate Then
-                    de_Amount = o_SM.DecimalFromText(tt.Amount)
+                    de_Amount = o_SM.DecimalFromText(loDLTran.Amount)
                     bFound = False
                     ' The search runs from the last register row back. The first row with the same
                     ' amount and a date no later than the download date wins.

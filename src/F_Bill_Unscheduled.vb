@@ -100,7 +100,7 @@ Public Class F_Bill_Unscheduled
                 bReturn = oContact.ShowDialog = System.Windows.Forms.DialogResult.OK
                 If bReturn Then mtContactKey = oContact.ContactKey
             Else
-                Dim erm As New C_DisplayError("Enter a Name before adding contact information", "Error", False)
+                Dim oError As New C_DisplayError("Enter a Name before adding contact information", "Error", False)
                 txtName.Focus()
                 Exit Sub
             End If
@@ -382,13 +382,13 @@ Public Class F_Bill_Unscheduled
 
         ' The message mentions payments because adding a payment calls this check on a new bill.
         If txtName.Text.Trim.Length <= 0 Then
-            Dim ymsg As New C_DisplayError("Enter a Name before adding an unscheduled payment", "Error", False)
+            Dim oError As New C_DisplayError("Enter a Name before adding an unscheduled payment", "Error", False)
             txtName.Focus()
             Exit Function
         End If
 
         If cmbCategories.SelectedIndex < 0 Then
-            Dim ymsg As New C_DisplayError("An outgo category is required", "Error", False)
+            Dim oError As New C_DisplayError("An outgo category is required", "Error", False)
             cmbCategories.Focus()
             Exit Function
         End If
@@ -397,7 +397,7 @@ Public Class F_Bill_Unscheduled
         ' AutomaticCreditCard must have one.
         Dim eHowPaid As M_Enums.HowPaid = CType(cmbHowPaid.SelectedIndex, M_Enums.HowPaid)
         If eHowPaid = M_Enums.HowPaid.AutomaticCreditCard AndAlso cmbCreditCards.SelectedIndex < 0 Then
-            Dim ymsg As New C_DisplayError("A credit card must be selected", "Error", False)
+            Dim oError As New C_DisplayError("A credit card must be selected", "Error", False)
             cmbCreditCards.Focus()
             Exit Function
         End If
