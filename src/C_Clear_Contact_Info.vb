@@ -15,21 +15,21 @@ Public Class C_Clear_Contact_Info
             System.IO.File.Copy(M_Members.gtApp_Bills_Path, BillsFileCopy)
             Dim lBills As New C_Bills(M_Members.gtApp_Bills_Path)
             For i = 0 To lBills.Items.Count - 1
-                Dim lTobe As C_Bill = lBills.Items.Item(i)
+                Dim lBill As C_Bill = lBills.Items.Item(i)
                 ' The edited bill is written back at the position found by its key.
-                Dim lIndex As Integer = lBills.IndexOf(lTobe.Key)
+                Dim lIndex As Integer = lBills.IndexOf(lBill.Key)
 
-                lTobe.AccountNumber = String.Empty
-                lTobe.Address = String.Empty
-                lTobe.Contact = String.Empty
-                lTobe.Email = String.Empty
-                lTobe.Telephone = String.Empty
-                lTobe.URL = String.Empty
-                lTobe.LogonID = String.Empty
-                lTobe.Password = String.Empty
-                lTobe.Notes = String.Empty
+                lBill.AccountNumber = String.Empty
+                lBill.Address = String.Empty
+                lBill.Contact = String.Empty
+                lBill.Email = String.Empty
+                lBill.Telephone = String.Empty
+                lBill.URL = String.Empty
+                lBill.LogonID = String.Empty
+                lBill.Password = String.Empty
+                lBill.Notes = String.Empty
 
-                lBills.Item(lIndex) = lTobe
+                lBills.Item(lIndex) = lBill
             Next i
 
             lBills.Save()
@@ -43,22 +43,22 @@ Public Class C_Clear_Contact_Info
             System.IO.File.Copy(M_Members.gtApp_Credit_Card_Path, CreditCardsFileCopy)
             Dim lCCards As New C_Credit_Cards(M_Members.gtApp_Credit_Card_Path)
             For j = 0 To lCCards.Items.Count - 1
-                Dim lTobe As C_Credit_Card = lCCards.Items.Item(j)
-                Dim lIndex As Integer = lCCards.IndexOf(lTobe.Key)
+                Dim lCCard As C_Credit_Card = lCCards.Items.Item(j)
+                Dim lIndex As Integer = lCCards.IndexOf(lCCard.Key)
 
-                lTobe.CompanyName = String.Empty
-                lTobe.DisputeAddress = String.Empty
-                lTobe.EmergencyContact = String.Empty
-                lTobe.Email = String.Empty
-                lTobe.Telephone = String.Empty
-                lTobe.URL = String.Empty
-                lTobe.LogonID = String.Empty
-                lTobe.Password = String.Empty
-                lTobe.Notes = String.Empty
+                lCCard.CompanyName = String.Empty
+                lCCard.DisputeAddress = String.Empty
+                lCCard.EmergencyContact = String.Empty
+                lCCard.Email = String.Empty
+                lCCard.Telephone = String.Empty
+                lCCard.URL = String.Empty
+                lCCard.LogonID = String.Empty
+                lCCard.Password = String.Empty
+                lCCard.Notes = String.Empty
                 ' Card items are removed along with the contact fields.
-                lTobe.CardItems.Clear()
+                lCCard.CardItems.Clear()
 
-                lCCards.Item(lIndex) = lTobe
+                lCCards.Item(lIndex) = lCCard
             Next
             lCCards.Save()
             lCCards = Nothing

@@ -26,7 +26,7 @@ Partial Public Class F_Income
         Dim lnIncomeIndex As Integer
 
         Dim ltErrorMsg As String
-        Dim lester As C_Lifespan
+        Dim loLifespan As C_Lifespan
         Dim lcString As C_ComboboxMethods
         ' -----------------------------------------------------------
         ' savedOK
@@ -91,23 +91,23 @@ Partial Public Class F_Income
         ElseIf rdoStopDate.Checked Then
             loTermination = M_Enums.LifespanEnding.StopDate
         End If
-        lester = New C_Lifespan(loTermination,
+        loLifespan = New C_Lifespan(loTermination,
                                 dtpStartDate.Value,
                                 CInt(nudOccursNTimes.Value),
                                 dtpStopDate.Value)
         ' Returning here skips the save, so the incomes file is left unchanged.
-        If lester.AnError Then
-            Dim lerror As New C_DisplayError(lester.ErrorMsg,
+        If loLifespan.AnError Then
+            Dim lerror As New C_DisplayError(loLifespan.ErrorMsg,
                                              "Error",
                                              False)
 
             grpIncomeLifespan.Focus()
             Return False
         End If
-        lester.StartDate = dtpStartDate.Value
-        loIncome.LifeSpan = lester
+        loLifespan.StartDate = dtpStartDate.Value
+        loIncome.LifeSpan = loLifespan
         loTermination = M_Enums.LifespanEnding.NoEndDate
-        lester = Nothing
+        loLifespan = Nothing
 
         Dim lcDm As C_DateMethods = New C_DateMethods
         ' Dates are compared as formatted strings, here and against mtOriginalStartDate. The

@@ -75,20 +75,20 @@ Public Class F_Setup_Spending_Money
             ' The allowance is reloaded from the file so that amount changes already saved by add,
             ' edit or delete are kept when the settings are written back.
             Dim lo_SM As New C_Spending_Moneys(gtApp_Spending_Money_Path)
-            Dim lo_Mooney As C_Spending_Money = lo_SM.Item(0)
-            If IsNothing(lo_Mooney) Then lo_Mooney = New C_Spending_Money
+            Dim lo_SpendingMoney As C_Spending_Money = lo_SM.Item(0)
+            If IsNothing(lo_SpendingMoney) Then lo_SpendingMoney = New C_Spending_Money
 
             ' These casts depend on the combo order matching the enum order. The pay weekday list
             ' runs Sunday to Saturday, matching DayOfWeek 0 to 6.
-            lo_Mooney.FundedOn = CType(Me.cmbSetAsideOn.SelectedIndex, FundedOn)
-            lo_Mooney.PayWeekday = CType(Me.cmbPayWeekday.SelectedIndex, DayOfWeek)
-            lo_Mooney.Weeks = Me.nudWeeks.Value
-            lo_Mooney.Shown = Me.chkShown.Checked
+            lo_SpendingMoney.FundedOn = CType(Me.cmbSetAsideOn.SelectedIndex, FundedOn)
+            lo_SpendingMoney.PayWeekday = CType(Me.cmbPayWeekday.SelectedIndex, DayOfWeek)
+            lo_SpendingMoney.Weeks = Me.nudWeeks.Value
+            lo_SpendingMoney.Shown = Me.chkShown.Checked
 
             ' The file holds a single allowance at index 0, so the list is cleared and only this
             ' one is saved.
             lo_SM.Clear()
-            lo_SM.Add(lo_Mooney)
+            lo_SM.Add(lo_SpendingMoney)
 
             lo_SM.Save()
 
@@ -233,15 +233,15 @@ Public Class F_Setup_Spending_Money
         End If
 
         Dim lo_SM As New C_Spending_Moneys(gtApp_Spending_Money_Path)
-        Dim lo_Mooney As C_Spending_Money = lo_SM.Item(0)
+        Dim lo_SpendingMoney As C_Spending_Money = lo_SM.Item(0)
 
         ' The Tag holds the change's key, so the change is found by key rather than by its
         ' position in the list.
-        lo_Mooney.RemoveAtAmountChange(lo_Mooney.AmountChangeIndexOf(CType(Me.lvwChanges.SelectedItems(0).Tag, String)))
+        lo_SpendingMoney.RemoveAtAmountChange(lo_SpendingMoney.AmountChangeIndexOf(CType(Me.lvwChanges.SelectedItems(0).Tag, String)))
 
         lo_SM.Clear()
-        lo_SM.Add(lo_Mooney)
-        lo_Mooney = Nothing
+        lo_SM.Add(lo_SpendingMoney)
+        lo_SpendingMoney = Nothing
         ' Deletes are saved at once, so closing with Escape does not bring the change back.
         lo_SM.Save()
 
@@ -283,20 +283,20 @@ Public Class F_Setup_Spending_Money
 
 
         Dim lo_SM As New C_Spending_Moneys(gtApp_Spending_Money_Path)
-        Dim lo_Mooney As C_Spending_Money = lo_SM.Item(0)
-        If Not IsNothing(lo_Mooney) Then
+        Dim lo_SpendingMoney As C_Spending_Money = lo_SM.Item(0)
+        If Not IsNothing(lo_SpendingMoney) Then
 
             If WholeForm Then
-                Me.cmbSetAsideOn.SelectedIndex = Convert.ToInt32(lo_Mooney.FundedOn)
-                Me.cmbPayWeekday.SelectedIndex = Convert.ToInt32(lo_Mooney.PayWeekday)
+                Me.cmbSetAsideOn.SelectedIndex = Convert.ToInt32(lo_SpendingMoney.FundedOn)
+                Me.cmbPayWeekday.SelectedIndex = Convert.ToInt32(lo_SpendingMoney.PayWeekday)
 
-                Me.nudWeeks.Value = lo_Mooney.Weeks
-                Me.chkShown.Checked = lo_Mooney.Shown
+                Me.nudWeeks.Value = lo_SpendingMoney.Weeks
+                Me.chkShown.Checked = lo_SpendingMoney.Shown
             End If
 
             Dim lo_StringMethods As New C_StringMethods
             Dim lo_Change As C_Spending_Moneys_Change
-            For Each lo_Change In lo_Mooney.AmountChangeItems
+            For Each lo_Change In lo_SpendingMoney.AmountChangeItems
                 Dim lo_TempListViewItem As New ListViewItem
                 With lo_TempListViewItem
                     .SubItems(0).Text = lo_Change.Description
