@@ -31,7 +31,7 @@ Public Class C_ComboboxMethods
   ''' match, the previous selection is restored.
   ''' </summary>
   Public Sub SelectComboBoxItem(ByRef CBox As ComboBox, ByVal ItemText As String)
-    Dim didit As Boolean = False
+    Dim bFound As Boolean = False
     If CBox.Items.Count > 0 Then
       Dim CurrentEntry As Integer = CBox.SelectedIndex
       CBox.BeginUpdate()
@@ -39,11 +39,11 @@ Public Class C_ComboboxMethods
         CBox.SelectedIndex = LP
         If CType(CBox.SelectedItem, C_ComboboxItemWithTag).DisplayText = ItemText Then
           CBox.SelectedIndex = LP
-          didit = True
+          bFound = True
           Exit For
         End If
       Next
-      If didit = False Then
+      If bFound = False Then
         CBox.SelectedIndex = CurrentEntry
       End If
       CBox.EndUpdate()
@@ -55,17 +55,17 @@ Public Class C_ComboboxMethods
   ''' </summary>
   Public Sub SelectComboboxItemByTag(ByRef CBox As ComboBox, ByVal TagItem As String)
     ' Selects by the value in the tag.
-    Dim didit As Boolean = False
+    Dim bFound As Boolean = False
     Dim CurrentEntry As Integer = CBox.SelectedIndex
     CBox.BeginUpdate()
     For LP As Integer = 0 To CBox.Items.Count - 1
       CBox.SelectedIndex = LP
       If CType(CBox.SelectedItem, C_ComboboxItemWithTag).ItemTag = TagItem Then
-        didit = True
+        bFound = True
         Exit For
       End If
     Next
-    If didit = False Then
+    If bFound = False Then
       CBox.SelectedIndex = CurrentEntry
     End If
     CBox.EndUpdate()

@@ -36,13 +36,13 @@ Public Class C_RoundCorners
         oGraphicPath.AddLine(Control.Width, Radius, Control.Width, Control.Height - Radius)
         ' The bottom corners use larger squares: with the default 5, bottom-right is 10 and
         ' bottom-left is 8.
-        Dim Sixe = Radius + 5
-        oGraphicPath.AddArc(New Rectangle(Control.Width - Sixe, Control.Height - Sixe, _
-            Sixe, Sixe), 0, 90)
-        oGraphicPath.AddLine(Control.Width - Sixe, Control.Height, Sixe, _
+        Dim CornerSize = Radius + 5
+        oGraphicPath.AddArc(New Rectangle(Control.Width - CornerSize, Control.Height - CornerSize, _
+            CornerSize, CornerSize), 0, 90)
+        oGraphicPath.AddLine(Control.Width - CornerSize, Control.Height, CornerSize, _
             Control.Height)
-        Sixe = Radius + 3
-        oGraphicPath.AddArc(New Rectangle(0, Control.Height - Sixe, Sixe, Sixe), 90, 90)
+        CornerSize = Radius + 3
+        oGraphicPath.AddArc(New Rectangle(0, Control.Height - CornerSize, CornerSize, CornerSize), 90, 90)
         oGraphicPath.CloseFigure()
         Control.Region = New Region(oGraphicPath)
     End Sub
