@@ -401,193 +401,193 @@ Public Structure S_Local_INI
 
       ' Each write stops the whole save at the first key whose write fails, so later keys are not
       ' written.
-      If Not wir(srOUT, strKey_MeHeight, MeHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_MeLeft, MeLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_MeTop, MeTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_MeWidth, MeWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_MeHeight, MeHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_MeLeft, MeLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_MeTop, MeTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_MeWidth, MeWidth.ToString()) Then Exit Sub
       ' Enum fields are written as integers through CInt and are turned back into the enum when
       ' read.
-      If Not wir(srOUT, strKey_MeWindowstate, CInt(MeWindowstate).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_MeWindowstate, CInt(MeWindowstate).ToString()) Then Exit Sub
       ' Boolean.ToString writes "True" or "False", which Convert.ToBoolean in ReadINI accepts.
-      If Not wir(srOUT, strKey_HiliteOutgoNumbersOnly, HiliteOutgoNumbersOnly.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ColorProjectionColumns, ColorProjectionColumns.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ShowBackupNagScreen, ShowBackupNagScreen.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_HideSMWhenNoSetAsideScheduled, HideSMWhenNoSetAsideScheduled.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_HideBillsWhenNoPaymentDue, HideBillsWhenNoPaymentDue.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_HideCCWhenNoPaymentDue, HideCCWhenNoPaymentDue.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_StartAtBottom, StartAtBottom.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_StaticProjection, StaticProjection.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_HiliteOutgoNumbersOnly, HiliteOutgoNumbersOnly.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ColorProjectionColumns, ColorProjectionColumns.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ShowBackupNagScreen, ShowBackupNagScreen.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_HideSMWhenNoSetAsideScheduled, HideSMWhenNoSetAsideScheduled.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_HideBillsWhenNoPaymentDue, HideBillsWhenNoPaymentDue.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_HideCCWhenNoPaymentDue, HideCCWhenNoPaymentDue.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_StartAtBottom, StartAtBottom.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_StaticProjection, StaticProjection.ToString()) Then Exit Sub
       ' String fields are written as they are. A field that is Nothing is joined as an empty
       ' string, giving "StPjDate=", which ReadINI reads back as String.Empty. A value containing a
       ' line break would be split across two lines and would not read back as one value.
-      If Not wir(srOUT, strKey_StaticProjectionDate, StaticProjectionDate) Then Exit Sub
-      If Not wir(srOUT, strKey_ProjectionExportCSVPath, ProjectionExportCSVPath) Then Exit Sub
-      If Not wir(srOUT, strKey_ProjectionExportTSVPath, ProjectionExportTSVPath) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_StaticProjectionDate, StaticProjectionDate) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ProjectionExportCSVPath, ProjectionExportCSVPath) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ProjectionExportTSVPath, ProjectionExportTSVPath) Then Exit Sub
 
 
-      If Not wir(srOUT, strKey_PlanExportCSVPath, PlanExportCSVPath) Then Exit Sub
-      If Not wir(srOUT, strKey_PlanExportTSVPath, PlanExportTSVPath) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PlanExportCSVPath, PlanExportCSVPath) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PlanExportTSVPath, PlanExportTSVPath) Then Exit Sub
 
-      If Not wir(srOUT, strKey_SnowballExportCSVPath, SnowballExportCSVPath) Then Exit Sub
-      If Not wir(srOUT, strKey_SnowballExportTSVPath, SnowballExportTSVPath) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_SnowballExportCSVPath, SnowballExportCSVPath) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_SnowballExportTSVPath, SnowballExportTSVPath) Then Exit Sub
 
-      If Not wir(srOUT, strKey_LastDateDataSetOpened, LastDateDataSetOpened) Then Exit Sub
-      If Not wir(srOUT, strKey_ShowRowTotals, ShowRowTotals.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_SpendingMoneyName, SpendingMoneyName) Then Exit Sub
-      If Not wir(srOUT, strKey_SubtotalAllOnExit, SubtotalAllOnExit.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ShownPanel, CInt(ShownPanel).ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_OldInfoLastDeleteDate, OldInfoLastDeleteDate) Then Exit Sub
-      If Not wir(srOUT, strKey_ShowAutoDeposit, ShowAutoDeposit.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ShowDepositReminder, ShowDepositReminder.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ShowAdjustReminder, ShowAdjustReminder.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_LinkOption, CInt(LinkOption).ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_EmailOption, CInt(EmailOption).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_LastDateDataSetOpened, LastDateDataSetOpened) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ShowRowTotals, ShowRowTotals.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_SpendingMoneyName, SpendingMoneyName) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_SubtotalAllOnExit, SubtotalAllOnExit.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ShownPanel, CInt(ShownPanel).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_OldInfoLastDeleteDate, OldInfoLastDeleteDate) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ShowAutoDeposit, ShowAutoDeposit.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ShowDepositReminder, ShowDepositReminder.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ShowAdjustReminder, ShowAdjustReminder.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_LinkOption, CInt(LinkOption).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_EmailOption, CInt(EmailOption).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_CrCReconHeight, CrCReconHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CrCReconLeft, CrCReconLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CrCReconTop, CrCReconTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CrCReconWidth, CrCReconWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CrCReconWindowState, CInt(CrCReconWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CrCReconHeight, CrCReconHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CrCReconLeft, CrCReconLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CrCReconTop, CrCReconTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CrCReconWidth, CrCReconWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CrCReconWindowState, CInt(CrCReconWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_chtNWHeight, chtNWHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_chtNWLeft, chtNWLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_chtNWTop, chtNWTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_chtNWWidth, chtNWWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_chtNWWindowState, CInt(chtNWWindowState).ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_chtNWChartTitle, chtNWChartTitle) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_chtNWHeight, chtNWHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_chtNWLeft, chtNWLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_chtNWTop, chtNWTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_chtNWWidth, chtNWWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_chtNWWindowState, CInt(chtNWWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_chtNWChartTitle, chtNWChartTitle) Then Exit Sub
 
-      If Not wir(srOUT, strKey_chtSMHeight, chtSMHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_chtSMLeft, chtSMLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_chtSMTop, chtSMTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_chtSMWidth, chtSMWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_chtSMWindowState, CInt(chtSMWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_chtSMHeight, chtSMHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_chtSMLeft, chtSMLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_chtSMTop, chtSMTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_chtSMWidth, chtSMWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_chtSMWindowState, CInt(chtSMWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_CICushBalHeight, CICushBalHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CICushBalLeft, CICushBalLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CICushBalTop, CICushBalTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CICushBalWidth, CICushBalWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CICushBalWindowState, CInt(CICushBalWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CICushBalHeight, CICushBalHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CICushBalLeft, CICushBalLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CICushBalTop, CICushBalTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CICushBalWidth, CICushBalWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CICushBalWindowState, CInt(CICushBalWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_ChIvOHeight, ChIvOHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChIvOLeft, ChIvOLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChIvOTop, ChIvOTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChIvOWidth, ChIvOWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChIvOWindowState, CInt(ChIvOWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChIvOHeight, ChIvOHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChIvOLeft, ChIvOLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChIvOTop, ChIvOTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChIvOWidth, ChIvOWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChIvOWindowState, CInt(ChIvOWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_ChIncHeight, ChIncHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChIncLeft, ChIncLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChIncTop, ChIncTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChIncWidth, ChIncWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChIncWindowState, CInt(ChIncWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChIncHeight, ChIncHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChIncLeft, ChIncLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChIncTop, ChIncTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChIncWidth, ChIncWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChIncWindowState, CInt(ChIncWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_ChBLHeight, ChBLHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChBLLeft, ChBLLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChBLTop, ChBLTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChBLWidth, ChBLWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChBLWindowState, CInt(ChBLWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChBLHeight, ChBLHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChBLLeft, ChBLLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChBLTop, ChBLTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChBLWidth, ChBLWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChBLWindowState, CInt(ChBLWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_MsgBoxHeight, MsgBoxHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_MsgBoxLeft, MsgBoxLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_MsgBoxTop, MsgBoxTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_MsgBoxWidth, MsgBoxWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_MsgBoxWindowState, CInt(MsgBoxWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_MsgBoxHeight, MsgBoxHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_MsgBoxLeft, MsgBoxLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_MsgBoxTop, MsgBoxTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_MsgBoxWidth, MsgBoxWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_MsgBoxWindowState, CInt(MsgBoxWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_PDFHeight, PDFHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_PDFLeft, PDFLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_PDFTop, PDFTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_PDFWidth, PDFWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_PDFWindowState, CInt(PDFWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PDFHeight, PDFHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PDFLeft, PDFLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PDFTop, PDFTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PDFWidth, PDFWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PDFWindowState, CInt(PDFWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_ChOGoHeight, ChOGoHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChOGoLeft, ChOGoLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChOGoTop, ChOGoTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChOGoWidth, ChOGoWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ChOGoWindowState, CInt(ChOGoWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChOGoHeight, ChOGoHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChOGoLeft, ChOGoLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChOGoTop, ChOGoTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChOGoWidth, ChOGoWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ChOGoWindowState, CInt(ChOGoWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_SnoSchdHeight, SnoSchdHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_SnoSchdLeft, SnoSchdLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_SnoSchdTop, SnoSchdTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_SnoSchdWidth, SnoSchdWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_SnoSchdWindowState, CInt(SnoSchdWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_SnoSchdHeight, SnoSchdHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_SnoSchdLeft, SnoSchdLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_SnoSchdTop, SnoSchdTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_SnoSchdWidth, SnoSchdWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_SnoSchdWindowState, CInt(SnoSchdWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_RefCalHeight, RefCalHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_RefCalLeft, RefCalLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_RefCalTop, RefCalTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_RefCalWidth, RefCalWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_RefCalWindowState, CInt(RefCalWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_RefCalHeight, RefCalHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_RefCalLeft, RefCalLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_RefCalTop, RefCalTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_RefCalWidth, RefCalWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_RefCalWindowState, CInt(RefCalWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_CalendarColumns, CalendarColumns.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CalendarRows, CalendarRows.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CalendarColumns, CalendarColumns.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CalendarRows, CalendarRows.ToString()) Then Exit Sub
 
       ' Convert.ToInt32 writes the DayOfWeek number, for example "FrstClmn=6" for Saturday.
-      If Not wir(srOUT, strKey_FirstColumn, Convert.ToInt32(FirstColumn).ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ShowTodaysDate, ShowTodaysDate.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ShowWeekNbrs, ShowWeekNbrs.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_FirstColumn, Convert.ToInt32(FirstColumn).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ShowTodaysDate, ShowTodaysDate.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ShowWeekNbrs, ShowWeekNbrs.ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_DescriptionColWidth, DescriptionColWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ProjectionMonths, ProjectionMonths.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ShowGroups, ShowGroups.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ShowZeros, ShowZeros.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ShowGridlines, ShowGridlines.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ShowPaymentCategories, ShowPaymentCategories.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_ColumnAdjustment, ColumnAdjustment.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_SubtotalIncome, SubtotalIncome.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_SubtotalBills, SubtotalBills.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_SubtotalCreditCards, SubtotalCreditCards.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_SubtotalSpecialFocus, SubtotalSpecialFocus.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_SubtotalSavings, SubtotalSavings.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_DescriptionColWidth, DescriptionColWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ProjectionMonths, ProjectionMonths.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ShowGroups, ShowGroups.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ShowZeros, ShowZeros.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ShowGridlines, ShowGridlines.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ShowPaymentCategories, ShowPaymentCategories.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_ColumnAdjustment, ColumnAdjustment.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_SubtotalIncome, SubtotalIncome.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_SubtotalBills, SubtotalBills.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_SubtotalCreditCards, SubtotalCreditCards.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_SubtotalSpecialFocus, SubtotalSpecialFocus.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_SubtotalSavings, SubtotalSavings.ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_CCTransLeft, CCTransLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CCTransTop, CCTransTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CCCrdInfLeft, CCCrdInfLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CCCrdInfTop, CCCrdInfTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CCTransLeft, CCTransLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CCTransTop, CCTransTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CCCrdInfLeft, CCCrdInfLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CCCrdInfTop, CCCrdInfTop.ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_PayBillsHeight, PayBillsHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_PayBillsLeft, PayBillsLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_PayBillsTop, PayBillsTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_PayBillsWidth, PayBillsWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_PayBillsWindowState, CInt(PayBillsWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PayBillsHeight, PayBillsHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PayBillsLeft, PayBillsLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PayBillsTop, PayBillsTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PayBillsWidth, PayBillsWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PayBillsWindowState, CInt(PayBillsWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_PBHistHeight, PBHistHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_PBHistLeft, PBHistLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_PBHistTop, PBHistTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_PBHistWidth, PBHistWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_PBHistWindowState, CInt(PBHistWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PBHistHeight, PBHistHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PBHistLeft, PBHistLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PBHistTop, PBHistTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PBHistWidth, PBHistWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PBHistWindowState, CInt(PBHistWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_BalChkHeight, BalChkHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_BalChkLeft, BalChkLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_BalChkTop, BalChkTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_BalChkWidth, BalChkWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_BalChkWindowState, CInt(BalChkWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_BalChkHeight, BalChkHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_BalChkLeft, BalChkLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_BalChkTop, BalChkTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_BalChkWidth, BalChkWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_BalChkWindowState, CInt(BalChkWindowState).ToString()) Then Exit Sub
 
 
-      If Not wir(srOUT, strKey_LedgersHeight, LedgersHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_LedgersLeft, LedgersLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_LedgersTop, LedgersTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_LedgersWidth, LedgersWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_LedgersWindowState, CInt(LedgersWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_LedgersHeight, LedgersHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_LedgersLeft, LedgersLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_LedgersTop, LedgersTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_LedgersWidth, LedgersWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_LedgersWindowState, CInt(LedgersWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_CCActHeight, CCActHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CCActLeft, CCActLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CCActTop, CCActTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CCActWidth, CCActWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_CCActWindowState, CInt(CCActWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CCActHeight, CCActHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CCActLeft, CCActLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CCActTop, CCActTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CCActWidth, CCActWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_CCActWindowState, CInt(CCActWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_PrintFontSize, PrintFontSize.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_PrintColumnSpacing, PrintColumnSpacing.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_PrintCenterHeading, PrintCenterHeading.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PrintFontSize, PrintFontSize.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PrintColumnSpacing, PrintColumnSpacing.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_PrintCenterHeading, PrintCenterHeading.ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_LnAmortHeight, LnAmortHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_LnAmortLeft, LnAmortLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_LnAmortTop, LnAmortTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_LnAmortWidth, LnAmortWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_LnAmortWindowState, CInt(LnAmortWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_LnAmortHeight, LnAmortHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_LnAmortLeft, LnAmortLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_LnAmortTop, LnAmortTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_LnAmortWidth, LnAmortWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_LnAmortWindowState, CInt(LnAmortWindowState).ToString()) Then Exit Sub
 
-      If Not wir(srOUT, strKey_HistPymtHeight, HistPymtHeight.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_HistPymtLeft, HistPymtLeft.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_HistPymtTop, HistPymtTop.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_HistPymtWidth, HistPymtWidth.ToString()) Then Exit Sub
-      If Not wir(srOUT, strKey_HistPymtWindowState, CInt(HistPymtWindowState).ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_HistPymtHeight, HistPymtHeight.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_HistPymtLeft, HistPymtLeft.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_HistPymtTop, HistPymtTop.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_HistPymtWidth, HistPymtWidth.ToString()) Then Exit Sub
+      If Not WriteINILine(srOUT, strKey_HistPymtWindowState, CInt(HistPymtWindowState).ToString()) Then Exit Sub
 
       ' The last step of INI-WRITING... Write finally INI-FIle
       srOUT.Close()
@@ -598,19 +598,19 @@ Public Structure S_Local_INI
    ''' Writes one "key=value" line. Returns False instead of throwing when the stream write fails,
    ''' and leaves it to the caller to stop.
    ''' </summary>
-   Private Function wir(ByVal SR As System.IO.StreamWriter,
+   Private Function WriteINILine(ByVal SR As System.IO.StreamWriter,
                         ByVal INI_Key As String,
                         ByVal INI_Value As String) As Boolean
-      'wir ( write Information to INI-File )==================================================
+      'WriteINILine ( write Information to INI-File )==================================================
       Try
          ' The key and value are joined with strEQ and no spaces. For example, key MeHeight with
          ' value 600 becomes the line "MeHeight=600".
          SR.WriteLine(INI_Key & strEQ & INI_Value)
-         wir = True
+         WriteINILine = True
       Catch exc As Exception
          ' Any exception from the write is swallowed here; the only sign of a failure is the False
          ' result.
-         wir = False
+         WriteINILine = False
       End Try
 
    End Function
