@@ -69,9 +69,9 @@ Public Class C_Ledgers_Transactions
         Dim lsDate As String = loDM.ConvertToSortDate(Since)
         loDM = Nothing
 
-        Dim lcLrgs As List(Of C_Ledgers_Transaction) = moLedgerTransactions.FindAll(
+        Dim loTransactions As List(Of C_Ledgers_Transaction) = moLedgerTransactions.FindAll(
             Function(x) x.TransactionSortDate >= lsDate)
-        liRtn = lcLrgs.FindAll(Function(x) x.OutgoCategoryKey = "X").Count
+        liRtn = loTransactions.FindAll(Function(x) x.OutgoCategoryKey = "X").Count
 
         Return liRtn
     End Function

@@ -143,7 +143,7 @@ Public Class F_Chart_Income_vs
             .Legends(0).BackColor = Color.Transparent
             ' Reversed order puts the later series, outgo, first in the legend.
             .Legends(0).LegendItemOrder = LegendItemOrder.ReversedSeriesOrder
-            Dim lsZcaption As New C_StringBuilder
+            Dim loSb As New C_StringBuilder
             With .ChartAreas(0).AxisX
                 .Interval = 1
                 .LineColor = Color.Black
@@ -154,14 +154,14 @@ Public Class F_Chart_Income_vs
             With .ChartAreas(0).AxisY
                 .LineColor = Color.Black
                 .LineWidth = 1
-                With lsZcaption
+                With loSb
                     .Clear()
                     .AppendString(mtYCaption)
                     .AppendString(ControlChars.NewLine)
                     .AppendString("for income expected after ")
                     .AppendString(Now.ToShortDateString)
                 End With
-                .Title = lsZcaption.FullText
+                .Title = loSb.FullText
                 .MajorGrid.LineWidth = 1
                 .MajorGrid.LineColor = Color.Black
             End With

@@ -414,7 +414,7 @@ Public Class F_Consolidate_Money
         '   Event:		Get the current text in the contols that use or add to AutoCompleteCustomSource collections
         '   Revised:	26 Feb 2020
         ' ==========================================================================================
-        Dim oAXx As New C_Arrays
+        Dim oArrays As New C_Arrays
 
         Dim sMemo As String = txtMemo.Text.Trim
         If sMemo.Length > 0 Then
@@ -422,7 +422,7 @@ Public Class F_Consolidate_Money
             ' once and kept in mtNewMemos until the form closes.
             If moMEMO_COLL.DupMemo(sMemo) = False Then
                 moMEMO.Add(sMemo)
-                oAXx.AddStringToArray(mtNewMemos, sMemo)
+                oArrays.AddStringToArray(mtNewMemos, sMemo)
             End If
         End If
     End Sub

@@ -10,7 +10,7 @@ Partial Public Class F_Income
     ''' </summary>
     Private meMode As M_Enums.EventMode = M_Enums.EventMode.NewEvent
 
-    Private ie As New C_Income_Editor
+    Private moIncomeEditor As New C_Income_Editor
 
     Private mtIncomeKey As String = String.Empty 'used as original name if renaming, new name if saving.
     Private mtNewIncomeKey As String = String.Empty 'used to hold new name for renaming event.

@@ -145,7 +145,7 @@ Partial Public Class F_Income
         'Pay period.
         If rdoSalary.Checked Then
             ' On failure lbOK is still False, so the jump returns False without saving.
-            If ie.NormalAmountOK(txtNormalSalaryAmount,
+            If moIncomeEditor.NormalAmountOK(txtNormalSalaryAmount,
                                  lcIncomeAmount) Then
             Else
                 GoTo FunctionExit
@@ -154,7 +154,7 @@ Partial Public Class F_Income
             loIncome.TypeOfIncome = M_Enums.IncomeType.Paycheck
 
         Else
-            If ie.HourlyAmountOK(txtNetHourlyRate,
+            If moIncomeEditor.HourlyAmountOK(txtNetHourlyRate,
                                  lcIncomeAmount) Then
 
             Else

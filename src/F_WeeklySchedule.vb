@@ -321,17 +321,17 @@ Public Class F_WeeklySchedule
                 loWS = loWSs.Item(miScheduleIndex)
             End If
             With loWS
-                Dim lokhrsList As New List(Of C_Weeks_Hours)
+                Dim lowkhrsList As New List(Of C_Weeks_Hours)
                 For liIndx As Integer = 0 To moRegularHours.Count - 1
-                    Dim lokhrs As New C_Weeks_Hours
+                    Dim lowkhrs As New C_Weeks_Hours
                     ' Hidden unpaid-holiday days are saved with 0 regular hours.
-                    lokhrs.RegularHours = moRegularHours(liIndx).Value
-                    lokhrs.OvertimeHours = moOvertimeHours(liIndx).Value
-                    lokhrs.OvertimeMultiplier = moOvertimeMultipliers(liIndx).Value
-                    lokhrsList.Add(lokhrs)
-                    lokhrs = Nothing
+                    lowkhrs.RegularHours = moRegularHours(liIndx).Value
+                    lowkhrs.OvertimeHours = moOvertimeHours(liIndx).Value
+                    lowkhrs.OvertimeMultiplier = moOvertimeMultipliers(liIndx).Value
+                    lowkhrsList.Add(lowkhrs)
+                    lowkhrs = Nothing
                 Next
-                .WeeksHours = lokhrsList
+                .WeeksHours = lowkhrsList
             End With
             If miScheduleIndex <= -1 Then
                 loWSs.Add(loWS)
