@@ -28,15 +28,13 @@ Public Class C_CleanNumericString
 
     Public ReadOnly Property CleanedString() As String
         Get
-            Dim tt As String = mtCleanedString
-            Return tt
+            Return mtCleanedString
         End Get
     End Property
 
     Public ReadOnly Property DecimalPlaces() As Integer
         Get
-            Dim o As Integer = miDecimalPlaces
-            Return o
+            Return miDecimalPlaces
         End Get
     End Property
 

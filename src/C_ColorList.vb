@@ -64,8 +64,7 @@ Public Class C_ColorList
             If miIndex > moColors.Count - 1 Then
                 miIndex = 0
             End If
-            Dim c As Color = moColors(miIndex)
-            Return c
+            Return moColors(miIndex)
         End Get
     End Property
 

@@ -7,8 +7,7 @@ Public Class C_Math
     Public Function RoundSingle(ByVal Value As Single, ByVal DecimalPlaces As Integer) As Single
         ' Rounding is done in Decimal, and midpoints go away from zero, so 0.125 rounded to 2
         ' places gives 0.13 rather than 0.12.
-        Dim lTemp As Decimal = Math.Round(CDec(Value), DecimalPlaces, MidpointRounding.AwayFromZero)
-        RoundSingle = lTemp
+        RoundSingle = Math.Round(CDec(Value), DecimalPlaces, MidpointRounding.AwayFromZero)
     End Function
 
     Public Function PercentValue(ByVal Numerator As Decimal, ByVal Denominator As Decimal, _

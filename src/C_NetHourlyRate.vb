@@ -59,8 +59,7 @@ Public Class C_NetHourlyRate
                 Return String.Empty
             Else
                 Dim string_methods As New C_StringMethods
-                Dim strHourlyRate As String = string_methods.MoneyFormat(mcNetHourlyRate, False, 2, False)
-                Return strHourlyRate
+                Return string_methods.MoneyFormat(mcNetHourlyRate, False, 2, False)
             End If
         End Get
     End Property

@@ -21,8 +21,7 @@ Public Class C_DateSpan
     'Properties
     Public Property Days() As Integer
         Get
-            Dim iDays As Integer = miDays
-            Return iDays
+            Return miDays
         End Get
         Set(value As Integer)
             miDays = value
@@ -69,8 +68,7 @@ Public Class C_DateSpan
     End Property
     Public Property Weeks() As Integer
         Get
-            Dim iWeeks As Integer = miWeeks
-            Return iWeeks
+            Return miWeeks
         End Get
         Set(value As Integer)
             miWeeks = value
