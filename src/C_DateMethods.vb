@@ -25,9 +25,9 @@ Public Class C_DateMethods
     Public Function CalculateSpan(ByVal StartDate As Date, ByVal EndDate As Date) As C_DateSpan
     Dim DateSpan As New C_DateSpan
     Dim stDate1 As New C_Date(StartDate)
-    Dim SortDate1 As String = CStr(stDate1.SortDateString)
+    Dim SortDate1 As String = stDate1.SortDateString
     Dim stDate2 As New C_Date(EndDate)
-    Dim SortDate2 As String = CStr(stDate2.SortDateString)
+    Dim SortDate2 As String = stDate2.SortDateString
     If SortDate1 > SortDate2 Then
         ' Only SpanError is set; every count keeps its default.
         DateSpan.SpanError = "Start date is after the end date"

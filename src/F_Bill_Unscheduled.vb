@@ -417,7 +417,7 @@ Public Class F_Bill_Unscheduled
         oBill.Name = Me.txtName.Text
         oBill.OutgoCategoryKey = oCB.ComboboxItemTagAsString(Me.cmbCategories)
         oBill.Contact = mtContactKey
-        oBill.HowIsPaid = CType(eHowPaid, M_Enums.HowPaid)
+        oBill.HowIsPaid = eHowPaid
         If eHowPaid = M_Enums.HowPaid.CreditCard Then
             If cmbCreditCards.SelectedIndex > -1 Then
                 oBill.CreditCardKey = oCB.ComboboxItemTagAsString(Me.cmbCreditCards)

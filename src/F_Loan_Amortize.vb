@@ -87,17 +87,17 @@ Public Class F_Loan_Amortize
                 ' We have new INI settings, so center the window
                 Call CenterToScreen()
             Else
-                Height = CInt(.LnAmortHeight)
-                Width = CInt(.LnAmortWidth)
+                Height = .LnAmortHeight
+                Width = .LnAmortWidth
 
                 ' A saved negative position centers the window instead of placing it there.
                 If .LnAmortTop < 0 OrElse .LnAmortLeft < 0 Then
                     WindowState = FormWindowState.Normal
                     Call CenterToScreen()
                 Else
-                    Top = CInt(.LnAmortTop)
-                    Left = CInt(.LnAmortLeft)
-                    WindowState = CType(.LnAmortWindowState, FormWindowState)
+                    Top = .LnAmortTop
+                    Left = .LnAmortLeft
+                    WindowState = .LnAmortWindowState
                 End If
             End If
         End With
@@ -367,9 +367,9 @@ Public Class F_Loan_Amortize
             .SubItems.Add(" ")
             ' The dashes match the length of each total string so the underline lines up in the
             ' monospaced Courier New list.
-            .SubItems.Add(New String("-"c, CInt(tRunningTotalPayment.Length)))
-            .SubItems.Add(New String("-"c, CInt(tRunningTotalPrincipal.Length)))
-            .SubItems.Add(New String("-"c, CInt(tRunningTotalInterest.Length)))
+            .SubItems.Add(New String("-"c, tRunningTotalPayment.Length))
+            .SubItems.Add(New String("-"c, tRunningTotalPrincipal.Length))
+            .SubItems.Add(New String("-"c, tRunningTotalInterest.Length))
             .SubItems.Add(" ")
         End With
 

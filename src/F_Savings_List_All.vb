@@ -232,7 +232,7 @@ Public Class F_Savings_List_All
 
             loLvi = New ListViewItem
             loSubItems = loLvi.SubItems
-            lnColWidth = lvwSavings.Columns.Count - CInt(1)
+            lnColWidth = lvwSavings.Columns.Count - 1
 
             ' The designer sets Sorting to Ascending, so the savings rows are placed by name as
             ' they are added. Turning sorting off here lets the total row stay at the bottom
