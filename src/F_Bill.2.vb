@@ -45,7 +45,7 @@ Partial Public Class F_Bill
             .PopulateYearlyTab(cmbYearlyDayInMonth, cmbYearlyWorkdayInMonth, cmbYearlyWeekInTheMonth, cmbYearlyDayOfWeek, cmbYearlyMonth)
         End With
         ' Default weekend handling. In edit mode DisplayBill runs afterwards and can overwrite it.
-        cmbOccursOnWeekend.SelectedIndex = 2
+        cmbOccursOnWeekend.SelectedIndex = M_Enums.OnWeekendAction.WorkdayAfter
 
         ' Runs before DisplayBill and the mode setup, so any group they show is already in its
         ' final position.

@@ -306,7 +306,7 @@ Partial Public Class F_Bill
         cmbCategories.SelectedIndex = 0
 
         ' how bill paid
-        cmbHowPaid.SelectedIndex = 1
+        cmbHowPaid.SelectedIndex = M_Enums.HowPaid.Online
         ClearCreditCard()
 
         ' pattern checkbox
@@ -395,7 +395,7 @@ Partial Public Class F_Bill
         ChangeCheckState(clbHolidays, CheckState.Unchecked)
 
         ' occurs on
-        cmbOccursOnWeekend.SelectedIndex = 2
+        cmbOccursOnWeekend.SelectedIndex = M_Enums.OnWeekendAction.WorkdayAfter
 
         ' active checkbox
         chkActive.Checked = True

@@ -72,7 +72,7 @@ Public Class F_Credit_Card
         CPPT.PopulateNthDayCombobox(cmbDayNormallyDue)
         CPPT.PopulateNthDayCombobox(cmbDayNormallyClosed)
         CPPT.PopulateHolidays(clbHolidays)
-        cmbOccursOnWeekend.SelectedIndex = 0
+        cmbOccursOnWeekend.SelectedIndex = OnWeekendAction.ThatDay
         ' Show passwords or hide them
         If GlobalINIValues.ShowPasswords Then
             ShowPassword()
@@ -110,9 +110,9 @@ Public Class F_Credit_Card
                 txtCardName.Text = String.Empty
                 cmbDayNormallyClosed.SelectedIndex = 0
                 cmbDayNormallyDue.SelectedIndex = 0
-                cmbHowPaid.SelectedIndex = 1
+                cmbHowPaid.SelectedIndex = HowPaid.Online
                 chkPostsRefunds.Checked = True
-                cmbOccursOnWeekend.SelectedIndex = 0
+                cmbOccursOnWeekend.SelectedIndex = OnWeekendAction.ThatDay
                 ChangeCheckState(CheckState.Unchecked)
                 lvwCards.Items.Clear()
                 txtCompanyName.Text = String.Empty

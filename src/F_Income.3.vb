@@ -79,7 +79,7 @@ Partial Public Class F_Income
                                Me.cmbYearlyMonth)
 
         '--- Make the second weekend option the default.
-        Me.cmbOccursOnWeekend.SelectedIndex = 1
+        Me.cmbOccursOnWeekend.SelectedIndex = M_Enums.OnWeekendAction.WorkdayBefore
 
         '--- The layout for the sections that overlay each other will be the same.
         Me.AlignGroupBoxes()

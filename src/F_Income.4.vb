@@ -474,7 +474,7 @@ Partial Public Class F_Income
         rdoCalendar.Checked = True
 
         '- PAYDAY ONLY
-        cmbOccursOnWeekend.SelectedIndex = 1
+        cmbOccursOnWeekend.SelectedIndex = M_Enums.OnWeekendAction.WorkdayBefore
 
         '- CHKSHOWN
         chkShown.Checked = True

@@ -83,7 +83,7 @@ Public Class F_Savings
             Case M_Enums.EventMode.NewEvent
                 Me.Text = "New " & Me.Text
                 ' New items start on the first funded-on entry.
-                cmbFundedOn.SelectedIndex = 0
+                cmbFundedOn.SelectedIndex = M_Enums.FundedOn.First
                 dtpStartDate.Value = moPaymentsStartDate.BaseDate
             Case M_Enums.EventMode.EditEvent
                 Me.Text = "Edit " & Me.Text

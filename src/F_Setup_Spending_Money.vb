@@ -310,7 +310,7 @@ Public Class F_Setup_Spending_Money
             Next lo_Change
         Else
             ' Create default
-            Me.cmbSetAsideOn.SelectedIndex = 0
+            Me.cmbSetAsideOn.SelectedIndex = FundedOn.First
             Me.cmbPayWeekday.SelectedIndex = 0
         End If
 

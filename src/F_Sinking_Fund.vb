@@ -63,7 +63,7 @@ Public Class F_Sinking_Fund
             Case EventMode.NewEvent
                 Me.Text = "New " & Me.Text
                 ' In edit mode DisplaySpecialFocus replaces these defaults with the stored values.
-                cmbFundedOn.SelectedIndex = 0
+                cmbFundedOn.SelectedIndex = FundedOn.First
             Case EventMode.EditEvent
                 Me.Text = "Edit " & Me.Text
                 Me.DisplaySpecialFocus()
