@@ -53,10 +53,10 @@ Partial Public Class F_MDIMain
         ' Paired with the C_ClearForm created after the dialog closes. Both are made for their
         ' effect on this form.
         Dim grey_me As New C_GreyOutForm(Me)
-        Dim ny As New F_Chart_Income
-        ny.SetDates(moProjectionDates)
+        Dim loChart As New F_Chart_Income
+        loChart.SetDates(moProjectionDates)
         Dim sb As New C_StringBuilder
-        Dim trd As New C_ProjectionColumnsDateRange
+        Dim loDateRange As New C_ProjectionColumnsDateRange
         Select Case ChartType
 
             Case IncomeChart.AllIncomes
@@ -65,33 +65,33 @@ Partial Public Class F_MDIMain
                     .AppendString(vbNewLine)
                     .AppendString("Net Income")
                     .AppendString(vbNewLine)
-                    .AppendString(trd.DateRangeText)
-                    ny.Title = .FullText
+                    .AppendString(loDateRange.DateRangeText)
+                    loChart.Title = .FullText
                 End With
-                For Each foo As ListViewItem In lvwProjection_Projection.Items
-                    If Convert.ToInt32(foo.Group.Name) = EXPECTED_INCOME_NODE Then
-                        If foo.Tag.ToString = strTOTAL_AVAIL_KEY Then
+                For Each loRow As ListViewItem In lvwProjection_Projection.Items
+                    If Convert.ToInt32(loRow.Group.Name) = EXPECTED_INCOME_NODE Then
+                        If loRow.Tag.ToString = strTOTAL_AVAIL_KEY Then
                             ' Exit For, not Continue For. The total-available row ends the income
                             ' section, so nothing after it is charted.
                             Exit For
                         End If
-                        If foo.SubItems(0).Text.Trim.Length > 0 Then
-                            foo.SubItems(0).Text = (foo.SubItems(0).Text)
-                            ny.Income = foo
+                        If loRow.SubItems(0).Text.Trim.Length > 0 Then
+                            loRow.SubItems(0).Text = (loRow.SubItems(0).Text)
+                            loChart.Income = loRow
                         End If
                     End If
                 Next
 
             Case IncomeChart.OneIncome
                 ' Needs a selected row. SelectedItems(0) throws when nothing is selected.
-                Dim boo As ListViewItem = lvwProjection_Projection.SelectedItems(0)
+                Dim loSelectedRow As ListViewItem = lvwProjection_Projection.SelectedItems(0)
                 If bShowRowTotals Then
                     ' The bounds are fixed when the loop starts, so this removes the last subitem
                     ' and then the one before it. With 14 subitems it removes indexes 13 and 12,
                     ' the Row Total and Percent cells that AddRowTotals appended, which leaves
                     ' only date columns for the chart.
-                    For MM As Integer = boo.SubItems.Count - 1 To boo.SubItems.Count - 2 Step -1
-                        boo.SubItems.RemoveAt(MM)
+                    For MM As Integer = loSelectedRow.SubItems.Count - 1 To loSelectedRow.SubItems.Count - 2 Step -1
+                        loSelectedRow.SubItems.RemoveAt(MM)
                     Next
                 End If
                 ShowCurrentPanel(ShownMainPanel.Allowance, String.Empty, String.Empty)
@@ -100,12 +100,12 @@ Partial Public Class F_MDIMain
                     .AppendString(vbNewLine)
                     .AppendString("One Net Income")
                     .AppendString(vbNewLine)
-                    .AppendString(trd.DateRangeText)
-                    ny.Title = .FullText
+                    .AppendString(loDateRange.DateRangeText)
+                    loChart.Title = .FullText
                 End With
-                ny.Income = boo
+                loChart.Income = loSelectedRow
         End Select
-        ny.ShowDialog(Me)
+        loChart.ShowDialog(Me)
         ' mbIgnoreClick is True only while the menu items are re-checked, and it is cleared before
         ' the panel is rebuilt.
         mbIgnoreClick = True
@@ -132,8 +132,8 @@ Partial Public Class F_MDIMain
         SetSubtotal(Subtotal.Income, True, False)
 
         Dim grey_me As New C_GreyOutForm(Me)
-        Dim ny As New F_Chart_Income_vs
-        ny.SetDates(moProjectionDates)
+        Dim loChart As New F_Chart_Income_vs
+        loChart.SetDates(moProjectionDates)
         Dim strType As String = "Net Income vs. "
         Select Case ChartType
 
@@ -143,54 +143,54 @@ Partial Public Class F_MDIMain
             Case IncomeChart.vsExpenses
                 strType &= "Expenses"
         End Select
-        ny.yCaption = strType
-        Dim trd As New C_ProjectionColumnsDateRange
+        loChart.yCaption = strType
+        Dim loDateRange As New C_ProjectionColumnsDateRange
         Dim sb As New C_StringBuilder
         With sb
             .AppendString(gtCurrentDataSetName)
             .AppendString(vbNewLine)
             .AppendString(strType)
             .AppendString(vbNewLine)
-            .AppendString(trd.DateRangeText)
-            ny.Title = .FullText
+            .AppendString(loDateRange.DateRangeText)
+            loChart.Title = .FullText
         End With
         Dim iNumerator As Integer = 0
         Dim eGroup As ProjectionGroup
-        For Each foo As ListViewItem In lvwProjection_Projection.Items
-            eGroup = CType(Convert.ToInt32(foo.Group.Name), ProjectionGroup)
+        For Each loRow As ListViewItem In lvwProjection_Projection.Items
+            eGroup = CType(Convert.ToInt32(loRow.Group.Name), ProjectionGroup)
             If eGroup = ProjectionGroup.ExpectedIncome Then
                 ' Continue For here, unlike the one-income chart, because the outgo rows after the
                 ' total-available row are still needed.
-                If foo.Tag.ToString = strTOTAL_AVAIL_KEY Then
+                If loRow.Tag.ToString = strTOTAL_AVAIL_KEY Then
                     Continue For
                 End If
-                If foo.SubItems(0).Text.Trim.Length > 0 Then
+                If loRow.SubItems(0).Text.Trim.Length > 0 Then
                     iNumerator += 1
                     ' Numbers the incomes 1, 2, 3 in list order by changing the row's own text.
                     ' For example, "Salary" becomes "1 Salary".
-                    foo.SubItems(0).Text = iNumerator & " " & foo.SubItems(0).Text
-                    ny.Income = foo
+                    loRow.SubItems(0).Text = iNumerator & " " & loRow.SubItems(0).Text
+                    loChart.Income = loRow
                 End If
             Else
-                Select Case foo.Tag.ToString
+                Select Case loRow.Tag.ToString
                     Case strSPENDING_MONEY_KEY
-                        ny.Outgo = foo
+                        loChart.Outgo = loRow
                     Case strSUBTOTAL_KEY
                         ' vsOutgo charts every group subtotal. vsExpenses keeps only the credit
                         ' card payment and sinking fund set-aside subtotals. Spending money rows
                         ' count in both charts.
                         Select Case ChartType
                             Case IncomeChart.vsOutgo
-                                ny.Outgo = foo
+                                loChart.Outgo = loRow
                             Case IncomeChart.vsExpenses
                                 If eGroup = ProjectionGroup.CreditCardPayments OrElse eGroup = ProjectionGroup.SinkingFundSetAsides Then
-                                    ny.Outgo = foo
+                                    loChart.Outgo = loRow
                                 End If
                         End Select
                 End Select
             End If
         Next
-        ny.ShowDialog(Me)
+        loChart.ShowDialog(Me)
         mbIgnoreClick = True
 
         With LocalINIValues
@@ -250,14 +250,14 @@ Partial Public Class F_MDIMain
     Private Sub NewCushionBalance(ByVal ProjectionRow As ListViewItem)
         Dim cbIt As New F_Chart_Bottom_Line
         cbIt.SetSubtotals(ProjectionRow, moProjectionDates)
-        Dim trd As New C_ProjectionColumnsDateRange
+        Dim loDateRange As New C_ProjectionColumnsDateRange
         Dim sb As New C_StringBuilder
         With sb
             .AppendString(gtCurrentDataSetName)
             .AppendString(vbNewLine)
             .AppendString("Net Cashflow")
             .AppendString(vbNewLine)
-            .AppendString(trd.DateRangeText)
+            .AppendString(loDateRange.DateRangeText)
             cbIt.Title = .FullText
         End With
         Dim grey_me As New C_GreyOutForm(Me)
@@ -272,7 +272,7 @@ Partial Public Class F_MDIMain
         ' The last argument is 0 here and mcRemainingTotal in RowTotalsPieChart. That is the only
         ' difference in the data the two charts get.
         by.SetSubtotals(mcAvailableTotal, mcSpendingMoneyTotal, mcBillTotal, mcCreditCardTotal, mcSpecialFocusTotal, mcSavingsTotal, 0)
-        Dim trd As New C_ProjectionColumnsDateRange
+        Dim loDateRange As New C_ProjectionColumnsDateRange
         Dim sb As New C_StringBuilder
         With sb
             .AppendString(gtCurrentDataSetName)
@@ -285,7 +285,7 @@ Partial Public Class F_MDIMain
                     .AppendString("Percents")
             End Select
             .AppendString(vbNewLine)
-            .AppendString(trd.DateRangeText)
+            .AppendString(loDateRange.DateRangeText)
             by.Title = .FullText
         End With
         Dim grey_me As New C_GreyOutForm(Me)
@@ -299,7 +299,7 @@ Partial Public Class F_MDIMain
         Dim by As New F_Chart_Outgo()
         by.ChartType = Type
         by.SetSubtotals(mcAvailableTotal, mcSpendingMoneyTotal, mcBillTotal, mcCreditCardTotal, mcSpecialFocusTotal, mcSavingsTotal, mcRemainingTotal)
-        Dim trd As New C_ProjectionColumnsDateRange
+        Dim loDateRange As New C_ProjectionColumnsDateRange
         Dim sb As New C_StringBuilder
         With sb
             .AppendString(gtCurrentDataSetName)
@@ -314,7 +314,7 @@ Partial Public Class F_MDIMain
             .AppendString(vbNewLine)
             .AppendString("With Net Cashflow")
             .AppendString(vbNewLine)
-            .AppendString(trd.DateRangeText)
+            .AppendString(loDateRange.DateRangeText)
             by.Title = .FullText
         End With
         Dim grey_me As New C_GreyOutForm(Me)
@@ -337,7 +337,7 @@ Partial Public Class F_MDIMain
 
         Dim sm As New F_Chart_Spending_Money
         sm.SetSubtotals(lvwProjection_Projection.Items(index), moProjectionDates)
-        Dim trd As New C_ProjectionColumnsDateRange
+        Dim loDateRange As New C_ProjectionColumnsDateRange
         Dim sb As New C_StringBuilder
         With sb
             .AppendString(gtCurrentDataSetName)
@@ -345,7 +345,7 @@ Partial Public Class F_MDIMain
             .AppendString(gtSpendingMoneyName)
             .AppendString(" Set Asides")
             .AppendString(vbNewLine)
-            .AppendString(trd.DateRangeText)
+            .AppendString(loDateRange.DateRangeText)
             sm.Title = .FullText
         End With
         Dim grey_me As New C_GreyOutForm(Me)
@@ -406,19 +406,19 @@ Partial Public Class F_MDIMain
             Dim eGroup As ProjectionGroup = ProjectionGroup.MoneyOnHand
             Dim clsStrings As New C_StringMethods
             Dim clsMath As New C_Math
-            For Each foo As ListViewItem In lvwProjection_Projection.Items
+            For Each loRow As ListViewItem In lvwProjection_Projection.Items
                 ' Both cells are added and coloured before any Continue For. Skipped rows still
                 ' get shaded, blank row-total cells, and every row keeps the same subitem count.
-                foo.SubItems.Add(" ")
-                foo.SubItems(iSubtotal).BackColor = mrRowTotalColor
-                foo.SubItems.Add(" ")
-                foo.SubItems(iPercent).BackColor = mrRowTotalColor
+                loRow.SubItems.Add(" ")
+                loRow.SubItems(iSubtotal).BackColor = mrRowTotalColor
+                loRow.SubItems.Add(" ")
+                loRow.SubItems(iPercent).BackColor = mrRowTotalColor
                 Dim cRowTotal As Decimal = 0
-                Dim tag As String = foo.Tag.ToString
+                Dim tag As String = loRow.Tag.ToString
                 ' A row whose group name is missing or not a number keeps the group of the row
                 ' before it. The first row falls back to MoneyOnHand.
                 Try
-                    eGroup = CType(Convert.ToInt32(foo.Group.Name), ProjectionGroup)
+                    eGroup = CType(Convert.ToInt32(loRow.Group.Name), ProjectionGroup)
                 Catch ex As Exception
 
                 End Try
@@ -426,12 +426,12 @@ Partial Public Class F_MDIMain
                 ' savings rows matched below.
                 If tag.StartsWith(strBILL_CAT) Then Continue For
                 ' Divider rows copy their divider into the Row Total column and get no percent.
-                If foo.SubItems(1).Text = "---------------------" Then
-                    foo.SubItems(iSubtotal).Text = "---------------------"
+                If loRow.SubItems(1).Text = "---------------------" Then
+                    loRow.SubItems(iSubtotal).Text = "---------------------"
                     Continue For
                 End If
-                If foo.SubItems(1).Text = "===========" Then
-                    foo.SubItems(iSubtotal).Text = "==========="
+                If loRow.SubItems(1).Text = "===========" Then
+                    loRow.SubItems(iSubtotal).Text = "==========="
                     Continue For
                 End If
                 Select Case tag
@@ -439,12 +439,12 @@ Partial Public Class F_MDIMain
                         Continue For
                     ' Fixed at 100.0 because rTotalCashFlow is the base of every other percent.
                     Case strTOTAL_AVAIL_KEY
-                        foo.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(rTotalCashFlow, False, 2, False)
-                        foo.SubItems(iPercent).Text = "100.0"
+                        loRow.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(rTotalCashFlow, False, 2, False)
+                        loRow.SubItems(iPercent).Text = "100.0"
                     Case Else
                         ' Blank-label rows are left empty. The exception is grouped view, where an
                         ' Allowance row with a blank label is still totalled.
-                        If foo.SubItems(0).Text.Trim.Length = 0 Then
+                        If loRow.SubItems(0).Text.Trim.Length = 0 Then
                             If mbShowGroups = False Then
                                 Continue For
                             Else
@@ -459,37 +459,37 @@ Partial Public Class F_MDIMain
                         Select Case eGroup
 
                             Case ProjectionGroup.MoneyOnHand
-                                Select Case foo.SubItems(0).Text
+                                Select Case loRow.SubItems(0).Text
                                     ' The cushion adds only its first date column, not a sum
                                     ' across the row. Its row total shows the running cash flow so
                                     ' far.
                                     Case strCUSHION
-                                        rTotalCashFlow += clsStrings.DecimalFromText(foo.SubItems(1).Text)
-                                        foo.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(rTotalCashFlow, False, 2, False)
+                                        rTotalCashFlow += clsStrings.DecimalFromText(loRow.SubItems(1).Text)
+                                        loRow.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(rTotalCashFlow, False, 2, False)
 
                                     Case strLEDGERS
                                         Dim all_ledgers As Decimal = 0
                                         For iCol As Integer = 1 To iSubtotal - 1
-                                            all_ledgers += clsStrings.DecimalFromText(foo.SubItems(iCol).Text)
+                                            all_ledgers += clsStrings.DecimalFromText(loRow.SubItems(iCol).Text)
                                         Next
-                                        foo.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(all_ledgers, False, 2, False)
+                                        loRow.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(all_ledgers, False, 2, False)
                                         rTotalCashFlow += all_ledgers
                                 End Select
 
                             Case ProjectionGroup.ExpectedIncome
                                 Dim row_total As Decimal = 0
                                 For iItem As Integer = 1 To iLastColumn
-                                    row_total += clsStrings.DecimalFromText(foo.SubItems(iItem).Text)
+                                    row_total += clsStrings.DecimalFromText(loRow.SubItems(iItem).Text)
                                 Next
-                                foo.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(row_total, False, 2, False)
+                                loRow.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(row_total, False, 2, False)
                                 rTotalCashFlow += row_total
 
                             Case ProjectionGroup.Allowance, ProjectionGroup.CreditCardPayments, ProjectionGroup.SinkingFundSetAsides, ProjectionGroup.SavingSetAsides
                                 For iItem As Integer = 1 To iLastColumn
-                                    cRowTotal += clsStrings.DecimalFromText(foo.SubItems(iItem).Text)
+                                    cRowTotal += clsStrings.DecimalFromText(loRow.SubItems(iItem).Text)
                                 Next
-                                foo.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(cRowTotal, False, 2, False)
-                                foo.SubItems(iPercent).Text = clsMath.PercentValue(cRowTotal, rTotalCashFlow, 1)
+                                loRow.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(cRowTotal, False, 2, False)
+                                loRow.SubItems(iPercent).Text = clsMath.PercentValue(cRowTotal, rTotalCashFlow, 1)
 
                             Case ProjectionGroup.BillPayments
                                 If tag = strSUBTOTAL_KEY Then
@@ -498,26 +498,26 @@ Partial Public Class F_MDIMain
                                     cRowTotal = mcBillTotal
                                 Else
                                     For iItem As Integer = 1 To iLastColumn
-                                        cRowTotal += clsStrings.DecimalFromText(foo.SubItems(iItem).Text)
+                                        cRowTotal += clsStrings.DecimalFromText(loRow.SubItems(iItem).Text)
                                     Next
                                 End If
-                                foo.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(cRowTotal, False, 2, False)
-                                foo.SubItems(iPercent).Text = clsMath.PercentValue(cRowTotal, rTotalCashFlow, 1)
+                                loRow.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(cRowTotal, False, 2, False)
+                                loRow.SubItems(iPercent).Text = clsMath.PercentValue(cRowTotal, rTotalCashFlow, 1)
 
                             Case ProjectionGroup.TotalOutgo
-                                Select Case foo.SubItems(0).Text
+                                Select Case loRow.SubItems(0).Text
                                     Case strOUTGO
                                         For iItem As Integer = 1 To iLastColumn
-                                            cRowTotal += clsStrings.DecimalFromText(foo.SubItems(iItem).Text)
+                                            cRowTotal += clsStrings.DecimalFromText(loRow.SubItems(iItem).Text)
                                         Next
-                                        foo.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(cRowTotal, False, 2, False)
-                                        foo.SubItems(iPercent).Text = clsMath.PercentValue(cRowTotal, rTotalCashFlow, 1)
+                                        loRow.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(cRowTotal, False, 2, False)
+                                        loRow.SubItems(iPercent).Text = clsMath.PercentValue(cRowTotal, rTotalCashFlow, 1)
                                     Case strNET_CASH_FLOW
                                         ' The net cash flow row total is its last date column, not
                                         ' a sum of the columns.
-                                        cRowTotal = clsStrings.DecimalFromText(foo.SubItems(iSubtotal - 1).Text)
-                                        foo.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(cRowTotal, False, 2, False)
-                                        foo.SubItems(iPercent).Text = clsMath.PercentValue(cRowTotal, rTotalCashFlow, 1)
+                                        cRowTotal = clsStrings.DecimalFromText(loRow.SubItems(iSubtotal - 1).Text)
+                                        loRow.SubItems(iSubtotal).Text = clsStrings.MoneyFormat(cRowTotal, False, 2, False)
+                                        loRow.SubItems(iPercent).Text = clsMath.PercentValue(cRowTotal, rTotalCashFlow, 1)
                                 End Select
                         End Select
                 End Select
