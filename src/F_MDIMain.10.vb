@@ -66,8 +66,8 @@ Partial Public Class F_MDIMain
             bDoBackup = False
         Else
             Dim F As F_BackupReminder
-            Dim oTickler As New C_GreyOutForm(CType(Me, Form))
-            If oTickler.AnError Then
+            Dim oGreyOut As New C_GreyOutForm(CType(Me, Form))
+            If oGreyOut.AnError Then
                 bDoBackup = False
             Else
                 F = New F_BackupReminder
@@ -128,7 +128,7 @@ Partial Public Class F_MDIMain
     Private Sub CloneBill(Name As String, ByRef Key As String)
         Dim oClearForm As C_ClearForm
         With Me
-            Dim oTickler = New C_GreyOutForm(CType(Me, Form))
+            Dim oGreyOut = New C_GreyOutForm(CType(Me, Form))
             oClearForm = New C_ClearForm
             Dim oBills As New C_Bills(gtApp_Bills_Path)
             Dim oBill As C_Bill
@@ -173,7 +173,7 @@ Partial Public Class F_MDIMain
     Private Sub CloneIncome(ByRef Key As String)
         Dim oClearForm As C_ClearForm
         With Me
-            Dim oTickler = New C_GreyOutForm(CType(Me, Form))
+            Dim oGreyOut = New C_GreyOutForm(CType(Me, Form))
             oClearForm = New C_ClearForm
             Dim olIncomes As New C_Incomes(gtApp_Incomes_Path)
             Dim oIncome As C_Income
@@ -213,7 +213,7 @@ Partial Public Class F_MDIMain
     Private Sub ConsolidateMoney()
         Dim F As New F_Consolidate_Money
         F.CallingForm = Me
-        Dim oTickler = New C_GreyOutForm(CType(Me, Form))
+        Dim oGreyOut = New C_GreyOutForm(CType(Me, Form))
         F.ShowDialog(Me)
         ' The ledger summary is refreshed after the dialog closes, whatever the result.
         UpdateLedgerSummary()
@@ -246,7 +246,7 @@ Partial Public Class F_MDIMain
                 Dim oDE As New C_DisplayError("The " & obill.Name & " bill has payments on file and cannot be deleted",
                                       "Delete Bill")
             Else
-                Dim oTickler = New C_GreyOutForm(CType(Me, Form))
+                Dim oGreyOut = New C_GreyOutForm(CType(Me, Form))
                 Dim oClearForm As New C_ClearForm
                 Dim oFormMethods As New C_FormMethods
                 With oStringBuilder
@@ -308,7 +308,7 @@ Partial Public Class F_MDIMain
                     oCards = Nothing
                     Exit Sub
                 End If 'oABCC.AnyBillsArePaidwithCreditCard
-                Dim oTickler = New C_GreyOutForm(CType(Me, Form))
+                Dim oGreyOut = New C_GreyOutForm(CType(Me, Form))
                 Dim oClearForm As New C_ClearForm
                 Dim oFormMethods As New C_FormMethods
                 With oStringBuilder
@@ -337,7 +337,7 @@ Partial Public Class F_MDIMain
     End Sub
 
     Private Sub DeleteIncome(Name As String, Key As String)
-        Dim oTickler = New C_GreyOutForm(CType(Me, Form))
+        Dim oGreyOut = New C_GreyOutForm(CType(Me, Form))
         Dim oClearForm As New C_ClearForm
         Dim oSavings = New C_Savings(gtApp_Savings_Path)
         Dim oStringBuilder As New C_StringBuilder
@@ -400,7 +400,7 @@ Partial Public Class F_MDIMain
                 Dim oDE As New C_DisplayError("The " & osaving.Name & " saving has payments on file and cannot be deleted",
                                       "Delete Saving")
             Else
-                Dim oTickler = New C_GreyOutForm(CType(Me, Form))
+                Dim oGreyOut = New C_GreyOutForm(CType(Me, Form))
                 Dim oClearForm As New C_ClearForm
                 Dim oFormMethods As New C_FormMethods
                 With oStringBuilder
@@ -511,7 +511,7 @@ Partial Public Class F_MDIMain
                 "The " & osinkingfund.Name & " sinking fund has activity on file and cannot be deleted",
                                   "Delete Sinking Fund")
             Else
-                Dim oTickler = New C_GreyOutForm(CType(Me, Form))
+                Dim oGreyOut = New C_GreyOutForm(CType(Me, Form))
                 Dim oClearForm As New C_ClearForm
                 Dim oFormMethods As New C_FormMethods
                 With oStringBuilder
@@ -600,7 +600,7 @@ Partial Public Class F_MDIMain
         F.Mode = M_Enums.EventMode.DisplayOnly
         F.ContactKey = Key
         F.CalculatorLink = True
-        Dim oTickler = New C_GreyOutForm(CType(Me, Form))
+        Dim oGreyOut = New C_GreyOutForm(CType(Me, Form))
         F.ShowDialog(Me)
         ' The calculators page is rebuilt after the contact dialog closes, whatever the user did.
         PopulatePage_Calculators()
@@ -611,7 +611,7 @@ Partial Public Class F_MDIMain
         Dim F As New F_Contact
         F.Mode = M_Enums.EventMode.DisplayOnly
         F.ContactKey = Key
-        Dim oTickler = New C_GreyOutForm(CType(Me, Form))
+        Dim oGreyOut = New C_GreyOutForm(CType(Me, Form))
         F.ShowDialog(Me)
         ' Both the contacts page and the favourite contacts are rebuilt after the dialog closes.
         PopulatePage_Contacts()
@@ -712,7 +712,7 @@ Partial Public Class F_MDIMain
     Private Sub DisplayTransactionRegister()
         Dim F As New F_Transaction_Register
         With Me
-            Dim oTickler = New C_GreyOutForm(CType(Me, Form))
+            Dim oGreyOut = New C_GreyOutForm(CType(Me, Form))
             F.ShowDialog(Me)
             Dim oClearForm As New C_ClearForm(CType(Me, Form))
         End With
@@ -752,7 +752,7 @@ Partial Public Class F_MDIMain
         Application.DoEvents()
         Dim F As New F_Data_Sets
         Dim oCurrentDataSet As C_DataSet
-        Dim oTickle As New C_GreyOutForm(CType(Me, Form))
+        Dim oGreyOut As New C_GreyOutForm(CType(Me, Form))
         If F.ShowDialog = DialogResult.OK Then
             If LocalINIValues.SubtotalAllOnExit AndAlso Not AllGroupsSubtotaled() Then
                 SetSubtotal(Subtotal.CheckAll, True, True)
@@ -801,7 +801,7 @@ Partial Public Class F_MDIMain
     Private Sub EditHolidays()
         Dim F As New F_Holidays
         With Me
-            Dim oTickle As New C_GreyOutForm(CType(Me, Form))
+            Dim oGreyOut As New C_GreyOutForm(CType(Me, Form))
             F.ShowDialog(Me)
             ' The Allowance panel is redrawn only when holidays changed.
             If F.ChangesMade Then
@@ -839,7 +839,7 @@ Partial Public Class F_MDIMain
         oItem = CType(cmbBills_OutgoCategory.SelectedItem, C_ComboboxItemWithTag)
         Dim F As New F_Outgo_Categories
         With Me
-            Dim oTickle As New C_GreyOutForm(CType(Me, Form))
+            Dim oGreyOut As New C_GreyOutForm(CType(Me, Form))
             F.ShowDialog(Me)
             If F.ChangesMade Then
                 ' Panels are redrawn only when the dialog reports changes. Allowance is shown

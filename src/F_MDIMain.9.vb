@@ -52,7 +52,7 @@ Partial Public Class F_MDIMain
 
         ' Paired with the C_ClearForm created after the dialog closes. Both are made for their
         ' effect on this form.
-        Dim grey_me As New C_GreyOutForm(Me)
+        Dim oGreyOut As New C_GreyOutForm(Me)
         Dim loChart As New F_Chart_Income
         loChart.SetDates(moProjectionDates)
         Dim sb As New C_StringBuilder
@@ -120,7 +120,7 @@ Partial Public Class F_MDIMain
         End With
         mbIgnoreClick = False
         ShowCurrentPanel(ShownMainPanel.Allowance, String.Empty, String.Empty)
-        Dim clearme As New C_ClearForm(Me)
+        Dim oClearForm As New C_ClearForm(Me)
     End Sub
 
     Private Sub ManagedNetIncomeVs(ChartType As IncomeChart)
@@ -131,7 +131,7 @@ Partial Public Class F_MDIMain
         SetSubtotal(Subtotal.CheckAll, False, False)
         SetSubtotal(Subtotal.Income, True, False)
 
-        Dim grey_me As New C_GreyOutForm(Me)
+        Dim oGreyOut As New C_GreyOutForm(Me)
         Dim loChart As New F_Chart_Income_vs
         loChart.SetDates(moProjectionDates)
         Dim strType As String = "Net Income vs. "
@@ -203,7 +203,7 @@ Partial Public Class F_MDIMain
         End With
         mbIgnoreClick = False
         ShowCurrentPanel(ShownMainPanel.Allowance, String.Empty, String.Empty)
-        Dim clearme As New C_ClearForm(Me)
+        Dim oClearForm As New C_ClearForm(Me)
     End Sub
 
     Private Sub NetWorth()
@@ -241,8 +241,8 @@ Partial Public Class F_MDIMain
                 p.Title = sb.FullText
                 Dim grey1 As New C_GreyOutForm(Me)
                 p.ShowDialog(Me)
-                Dim clearme As New C_ClearForm(Me)
-                clearme = Nothing
+                Dim oClearForm As New C_ClearForm(Me)
+                oClearForm = Nothing
             End If
         End With
     End Sub
@@ -260,10 +260,10 @@ Partial Public Class F_MDIMain
             .AppendString(loDateRange.DateRangeText)
             cbIt.Title = .FullText
         End With
-        Dim grey_me As New C_GreyOutForm(Me)
+        Dim oGreyOut As New C_GreyOutForm(Me)
         cbIt.ShowDialog(Me)
-        Dim clearme As New C_ClearForm(Me)
-        clearme = Nothing
+        Dim oClearForm As New C_ClearForm(Me)
+        oClearForm = Nothing
     End Sub
 
     Private Sub OutgoPieChart(ByVal Type As ChartValues)
@@ -288,11 +288,11 @@ Partial Public Class F_MDIMain
             .AppendString(loDateRange.DateRangeText)
             by.Title = .FullText
         End With
-        Dim grey_me As New C_GreyOutForm(Me)
+        Dim oGreyOut As New C_GreyOutForm(Me)
         by.ShowDialog(Me)
 
-        Dim clearme As New C_ClearForm(Me)
-        clearme = Nothing
+        Dim oClearForm As New C_ClearForm(Me)
+        oClearForm = Nothing
     End Sub
 
     Private Sub RowTotalsPieChart(ByVal Type As ChartValues)
@@ -317,10 +317,10 @@ Partial Public Class F_MDIMain
             .AppendString(loDateRange.DateRangeText)
             by.Title = .FullText
         End With
-        Dim grey_me As New C_GreyOutForm(Me)
+        Dim oGreyOut As New C_GreyOutForm(Me)
         by.ShowDialog(Me)
-        Dim clearme As New C_ClearForm(Me)
-        clearme = Nothing
+        Dim oClearForm As New C_ClearForm(Me)
+        oClearForm = Nothing
     End Sub
 
     Private Sub SpendingMoney()
@@ -348,10 +348,10 @@ Partial Public Class F_MDIMain
             .AppendString(loDateRange.DateRangeText)
             sm.Title = .FullText
         End With
-        Dim grey_me As New C_GreyOutForm(Me)
+        Dim oGreyOut As New C_GreyOutForm(Me)
         sm.ShowDialog(Me)
-        Dim clearme As New C_ClearForm(Me)
-        clearme = Nothing
+        Dim oClearForm As New C_ClearForm(Me)
+        oClearForm = Nothing
     End Sub
 #End Region
 
@@ -554,9 +554,9 @@ Partial Public Class F_MDIMain
     Private Sub AmortizeCreditCard(ByVal Key As String)
         Dim clsCreditCards As New C_Credit_Cards(gtApp_Credit_Card_Path)
         Dim had_payments As Boolean = clsCreditCards.ItemByKey(Key).Amortized
-        Dim grey_me As New C_GreyOutForm(Me)
+        Dim oGreyOut As New C_GreyOutForm(Me)
 
-        Dim clearme As New C_ClearForm
+        Dim oClearForm As New C_ClearForm
 
         ' Amortizing a card again removes its scheduled payments, so the user must confirm. Cancel
         ' is the default button, and choosing it restores the form before returning.
@@ -564,7 +564,7 @@ Partial Public Class F_MDIMain
 
             Dim msgbox_reply = MessageBox.Show("All scheduled amortization payments will be removed. Continue?", "Amortize Credit Card", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
             If msgbox_reply = Windows.Forms.DialogResult.Cancel Then
-                clearme.ClearIt(Me)
+                oClearForm.ClearIt(Me)
                 Return
             End If
         End If
@@ -579,7 +579,7 @@ Partial Public Class F_MDIMain
             .ShowDialog(Me)
         End With
 
-        clearme.ClearIt(Me)
+        oClearForm.ClearIt(Me)
     End Sub
 
     Private Function AnyGroupSubtotaled() As Boolean
