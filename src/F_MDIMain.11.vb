@@ -342,7 +342,7 @@ Partial Public Class F_MDIMain
                             loClearForm.ClearIt(Me)
 
                         Case strNET_CASH_FLOW
-                            NewCushionBalance(lvwItem)
+                            ShowNetCashFlowChart(lvwItem)
 
                         Case strPLUS_MINUS
                             ' Creating the chart object for the clicked row is the only step taken

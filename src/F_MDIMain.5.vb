@@ -538,25 +538,25 @@ Partial Public Class F_MDIMain
     End Sub
 
     Private Sub mnuProjection_Budget_Charts_Income_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProjection_Budget_Charts_Income.Click
-      ManagedNetIncome(IncomeChart.AllIncomes, "")
+      ShowIncomeChart(IncomeChart.AllIncomes, "")
     End Sub
 
     Private Sub mnuProjection_Budget_Charts_IncomeVsOutgo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProjection_Budget_Charts_IncomeVsOutgo.Click
-      ManagedNetIncomeVs(IncomeChart.vsOutgo)
+      ShowIncomeVsChart(IncomeChart.vsOutgo)
     End Sub
 
     Private Sub mnuProjection_Budget_Charts_IncomeVsExpenses_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProjection_Budget_Charts_IncomeVsExpenses.Click
-      ManagedNetIncomeVs(IncomeChart.vsExpenses)
+      ShowIncomeVsChart(IncomeChart.vsExpenses)
     End Sub
 
     Private Sub mnuProjection_Budget_Charts_SpendingMoney_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProjection_Budget_Charts_SpendingMoney.Click
-      SpendingMoney()
+      ShowSpendingMoneyChart()
     End Sub
 
     Private Sub mnuProjection_Budget_Charts_NetCashFlow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProjection_Budget_Charts_NetCashFlow.Click
       Dim goFoo As New C_ListviewMethods
       Dim miNetCashFlowIndex As Integer = goFoo.FindInTag(lvwProjection_Projection, strNET_CASH_FLOW, True)
-      NewCushionBalance(lvwProjection_Projection.Items(miNetCashFlowIndex))
+      ShowNetCashFlowChart(lvwProjection_Projection.Items(miNetCashFlowIndex))
     End Sub
 
     Private Sub mnuProjection_Budget_Charts_ChgInUnallBal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProjection_Budget_Charts_ChgInUnallBal.Click

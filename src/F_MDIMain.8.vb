@@ -42,7 +42,7 @@ Partial Public Class F_MDIMain
 
         Call lvwProjection_Projection.Focus()
 
-        Call NetWorth()
+        Call ShowNetWorthChart()
 
     End Sub
 

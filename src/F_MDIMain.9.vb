@@ -38,7 +38,7 @@ Partial Public Class F_MDIMain
 #End Region
 
 #Region "Chart events"
-    Private Sub ManagedNetIncome(ChartType As IncomeChart, Optional IncomeKey As String = "")
+    Private Sub ShowIncomeChart(ChartType As IncomeChart, Optional IncomeKey As String = "")
         Const EXPECTED_INCOME_NODE As Integer = 1
         Dim bShowRowTotals As Boolean
         bShowRowTotals = LocalINIValues.ShowRowTotals
@@ -123,7 +123,7 @@ Partial Public Class F_MDIMain
         Dim oClearForm As New C_ClearForm(Me)
     End Sub
 
-    Private Sub ManagedNetIncomeVs(ChartType As IncomeChart)
+    Private Sub ShowIncomeVsChart(ChartType As IncomeChart)
         Dim bShowRowTotals As Boolean
         bShowRowTotals = LocalINIValues.ShowRowTotals
         LocalINIValues.ShowRowTotals = False
@@ -206,7 +206,7 @@ Partial Public Class F_MDIMain
         Dim oClearForm As New C_ClearForm(Me)
     End Sub
 
-    Private Sub NetWorth()
+    Private Sub ShowNetWorthChart()
         Dim strChartTitle As String
         ' An empty saved title falls back to the data set name.
         If LocalINIValues.chtNWChartTitle.Length > 0 Then
@@ -247,7 +247,7 @@ Partial Public Class F_MDIMain
         End With
     End Sub
 
-    Private Sub NewCushionBalance(ByVal ProjectionRow As ListViewItem)
+    Private Sub ShowNetCashFlowChart(ByVal ProjectionRow As ListViewItem)
         Dim cbIt As New F_Chart_Bottom_Line
         cbIt.SetSubtotals(ProjectionRow, moProjectionDates)
         Dim loDateRange As New C_ProjectionColumnsDateRange
@@ -323,7 +323,7 @@ Partial Public Class F_MDIMain
         oClearForm = Nothing
     End Sub
 
-    Private Sub SpendingMoney()
+    Private Sub ShowSpendingMoneyChart()
         Dim lvm As New C_ListviewMethods
         Dim allowance_text As String
         ' In grouped view the row label is the set-aside text alone. Ungrouped, it is prefixed
