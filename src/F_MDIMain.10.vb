@@ -112,9 +112,9 @@ Partial Public Class F_MDIMain
         Try
             ' Only the top-level files are deleted one by one. A file that fails is skipped so the
             ' rest still go.
-            For Each ojffile As FileInfo In oTempDirectory.GetFiles("*.*")
+            For Each loFile As FileInfo In oTempDirectory.GetFiles("*.*")
                 Try
-                    File.Delete(ojffile.FullName)
+                    File.Delete(loFile.FullName)
                 Catch ex As Exception
                 End Try
             Next

@@ -39,7 +39,7 @@ Partial Public Class F_MDIMain
         mcItemsListed = 0.0
         Dim loBill_And_CC_Bal As C_Bill_And_CC_Balances = Nothing
         Dim lcDate_2 As New C_Date
-        Dim ltAusweise As New List(Of String)
+        Dim ltHolidays As New List(Of String)
         Dim StrMng As New C_StringMethods
         Dim loCC As New C_Credit_Cards(M_Members.gtApp_Credit_Card_Path)
         Dim loProjectionPayments As C_Projection_Payments
@@ -51,7 +51,7 @@ Partial Public Class F_MDIMain
                 Dim loProjectionPayments_Holder As New C_Get_Projection_Payments(loBill, moProjectionDates, False)
                 loProjectionPayments = loProjectionPayments_Holder.ProjectionPayments
                 Dim loHols As New C_Get_Holidays(loBill, moProjectionDates)
-                ltAusweise = loHols.ProjectionHolidays
+                ltHolidays = loHols.ProjectionHolidays
                 ' The lead time moves each due date earlier, skipping holidays and falling back to
                 ' the workday before a weekend. This happens before the removal and column steps,
                 ' so both see the shifted date.
@@ -59,7 +59,7 @@ Partial Public Class F_MDIMain
 
                     For Each ThisCC As C_Projection_Payment In loProjectionPayments.Items
                         lcDate_2.BaseDate = ThisCC.PaymentDate
-                        lcDate_2.AddDays(-loCC_In_List.PaymentLeadTime, ltAusweise, M_Enums.OnWeekendAction.WorkdayBefore)
+                        lcDate_2.AddDays(-loCC_In_List.PaymentLeadTime, ltHolidays, M_Enums.OnWeekendAction.WorkdayBefore)
                         ThisCC.PaymentDate = lcDate_2.BaseDate
                     Next
 
@@ -222,7 +222,7 @@ Partial Public Class F_MDIMain
 #Region "Special Focus"
     Private Sub AddProjectionSpecialFocus()
 
-        Dim loSpecialFocusBill As C_Build_Monthly_Pattern = Nothing
+        Dim loFundedOnPattern As C_Build_Monthly_Pattern = Nothing
         Dim loBill As C_Bill = Nothing
         Dim loPayments As List(Of C_Payment)
         Dim loProjectionPayment As C_Projection_Payment
@@ -291,8 +291,8 @@ Partial Public Class F_MDIMain
                 loBill.Name = loSinkingFund.Name
                 loBill.NormalAmount = TheAmount
                 loBill.TypeOfPattern = M_Enums.PatternType.Monthly
-                loSpecialFocusBill = New C_Build_Monthly_Pattern(loSinkingFund.FundedOn)
-                loBill.MonthlyPattern = loSpecialFocusBill.MonthlyPattern
+                loFundedOnPattern = New C_Build_Monthly_Pattern(loSinkingFund.FundedOn)
+                loBill.MonthlyPattern = loFundedOnPattern.MonthlyPattern
                 loBill.LifeSpan = New C_Lifespan(M_Enums.LifespanEnding.StopDate, loSinkingFund.StartDate, 0, loSinkingFund.ReachByDate.AddDays(1))
                 loBill.OnWeekend = M_Enums.OnWeekendAction.ThatDay
                 loBill.Active = True

@@ -51,7 +51,7 @@ Partial Public Class F_MDIMain
     '  files under the user's current profile.
     'The "object key" is the thing passed by ID to the Class that represents the object.
 
-    Dim lCounter As Boolean = False
+    Dim lbFound As Boolean = False
     'moPaymentFilePaths is the list of the Paths to each Payments.yni file
     '  for the current profile
     For Each sPaymentsFilePath As String In moPaymentFilePaths
@@ -59,14 +59,14 @@ Partial Public Class F_MDIMain
       If New C_Payments(sPaymentsFilePath).ItemsByObjectKey(ObjectKey).Count > 0 Then
         'This object is referred to in this file.
         'We only need find the first occurance. Exit the loop
-        lCounter = True
+        lbFound = True
         Exit For
       End If
     Next
 
     ' Stays False when no file holds the key, including when moPaymentFilePaths is empty, so an
     ' empty list reports the object as unreferenced.
-    ObjectInAPaymentsFile = lCounter
+    ObjectInAPaymentsFile = lbFound
 
   End Function
 

@@ -554,8 +554,8 @@ Partial Public Class F_MDIMain
     End Sub
 
     Private Sub mnuProjection_Budget_Charts_NetCashFlow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProjection_Budget_Charts_NetCashFlow.Click
-      Dim goFoo As New C_ListviewMethods
-      Dim miNetCashFlowIndex As Integer = goFoo.FindInTag(lvwProjection_Projection, strNET_CASH_FLOW, True)
+      Dim loLVMethods As New C_ListviewMethods
+      Dim miNetCashFlowIndex As Integer = loLVMethods.FindInTag(lvwProjection_Projection, strNET_CASH_FLOW, True)
       ShowNetCashFlowChart(lvwProjection_Projection.Items(miNetCashFlowIndex))
     End Sub
 
