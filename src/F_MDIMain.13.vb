@@ -927,13 +927,10 @@ Partial Public Class F_MDIMain
 
     Private Function RowTotalsTotal() As Decimal
         ' Adds all the totals in vertically for every month and return the value.
-        Dim lcRowTotals As Decimal
 
         ' Sums the six column totals into one grand total. Example: 200 spending money, 1,500
         ' bills, 300 cards, 100 special focus, 250 savings and 650 remaining give 3,000.
-        lcRowTotals = mcSpendingMoneyTotal + mcBillTotal + mcCreditCardTotal + mcSpecialFocusTotal + mcSavingsTotal + mcRemainingTotal
-
-        Return lcRowTotals
+        Return mcSpendingMoneyTotal + mcBillTotal + mcCreditCardTotal + mcSpecialFocusTotal + mcSavingsTotal + mcRemainingTotal
     End Function
 
 #End Region

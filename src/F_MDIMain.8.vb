@@ -70,7 +70,7 @@ Partial Public Class F_MDIMain
         oTitle.AppendString(vbNewLine)
         oTitle.AppendString(sDocName)
         oTitle.AppendString(vbNewLine)
-        oTitle.AppendString(CDate(Now).ToShortDateString)
+        oTitle.AppendString(Now.ToShortDateString)
 
         Dim sHeader As String = oTitle.FullText
 
