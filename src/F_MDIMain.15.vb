@@ -112,13 +112,13 @@ Partial Public Class F_MDIMain
                 If mnuProjection_Spreadsheet_Subtotal_Income.Checked Then
 
                     'B.01.00 || 08 NOV 2012 || Changed from FALSE to TRUE for SUBTOTAL
-                    AddProjectionItem(loIncome.Name, CInt(1).ToString, mtEntries, False, loIncome.Key, _
+                    AddProjectionItem(loIncome.Name, CStr(M_Enums.ProjectionGroup.ExpectedIncome), mtEntries, False, loIncome.Key, _
                         False, False, False, False, False, False, True, False, False)
 
                 Else
                     ' The two calls differ only in which of the trailing flags is set,
                     ' depending on whether income subtotals are shown.
-                    AddProjectionItem(loIncome.Name, CInt(1).ToString, mtEntries, False, loIncome.Key, _
+                    AddProjectionItem(loIncome.Name, CStr(M_Enums.ProjectionGroup.ExpectedIncome), mtEntries, False, loIncome.Key, _
                         False, False, False, False, False, True, False, False, False)
 
                 End If
@@ -141,7 +141,7 @@ Partial Public Class F_MDIMain
             Next
 
 
-            AddProjectionItem(strINCOME_TOTAL, CInt(1).ToString, mtEntries, True, strSUBTOTAL_KEY, False, False, _
+            AddProjectionItem(strINCOME_TOTAL, CStr(M_Enums.ProjectionGroup.ExpectedIncome), mtEntries, True, strSUBTOTAL_KEY, False, False, _
                 False, False, True, False, False, False, False)
         End If
 
@@ -150,7 +150,7 @@ Partial Public Class F_MDIMain
         '------------------------------------------------------
 
         '-- Display subtotal
-        AddLine_Underline(CInt(1).ToString, "---------------------", False, False)
+        AddLine_Underline(CStr(M_Enums.ProjectionGroup.ExpectedIncome), "---------------------", False, False)
 
         '-- Display "AVAILABLE" lines
         For lnCol As Integer = 0 To Me.mtEntries.GetUpperBound(0)
@@ -160,7 +160,7 @@ Partial Public Class F_MDIMain
             Me.mtEntries(lnCol) = lcStringMethods.MoneyFormat(Me.mcIncomeColumnTotals(lnCol), False, 2, False)
         Next
 
-        AddProjectionItem(Me.strAVAILABLE, CInt(1).ToString, Me.mtEntries, False, _
+        AddProjectionItem(Me.strAVAILABLE, CStr(M_Enums.ProjectionGroup.ExpectedIncome), Me.mtEntries, False, _
             strTOTAL_AVAIL_KEY, True, False, False, False, False, False, False, False, False)
 
     End Sub
@@ -213,7 +213,7 @@ Partial Public Class F_MDIMain
             Exit Sub
         End If
 
-        AddLine_Blank(CInt(2).ToString, False, M_Members.LocalINIValues.HiliteOutgoNumbersOnly, True)
+        AddLine_Blank(CStr(M_Enums.ProjectionGroup.Allowance), False, M_Members.LocalINIValues.HiliteOutgoNumbersOnly, True)
 
         ' ReDim drops the income values left in mtEntries. Every column is then filled below.
         ReDim mtEntries(miNumericColumns)
@@ -238,7 +238,7 @@ Partial Public Class F_MDIMain
         ' is added, plus one: with 5 rows it stores 6.
         AddProjectionItem(If(Me.mbShowGroups, _
             Me.strSET_ASIDES, M_Members.gtSpendingMoneyName & " " & Me.strSET_ASIDES), _
-            CInt(2).ToString, _
+            CStr(M_Enums.ProjectionGroup.Allowance), _
             mtEntries, True, M_Members.strSPENDING_MONEY_KEY, False, M_Members.LocalINIValues.HiliteOutgoNumbersOnly, _
             False, False, True, False, False, False, False)
 
@@ -590,7 +590,7 @@ Partial Public Class F_MDIMain
                                 If llFirstBill Then
 
                                     ' -- Heading and space for new section
-                                    AddLine_Blank(CInt(3).ToString, False, M_Members.LocalINIValues.HiliteOutgoNumbersOnly, True)
+                                    AddLine_Blank(CStr(M_Enums.ProjectionGroup.BillPayments), False, M_Members.LocalINIValues.HiliteOutgoNumbersOnly, True)
                                 End If
 
                                 ' -- First bill in category
@@ -611,7 +611,7 @@ Partial Public Class F_MDIMain
                                     End If
                                 End If
 
-                                AddProjectionItem(ltBillNameIndent & moBill.Name, CInt(3).ToString, mtEntries, False, _
+                                AddProjectionItem(ltBillNameIndent & moBill.Name, CStr(M_Enums.ProjectionGroup.BillPayments), mtEntries, False, _
                                         moBill.Key, False, M_Members.LocalINIValues.HiliteOutgoNumbersOnly, False, _
                                         llCreditCardPayment_YN, False, False, False, False, False)
 
@@ -649,7 +649,7 @@ Partial Public Class F_MDIMain
             Me.mcItemsListed > 0 _
             Then
 
-            AddLine_Blank(CInt(3).ToString, False, M_Members.LocalINIValues.HiliteOutgoNumbersOnly, True)
+            AddLine_Blank(CStr(M_Enums.ProjectionGroup.BillPayments), False, M_Members.LocalINIValues.HiliteOutgoNumbersOnly, True)
 
             For lnCol = 0 To miNumericColumns
                 If mcSubtotals(lnCol) <> 0 Then
@@ -661,7 +661,7 @@ Partial Public Class F_MDIMain
 
             ltItemPrefix = Me.strBILLS_TOTAL
 
-            AddProjectionItem(ltItemPrefix, CInt(3).ToString, mtEntries, True, strSUBTOTAL_KEY, False, _
+            AddProjectionItem(ltItemPrefix, CStr(M_Enums.ProjectionGroup.BillPayments), mtEntries, True, strSUBTOTAL_KEY, False, _
                 M_Members.LocalINIValues.HiliteOutgoNumbersOnly, False, False, True, False, False, False, False)
 
         End If

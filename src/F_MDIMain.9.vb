@@ -39,7 +39,6 @@ Partial Public Class F_MDIMain
 
 #Region "Chart events"
     Private Sub ShowIncomeChart(ChartType As IncomeChart, Optional IncomeKey As String = "")
-        Const EXPECTED_INCOME_NODE As Integer = 1
         Dim bShowRowTotals As Boolean
         bShowRowTotals = LocalINIValues.ShowRowTotals
         LocalINIValues.ShowRowTotals = False
@@ -69,7 +68,7 @@ Partial Public Class F_MDIMain
                     loChart.Title = .FullText
                 End With
                 For Each loRow As ListViewItem In lvwProjection_Projection.Items
-                    If Convert.ToInt32(loRow.Group.Name) = EXPECTED_INCOME_NODE Then
+                    If Convert.ToInt32(loRow.Group.Name) = ProjectionGroup.ExpectedIncome Then
                         If loRow.Tag.ToString = strTOTAL_AVAIL_KEY Then
                             ' Exit For, not Continue For. The total-available row ends the income
                             ' section, so nothing after it is charted.
