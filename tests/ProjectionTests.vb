@@ -77,7 +77,7 @@ Public Class ProjectionTests
         AddIncome("Job", "2000", FirstOfNextMonth, "chk1st")
         moMain.PopulateProjection()
 
-        ' What the projection's Print menu does (F_MDIMain.5), past the main window's grey-out.
+        ' What the projection's Print menu does (F_MDIMain.ProjectionMenus), past the main window's grey-out.
         Dim tHeader As String = "Primary"
         Dim bOK As Boolean
         Dialogs.Run(Sub() bOK = New C_FormMethods().GetPrintParameters(moMain, tHeader, True),
@@ -152,7 +152,7 @@ Public Class ProjectionTests
         Assert.Equal(".00", Row("Cash payments & set asides").SubItems(iCol).Text)
         Assert.Equal("2,000.00", Row("Net cashflow").SubItems(iCol).Text)
 
-        ' What a double-click on the card payments row opens (F_MDIMain.11), past the grey-out.
+        ' What a double-click on the card payments row opens (F_MDIMain.EditsAndRightClicks), past the grey-out.
         Dim oForm As New F_From_Bills_And_CC With {.Text = "Credit Card Payments"}
         oForm.Bill_And_CC_Balances = MainField(Of List(Of C_Bill_And_CC_Balances))("moCharged_Payments")
         oForm.ProjectionDates = moMain.moProjectionDates
@@ -180,7 +180,7 @@ Public Class ProjectionTests
         Dim iLast As Integer = lvw.Columns.Count - 3
         Dim oText As New C_StringMethods
 
-        ' The forms and what the Charts menu hands them (F_MDIMain.9, C_Chart_Chg_In_Cushion_Balance).
+        ' The forms and what the Charts menu hands them (F_MDIMain.ChartsAndTotals, C_Chart_Chg_In_Cushion_Balance).
         Dim oIncome As New F_Chart_Income With {.Income = Row("Job")}
         oIncome.SetDates(oDates)
         Dim oBottom As New F_Chart_Bottom_Line
