@@ -9,12 +9,12 @@ Public Class C_Weeks_Hours
   Private miOvertimeHours As Decimal
   Private miRegularHours As Decimal
 
-  Public Property OvertimeHours() As Integer
+  Public Property OvertimeHours() As Decimal
     Get
       Return miOvertimeHours
 
     End Get
-    Set(ByVal Value As Integer)
+    Set(ByVal Value As Decimal)
       miOvertimeHours = Value
 
     End Set

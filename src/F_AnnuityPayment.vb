@@ -73,7 +73,7 @@ Public Class F_AnnuityPayment
             txtValue.Text = "0"
         End If
         lnVal = loCCN.CleanString(txtValue.Text, False)
-        lnVal = lmMath.RoundSingle(lnVal, loCCN.OriginalDecimalPlaces)
+        lnVal = Math.Round(CDec(lnVal), loCCN.OriginalDecimalPlaces, MidpointRounding.AwayFromZero)
         If lnVal < 0 Then
             Dim loError As New C_DisplayError("The " & mtCalcText & " Value cannot be less than zero", "Error", False)
             txtValue.Focus()

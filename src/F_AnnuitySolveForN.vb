@@ -62,12 +62,12 @@ Public Class F_AnnuitySolveForN
 
         'Load the variables
         Dim loStringClean As New C_CleanNumericString
-        Dim lnValue As Single = Convert.ToSingle(loStringClean.CleanString(Me.txtValue.Text, False))
+        Dim lnValue As Double = Convert.ToDouble(loStringClean.CleanString(Me.txtValue.Text, False))
 
         Dim loMath As New C_Math
         ' OriginalDecimalPlaces comes from the last CleanString call, so it must be read before
         ' the next text is cleaned.
-        lnValue = loMath.RoundSingle(lnValue, loStringClean.OriginalDecimalPlaces)
+        lnValue = Math.Round(CDec(lnValue), loStringClean.OriginalDecimalPlaces, MidpointRounding.AwayFromZero)
 
         'Value validation
         If lnValue <= 0 Then

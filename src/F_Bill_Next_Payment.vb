@@ -145,7 +145,7 @@ Public Class F_Bill_Next_Payment
             Case EventMode.NewEvent
                 lo_bill.AddAmountChange(lo_pay)
             Case EventMode.EditEvent
-                lo_bill.AmountChangeItem(0) = lo_pay
+                lo_bill.AmountChangeItem(lo_bill.AmountChangeIndexOf(lo_pay.Key)) = lo_pay
         End Select
         ' The bill must be written back before Save, or the new amount is not stored.
         lo_bills.Item(liIndex) = lo_bill

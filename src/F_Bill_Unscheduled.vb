@@ -129,8 +129,8 @@ Public Class F_Bill_Unscheduled
 
     Private Sub cmbCreditCards_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbCreditCards.SelectedIndexChanged
         ' With no card selected, the option to pick a card at payment time is turned off and
-        ' cannot be set.
-        If cmbCreditCards.SelectedIndex < 0 Then
+        ' cannot be set, unless ticking it is what cleared the card.
+        If cmbCreditCards.SelectedIndex < 0 AndAlso Not chkSelect.Checked Then
             Me.chkSelect.Checked = False
             Me.chkSelect.Enabled = False
         Else

@@ -22,7 +22,7 @@ Public Class F_Get_Allowance
                     mbKeyHandled = True
                     Select Case ActiveControl.Name
                         Case "txtCheckRegisterAmount", "txtElectronicTransferAmount", "txtATMAmount", "txtCheckAmount"
-                            moNT.ValidateCtrlV(txtCheckRegisterAmount)
+                            moNT.ValidateCtrlV(DirectCast(ActiveControl, TextBox))
                     End Select
             End Select
         Else

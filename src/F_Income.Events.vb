@@ -419,8 +419,14 @@ Partial Public Class F_Income
         loIn.Pattern = New C_BlankPattern
         '--- New unpredictable income gets a blank lifespan.
         loIn.LifeSpan = New C_Lifespan
-        ' Always stored as portfolio income, whichever type button is checked.
-        loIn.SourceOfIncome = M_Enums.SourceOfIncome.Portfolio
+        ' Stored as the type button that is checked.
+        If rdoEarned.Checked Then
+            loIn.SourceOfIncome = M_Enums.SourceOfIncome.Earned
+        ElseIf rdoPassive.Checked Then
+            loIn.SourceOfIncome = M_Enums.SourceOfIncome.Passive
+        Else
+            loIn.SourceOfIncome = M_Enums.SourceOfIncome.Portfolio
+        End If
         loI.Add(loIn)
         loI.Save()
         ' Read only after Add and Save, so the caller gets the key of the stored income.

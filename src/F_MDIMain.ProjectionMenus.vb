@@ -320,22 +320,21 @@ Partial Public Class F_MDIMain
       'Copy the contents of the data set folder to the temp folder
       My.Computer.FileSystem.CopyDirectory(gtApp_Data_Folder, osOriginalBackUpFolder, True)
 
-      Dim goCheck As New C_Check_For_Data_Set_File
-
-      ' oDirectory still points at the chosen backup folder, not the data set folder. Every .xml
-      ' file there that IsDataSetFile rejects, given the contacts choice, is deleted. This runs
-      ' outside the Try below, so the Catch does not cover it.
-      Dim osPrimaryDataSetFileNames() As IO.FileInfo = oDirectory.GetFiles("*.xml")
-
-      For Each oPrimaryDataSetFileName In osPrimaryDataSetFileNames
-        Dim boDataSetFileExists As Boolean = goCheck.IsDataSetFile(oPrimaryDataSetFileName.Name, boReplaceCurrentContacts)
-        If boDataSetFileExists = False Then
-          IO.File.Delete(oPrimaryDataSetFileName.FullName)
-        End If
-      Next
-
       'Restore the program initialization file is no-dataset files
       Try
+        Dim goCheck As New C_Check_For_Data_Set_File
+
+        ' Every .xml file in the data set folder that IsDataSetFile rejects, given the contacts
+        ' choice, is deleted. This runs inside the Try, so the Catch puts the files back.
+        Dim osPrimaryDataSetFileNames() As IO.FileInfo = New IO.DirectoryInfo(gtApp_Data_Folder).GetFiles("*.xml")
+
+        For Each oPrimaryDataSetFileName In osPrimaryDataSetFileNames
+          Dim boDataSetFileExists As Boolean = goCheck.IsDataSetFile(oPrimaryDataSetFileName.Name, boReplaceCurrentContacts)
+          If boDataSetFileExists = False Then
+            IO.File.Delete(oPrimaryDataSetFileName.FullName)
+          End If
+        Next
+
         ' If either RestoreFiles call throws, the Catch puts the data set folder back from the
         ' snapshot. The contacts choice only affects the .gz files; the ini file is always
         ' restored with False.

@@ -353,7 +353,7 @@ Public Class F_Savings
 
                 If rdoPercent.Checked Then
                     Dim crLIS As Decimal = oSavingsF.TotalIncomeSavingPercent(sIncomeK)
-                    If meMode = M_Enums.EventMode.NewEvent Then
+                    If meMode = M_Enums.EventMode.NewEvent OrElse sIncomeK <> mtOriginalIncomeKey Then
                         crLIS += crPercent
                     Else
                         ' Take this item's old percent out of the income total before adding the

@@ -164,9 +164,10 @@ Public Class C_MonthlyPattern
       maNextDate = loDate.GetFirstDateInMonth(maNextDate)
       maNextDate = loDate.GetLastDateInMonth(maNextDate.AddMonths(NbrMonths))
     Case Else
-      ' AddMonths keeps the day number but clamps it to the target month's length, so 31 Jan plus
-      ' one month gives 28 Feb in a common year.
-      maNextDate = maNextDate.AddMonths(NbrMonths)
+      ' The day is taken from the pattern each time and clamped to the target month's length, so
+      ' the 31st gives 31 Jan, 28 Feb in a common year, then 31 Mar.
+      maNextDate = loDate.GetFirstDateInMonth(maNextDate).AddMonths(NbrMonths)
+      maNextDate = maNextDate.AddDays(Math.Min(miNth(DayIndex), Date.DaysInMonth(maNextDate.Year, maNextDate.Month)) - 1)
     End Select
   End Sub
   Private Function GetNthDay(ByVal DayIndex As Integer) As List(Of String)
@@ -556,8 +557,10 @@ Public Class C_YearlyPattern
       maNextDate = loDate.GetFirstDateInMonth(maNextDate)
       maNextDate = loDate.GetLastDateInMonth(maNextDate.AddYears(NbrYears))
     Case Else
-      ' AddYears turns 29 Feb into 28 Feb when the target year is not a leap year.
-      maNextDate = maNextDate.AddYears(NbrYears)
+      ' The day is taken from the pattern each time, so 29 Feb falls on 28 Feb in a common year and
+      ' on 29 Feb again in the next leap year.
+      maNextDate = loDate.GetFirstDateInMonth(maNextDate).AddYears(NbrYears)
+      maNextDate = maNextDate.AddDays(Math.Min(miNth, Date.DaysInMonth(maNextDate.Year, maNextDate.Month)) - 1)
     End Select
   End Sub
   Private Function GetNthDay() As List(Of String)

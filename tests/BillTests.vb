@@ -283,6 +283,13 @@ Public Class BillTests
 
         SaveBill(Sub(f) f.txtName.Text = "Market", OnlyBill().Key)
         Assert.Equal(tExpected, OnlyBill().MonthlyPattern.GetDatesInRange(New Date(2026, 1, 1), New Date(2026, 3, 31), 0))
+
+        ' A day the month lacks falls on its last day, and the next month has the day again.
+        Dim oThirtyFirst As New C_MonthlyPattern With {.TypeOfPattern = M_Enums.TypeOfMonthlyPattern.NthDay, .NthValue = {31},
+            .MonthlyProgressionPattern = M_Enums.MonthlyProgression.EveryNMonths, .EveryMMonths = 1}
+        Assert.Equal({"20260131", "20260228", "20260331", "20260430"}, oThirtyFirst.GetDatesInRange(New Date(2026, 1, 1), New Date(2026, 4, 30), 0))
+        Dim oLeapDay As New C_YearlyPattern With {.TypeOfPattern = M_Enums.TypeOfYearlyPattern.NthDay, .NthValue = 29, .SelectedMonth = 2, .EveryYYears = 1}
+        Assert.Equal({"20280229", "20290228", "20300228", "20310228", "20320229"}, oLeapDay.GetDatesInRange(New Date(2028, 1, 1), New Date(2032, 12, 31)))
     End Sub
 
     ' Job 15: an as-needed bill is added through F_Bill and its payments kept in F_Bill_Unscheduled.
@@ -298,13 +305,22 @@ Public Class BillTests
         Dim tKey As String = OnlyBill().Key
         Assert.Equal(M_Enums.PatternType.Unpredictable, OnlyBill().TypeOfPattern)
 
+        Dim oCards As New C_Credit_Cards(gtApp_Credit_Card_Path)
+        oCards.Add(New C_Credit_Card With {.CardName = "Visa", .StatementClosingDay = 5, .PaymentDueDay = 28}, True)
+        oCards.Save()
         Dim oRows As New List(Of String)
+        Dim tChooseLater As String = Nothing
         Drive(Sub() Call New F_Bill_Unscheduled With {.Mode = M_Enums.EventMode.EditEvent, .BillKey = tKey}.ShowDialog(),
                     Sub(f)
                         If TypeOf f Is F_Bill_Unscheduled Then
                             Dim oForm = DirectCast(f, F_Bill_Unscheduled)
                             ClickOn(oForm.picNew)
                             oRows.AddRange(oForm.lvwPayments.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text & " " & i.SubItems(3).Text))
+                            ' Paid by card, the card to be chosen at payment time: ticking the option clears the card.
+                            oForm.cmbHowPaid.SelectedIndex = M_Enums.HowPaid.CreditCard
+                            oForm.cmbCreditCards.SelectedIndex = 0
+                            oForm.chkSelect.Checked = True
+                            tChooseLater = oForm.chkSelect.Checked & " " & oForm.chkSelect.Enabled & " " & oForm.cmbCreditCards.SelectedIndex
                             oForm.txtName.Text = "Dentist Smith"
                             ClickOn(oForm.btnOK)
                         ElseIf TypeOf f Is F_Unscheduled_Payment Then
@@ -323,6 +339,9 @@ Public Class BillTests
         Assert.Equal({"Check-up 120.50"}, oRows)
         Dim oBill As C_Bill = OnlyBill()
         Assert.Equal("Dentist Smith", oBill.Name)
+        Assert.Equal("True True -1", tChooseLater)
+        Assert.Equal(M_Enums.HowPaid.CreditCard, oBill.HowIsPaid)
+        Assert.Equal("", oBill.CreditCardKey)
         Dim oPayment As C_Unscheduled_Payment = oBill.UnscheduledPayments.Single()
         Assert.Equal(New Date(2026, 5, 4), oPayment.DueDate.Date)
         Assert.Equal("Check-up", oPayment.Description)
@@ -430,6 +449,23 @@ Public Class BillTests
         Assert.Equal(oDue, oChange.LifeSpan.StartDate.Date)
         Assert.Equal(M_Enums.LifespanEnding.OccursNTimes, oChange.LifeSpan.LifespanEnd)
         Assert.Equal(1, oChange.LifeSpan.OccursTimes)
+
+        ' A later next payment, then edited on its own date: the first change stays as it was.
+        Dim oLater As Date = oDue.AddDays(30)
+        Dim NextPayment = Sub(oNext As F_Bill_Next_Payment, tAmount As String)
+                              oNext.txtBill.Text = "Rent"
+                              oNext.txtDate.Text = oLater.ToShortDateString
+                              RunWith(Of F_Bill_Next_Payment)(Sub() oNext.ShowDialog(),
+                                                              Sub(f)
+                                                                  f.txtAmount.Text = tAmount
+                                                                  ClickOn(f.btnOK)
+                                                              End Sub)
+                          End Sub
+        ' Keys are made from the time to the second.
+        Threading.Thread.Sleep(1000)
+        NextPayment(New F_Bill_Next_Payment With {.Key = tKey, .PaymentDate = "", .Mode = M_Enums.EventMode.NewEvent}, "800.00")
+        NextPayment(New F_Bill_Next_Payment With {.Key = tKey, .PaymentDate = New C_DateMethods().ConvertToSortDate(oLater), .Mode = M_Enums.EventMode.EditEvent}, "850.00")
+        Assert.Equal({725.5D, 850D}, BillByKey(tKey).AmountChanges.Select(Function(c) c.Amount).ToArray())
 
         ' With an amount change on file, a new normal amount is saved with a warning.
         SaveBill(Sub(f) f.txtNormalAmount.Text = "710", tKey)

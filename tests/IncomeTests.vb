@@ -150,10 +150,12 @@ Public Class IncomeTests
         Dim oNew As New F_Income With {.Mode = M_Enums.EventMode.NewEvent}
         RunIncomeForm(oNew, Sub()
                                 oNew.txtName.Text = "Side jobs"
+                                oNew.rdoPassive.Checked = True
                                 oNew.rdoAmountIsUnpredictable.Checked = True
                             End Sub)
         Dim tKey As String = oNew.NewIncomeKey
         Assert.Equal(M_Enums.PatternType.Unpredictable, New C_Incomes(gtApp_Incomes_Path).ItemByKey(tKey).TypeOfPattern)
+        Assert.Equal(M_Enums.SourceOfIncome.Passive, New C_Incomes(gtApp_Incomes_Path).ItemByKey(tKey).SourceOfIncome)
 
         ' As EditUnpredictableIncome opens it; New adds an expected receipt.
         Dim oForm As New F_Income_Unpredictable With {.Mode = M_Enums.EventMode.EditEvent, .CallingForm = moF_MDIMain, .IncomeKey = tKey}
@@ -269,7 +271,7 @@ Public Class IncomeTests
                                          oForm.dtpWeekStartDate.Value = oWeek
                                          dShownMonday = oForm.nudRegularHours_Mon.Value
                                          oForm.nudRegularHours_Mon.Value = 4
-                                         oForm.nudOvertime_Tue.Value = 2
+                                         oForm.nudOvertime_Tue.Value = 2.5D
                                          oForm.btnDone.PerformClick()
                                      End Sub)
                         Else
@@ -286,7 +288,7 @@ Public Class IncomeTests
         Assert.True(iIndex > -1)
         Dim oHours = oSchedules.Item(iIndex).WeeksHours
         Assert.Equal({0D, 4D, 8D, 8D, 8D, 8D, 0D}, oHours.Select(Function(h) h.RegularHours).ToArray())
-        Assert.Equal(2D, oHours(2).OvertimeHours)
+        Assert.Equal(2.5D, oHours(2).OvertimeHours)
     End Sub
 
     <Fact>

@@ -231,6 +231,18 @@ Public Class MoneyTests
         Assert.Equal({40D, 50D, 5D}, oSavings.Items.Select(Function(x) x.Amount).ToArray())
         Assert.True(oSavings.Items.All(Function(x) x.TypeOfSavings = SavingsType.Percent AndAlso x.IncomeKey = "INC1"))
         Assert.Equal(95D, oSavings.TotalIncomeSavingPercent("INC1"))
+
+        ' Moved to another income at 100%, it counts there in full.
+        oIncomes = New C_Incomes(gtApp_Incomes_Path)
+        oIncomes.Add(New C_Income With {.Key = "INC2", .Name = "Second job", .Shown = True, .TypeOfPattern = PatternType.Unpredictable, .Pattern = New C_BlankPattern})
+        oIncomes.Save()
+        Dim oMove As New F_Savings With {.Mode = EventMode.EditEvent, .Key = sKey, .PaymentsStartDate = New C_Date(Now.Date)}
+        ShowModal(oMove, Sub()
+                             Call New C_ComboboxMethods().SelectComboboxItemByTag(oMove.cmbIncomes, "INC2")
+                             oMove.txtPercent.Text = "100"
+                             oMove.btnOK.PerformClick()
+                         End Sub)
+        Assert.StartsWith("The total percent savings set aside amount for the selected income could at times now be more than 100%", Dialogs.Messages.Single())
     End Sub
 
     <Fact>
@@ -920,7 +932,11 @@ Public Class MoneyTests
                             Later(f, Sub()
                                          sPlanned = oForm.txtWithdrawalAmount.Text
                                          oForm.dtpDate.Value = Now.Date
-                                         oForm.txtATMAmount.Text = "15.00"
+                                         ' The ATM amount is pasted with Ctrl+V.
+                                         Clipboard.SetText("15.00")
+                                         oForm.txtATMAmount.Text = ""
+                                         oForm.ActiveControl = oForm.txtATMAmount
+                                         CallPrivate(oForm, "F_Weekly_Spending_Money_KeyDown", oForm, New KeyEventArgs(Keys.Control Or Keys.V))
                                          oForm.txtCheckAmount.Text = "10.00"
                                          Row(oForm.lvwLedgers, "Roof").Selected = True
                                          CallPrivate(oForm, "cmnuLedgers_Edit_Click", oForm, EventArgs.Empty)

@@ -425,8 +425,8 @@ Public Class PayHistoryTests
             Assert.True(Math.Abs(oCase.Item2 - oCase.Item3) <= Math.Max(0.01, oCase.Item3 * 0.00005), oCase.Item1 & ": " & oCase.Item2 & " <> " & oCase.Item3)
         Next
         ' Worked in Single these came out cents off (the APY in its 4th decimal).
-        ' Read in Single, an amount above 262,144 lost its cents (the last two).
-        Assert.Equal({16470.09, 32775.87, 7489.33, 320.66, 6.7153, 364582.97, 232635.63, 314999.99, 494102.83}, {
+        ' Read in Single, an amount above 262,144 lost its cents (the last three).
+        Assert.Equal({16470.09, 32775.87, 7489.33, 320.66, 6.7153, 364582.97, 232635.63, 314999.99, 494102.83, 100082.01}, {
             Calculate(Of F_CompoundInterest)(oMain.btnCalculators_CompoundInterest,
                 Sub(f)
                     f.txtValue.Text = "10000" : f.txtRate.Text = "5" : f.txtPeriods.Text = "10" : f.rdoYears.Checked = True
@@ -462,7 +462,19 @@ Public Class PayHistoryTests
             Calculate(Of F_CompoundInterest)(oMain.btnCalculators_CompoundInterest,
                 Sub(f)
                     f.txtValue.Text = "299,999.99" : f.txtRate.Text = "5" : f.txtPeriods.Text = "10" : f.rdoYears.Checked = True
+                End Sub),
+            Calculate(Of F_AnnuityPayment)(oMain.btnCalculators_PaymentAnnuity,
+                Sub(f)
+                    f.txtValue.Text = "1,234,567.89" : f.txtRate.Text = "6" : f.txtPeriods.Text = "12" : f.rdoMonths.Checked = True : f.cmbDueAt.SelectedIndex = 1
                 End Sub)})
+        Dim sValue As String = Nothing
+        Calculate(Of F_AnnuitySolveForN)(oMain.btnCalculators_SolveForN,
+            Sub(f)
+                f.txtValue.Text = "1,234,567.89" : f.txtRate.Text = "6" : f.txtPayment.Text = "10,000.00"
+                ClickOn(f.picCalculate)
+                sValue = f.txtValue.Text
+            End Sub)
+        Assert.Equal("1,234,567.89", sValue)
     End Sub
 
     <Fact>
